@@ -1,0 +1,5 @@
+Partial Public Class frmPrincipal
+
+    Inherits System.Windows.Forms.Form
+
+End Class
