@@ -13,7 +13,7 @@ Module Main
     Public Const CON_EJE_Y As Integer = 1
 
     <STAThread()> _
-    Public Sub Inicio()
+    Public Sub Main()
         Dim frmSplash As New frmSplash
         Dim sPrimerLogueo As String = "0"
 

@@ -1,8 +1,6 @@
 Partial Public Class frmPrincipal
     Inherits System.Windows.Forms.Form
 
-    Private mi_Barra_Mas_Traccionada_Real As Integer
-    Private mi_Barra_Menos_Traccionada As Integer
 
     Private Sub btnCalcular_V_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCalcular_V.Click
 

@@ -9,7 +9,6 @@ Imports DimCirsoc201.UnidadEsfuerzo
 Partial Public Class frmPrincipal
     Inherits System.Windows.Forms.Form
 
-    Const CON_COLUMNAS_CUANTIA_MINIMA As Double = 1 / 100
 
 #Region "Flexión-Compresión"
 
