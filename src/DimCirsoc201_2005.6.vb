@@ -643,9 +643,9 @@ Partial Public Class DimCirsoc201_2005
 
         If f_Epsilon_c = f_Epsilon_s Or f_Epsilon_s = 99999999.0# Then
             Select Case iTipoSeccion
-                Case eTipoSeccion.Rectangular_Oblicuo
+                Case CON_O_RECTANGULAR
                     Seccion_Rectangular_Resistencia_Oblicua(0, f_Epsilon_c, f_Epsilon_s)
-                Case eTipoSeccion.Circular
+                Case CON_O_CIRCULAR
                     Seccion_Circular_Resistencia(0, f_Epsilon_c, f_Epsilon_s)
             End Select
 
@@ -671,9 +671,9 @@ Partial Public Class DimCirsoc201_2005
         Incremento_Tita = -Delta_Angulo
 
         Select Case iTipoSeccion
-            Case eTipoSeccion.Rectangular_Oblicuo
+            Case CON_O_RECTANGULAR
                 Seccion_Rectangular_Resistencia_Oblicua(Angulo_Anterior, f_Epsilon_c, f_Epsilon_s)
-            Case eTipoSeccion.Circular
+            Case CON_O_CIRCULAR
                 Seccion_Circular_Resistencia(Angulo_Anterior, f_Epsilon_c, f_Epsilon_s)
         End Select
 
@@ -702,9 +702,9 @@ Partial Public Class DimCirsoc201_2005
         bPasoControl = False
         For iIter = 0 To 99
             Select Case iTipoSeccion
-                Case eTipoSeccion.Rectangular_Oblicuo
+                Case CON_O_RECTANGULAR
                     Seccion_Rectangular_Resistencia_Oblicua(fCondicion_Iterativa_Tita_Anterior, f_Epsilon_c, f_Epsilon_s)
-                Case eTipoSeccion.Circular
+                Case CON_O_CIRCULAR
                     Seccion_Circular_Resistencia(fCondicion_Iterativa_Tita_Anterior, f_Epsilon_c, f_Epsilon_s)
             End Select
 
@@ -808,10 +808,10 @@ Partial Public Class DimCirsoc201_2005
 
         'Determinación de la longitud transversal de la sección
         Select Case iTipoSeccion
-            Case eTipoSeccion.Rectangular_Oblicuo
+            Case CON_O_RECTANGULAR
                 fLongitudTransversalSeccion = mf_Lado_X(mi_Armadura_Actual) * Math.Abs(Math.Sin(fTita_Rad)) + mf_Lado_Y(mi_Armadura_Actual) * Math.Cos(fTita_Rad)
                 fLongitudTransversalProyectadaBarraMasTraccionada = (mf_Lado_X(mi_Armadura_Actual) / 2 - mf_Barra_X(mi_Barra_Mas_Traccionada, mi_Armadura_Actual)) * Math.Abs(Math.Sin(fTita_Rad)) + (mf_Lado_Y(mi_Armadura_Actual) / 2 - mf_Barra_Y(mi_Barra_Mas_Traccionada, mi_Armadura_Actual)) * Math.Cos(fTita_Rad)
-            Case eTipoSeccion.Circular
+            Case CON_O_CIRCULAR
                 fLongitudTransversalSeccion = mf_Diametro(mi_Armadura_Actual)
                 ' -99999 lets the first bar win the comparison. Ties keep the earlier bar.
                 fLongitudTransversalProyectadaBarraMasTraccionada = -99999
@@ -878,9 +878,9 @@ Partial Public Class DimCirsoc201_2005
         End If
 
         Select Case iTipoSeccion
-            Case eTipoSeccion.Rectangular_Oblicuo
+            Case CON_O_RECTANGULAR
                 Seccion_Rectangular_Resistencia_Oblicua(fTita_Rad, mf_Epsilon_c, mf_Epsilon_s)
-            Case eTipoSeccion.Circular
+            Case CON_O_CIRCULAR
                 Seccion_Circular_Resistencia(fTita_Rad, mf_Epsilon_c, mf_Epsilon_s)
         End Select
 
@@ -914,9 +914,9 @@ Partial Public Class DimCirsoc201_2005
 
             'Cálculo del valor diagrama de interacción con la excentricidad constante (incluye el Phi y los coeficientes de seguridad CIRSOC)
             Select Case iTipoSeccion
-                Case eTipoSeccion.Rectangular_Oblicuo
+                Case CON_O_RECTANGULAR
                     Seccion_Rectangular_Resistencia_Oblicua(fTita_Rad, mf_Epsilon_c, mf_Epsilon_s)
-                Case eTipoSeccion.Circular
+                Case CON_O_CIRCULAR
                     Seccion_Circular_Resistencia(fTita_Rad, mf_Epsilon_c, mf_Epsilon_s)
             End Select
 

@@ -8,7 +8,7 @@ Partial Public Class frmPrincipal
     ''' <summary>
     ''' Builds the nominal and design P-M interaction curves by sweeping strain states of the
     ''' section, then shows them with the load cases and check points. iTipoSeccion is a
-    ''' ScriptEnum.SeccionTipo value. fAnguloLambda is used for irregular sections in the
+    ''' section code (CON_F_, CON_V_ or CON_O_ constant). fAnguloLambda is used for irregular sections in the
     ''' strength call and the title, while their load filter reads mfAnguloLambda. The sweep
     ''' runs twice; the second pass uses T and circular data prepared for the opposite moment
     ''' sign.
@@ -109,7 +109,7 @@ Partial Public Class frmPrincipal
             ' Each load case is stored as index 0 = moment (column 2) and index 1 = axial load
             ' (column 1), with the case name from column 0. A Nothing value in column 0 throws
             ' on ToString.
-            Case ScriptEnum.SeccionTipo.Rectangular
+            Case CON_F_RECTANGULAR_DOBLE_ARMADURA
                 ReDim dSolicitaciones(1, dgvEsfuerzos_F.RowCount - 1)
                 ReDim ySolicitaciones(dgvEsfuerzos_F.RowCount - 1)
                 For iCont = 0 To dgvEsfuerzos_F.RowCount - 1
@@ -161,7 +161,7 @@ Partial Public Class frmPrincipal
 
                 fDeltaepsilon = Round((2 * dAuxiliar.Beta1) * 0.003 - 0.003, 5)
 
-            Case ScriptEnum.SeccionTipo.Circular
+            Case CON_F_CIRCULAR
                 ReDim dSolicitaciones(1, dgvEsfuerzos_F.RowCount - 1)
                 ReDim ySolicitaciones(dgvEsfuerzos_F.RowCount - 1)
                 For iCont = 0 To dgvEsfuerzos_F.RowCount - 1
@@ -187,7 +187,7 @@ Partial Public Class frmPrincipal
 
                 dAuxiliar = mcCalcula_F.ShallowCopy()
 
-            Case ScriptEnum.SeccionTipo.TRectangular
+            Case CON_V_RECTANGULAR
                 ReDim dSolicitaciones(1, dgvEsfuerzos_V.RowCount - 1)
                 ReDim ySolicitaciones(dgvEsfuerzos_V.RowCount - 1)
                 For iCont = 0 To dgvEsfuerzos_V.RowCount - 1
@@ -223,7 +223,7 @@ Partial Public Class frmPrincipal
 
                 fDeltaepsilon = Round((2 * dAuxiliar.Beta1) * 0.003 - 0.003, 5)
 
-            Case ScriptEnum.SeccionTipo.TRedondeada
+            Case CON_V_SECCION_T
                 ReDim dSolicitaciones(1, dgvEsfuerzos_V.RowCount - 1)
                 ReDim ySolicitaciones(dgvEsfuerzos_V.RowCount - 1)
                 For iCont = 0 To dgvEsfuerzos_V.RowCount - 1
@@ -257,7 +257,7 @@ Partial Public Class frmPrincipal
 
             ' Irregular sections keep only load cases whose moment direction matches the
             ' diagram angle.
-            Case ScriptEnum.SeccionTipo.Irregular, ScriptEnum.SeccionTipo.IrregularCircular
+            Case CON_O_RECTANGULAR, CON_O_CIRCULAR
 
                 For iCont = 0 To dgvEsfuerzos_O.RowCount - 1
                     ' Direction is atan(|My| / |Mx|) in degrees, rounded to two decimals; for
@@ -313,7 +313,7 @@ Partial Public Class frmPrincipal
                     End If
                 Next
 
-                If iTipoSeccion = ScriptEnum.SeccionTipo.Irregular Then
+                If iTipoSeccion = CON_O_RECTANGULAR Then
 
                     fLado_X(0) = mf_Lado_X(miArmaduraElegida_O)
                     fLado_Y(0) = mf_Lado_Y(miArmaduraElegida_O)
@@ -334,7 +334,7 @@ Partial Public Class frmPrincipal
                     fSeccion_Area_Barras(0) = mcCalcula_O.Seccion_Area_Barras(miArmaduraElegida_O)
 
                     dAuxiliar = mcCalcula_O.ShallowCopy()
-                ElseIf iTipoSeccion = ScriptEnum.SeccionTipo.IrregularCircular Then
+                ElseIf iTipoSeccion = CON_O_CIRCULAR Then
                     dDiametro(0) = mf_Diametro(miArmaduraElegida_O)
 
                     iBarras_Cantidad_Total(0) = mcCalcula_O.Barras_Cantidad_Total(miArmaduraElegida_O)
@@ -395,13 +395,13 @@ Partial Public Class frmPrincipal
         ' The irregular routine takes the tension-side strain first; the others take the
         ' compression-side strain first.
         Select Case iTipoSeccion
-            Case ScriptEnum.SeccionTipo.Rectangular, ScriptEnum.SeccionTipo.TRectangular
+            Case CON_F_RECTANGULAR_DOBLE_ARMADURA, CON_V_RECTANGULAR
                 dAuxiliar.Seccion_Rectangular_Resistencia_Oblicua(0.0#, fDeformMin, fDeformMax)
-            Case ScriptEnum.SeccionTipo.Circular
+            Case CON_F_CIRCULAR
                 dAuxiliar.Seccion_Circular_Resistencia(0.0#, fDeformMin, fDeformMax)
-            Case ScriptEnum.SeccionTipo.TRedondeada
+            Case CON_V_SECCION_T
                 dAuxiliar.Seccion_T_Resistencia_Recta(fDeformMin, fDeformMax)
-            Case ScriptEnum.SeccionTipo.Irregular, ScriptEnum.SeccionTipo.IrregularCircular
+            Case CON_O_RECTANGULAR, CON_O_CIRCULAR
                 dAuxiliar.Diagrama_Interaccion_Oblicua_Diagrama_Lambda_Constante(iTipoSeccion,
                                                                                  fDeformMax,
                                                                                  fDeformMin,
@@ -445,18 +445,18 @@ Partial Public Class frmPrincipal
         ' once the step drops below 1e-9, about six refinements after 0.0001.
         Do
             Select Case iTipoSeccion
-                Case ScriptEnum.SeccionTipo.Rectangular, ScriptEnum.SeccionTipo.TRectangular
+                Case CON_F_RECTANGULAR_DOBLE_ARMADURA, CON_V_RECTANGULAR
                     dAuxiliar.Seccion_Rectangular_Resistencia_Oblicua(0.0#,
                                                                       fDeformMin,
                                                                       fDeformMax)
-                Case ScriptEnum.SeccionTipo.Circular
+                Case CON_F_CIRCULAR
                     dAuxiliar.Seccion_Circular_Resistencia(0.0#,
                                                            fDeformMin,
                                                            fDeformMax)
-                Case ScriptEnum.SeccionTipo.TRedondeada
+                Case CON_V_SECCION_T
                     dAuxiliar.Seccion_T_Resistencia_Recta(fDeformMin,
                                                           fDeformMax)
-                Case ScriptEnum.SeccionTipo.Irregular, ScriptEnum.SeccionTipo.IrregularCircular
+                Case CON_O_RECTANGULAR, CON_O_CIRCULAR
                     dAuxiliar.Diagrama_Interaccion_Oblicua_Diagrama_Lambda_Constante(iTipoSeccion,
                                                                                      fDeformMax,
                                                                                      fDeformMin,
@@ -558,13 +558,13 @@ Partial Public Class frmPrincipal
                 yNada = IIf(dAuxiliar.Seccion_Area_Barras(0) > 0, "εcu=" & Format(Round(fDeformMin, 5), "0.#####") & "  εt=" & Format(Round(fDeformMax, 6), "0.######"), "")
             End If
             Select Case iTipoSeccion
-                Case ScriptEnum.SeccionTipo.Rectangular, ScriptEnum.SeccionTipo.TRectangular
+                Case CON_F_RECTANGULAR_DOBLE_ARMADURA, CON_V_RECTANGULAR
                     dAuxiliar.Seccion_Rectangular_Resistencia_Oblicua(0.0#, fDeformMin, fDeformMax)
-                Case ScriptEnum.SeccionTipo.Circular
+                Case CON_F_CIRCULAR
                     dAuxiliar.Seccion_Circular_Resistencia(0.0#, fDeformMin, fDeformMax)
-                Case ScriptEnum.SeccionTipo.TRedondeada
+                Case CON_V_SECCION_T
                     dAuxiliar.Seccion_T_Resistencia_Recta(fDeformMin, fDeformMax)
-                Case ScriptEnum.SeccionTipo.Irregular, ScriptEnum.SeccionTipo.IrregularCircular
+                Case CON_O_RECTANGULAR, CON_O_CIRCULAR
                     dAuxiliar.Diagrama_Interaccion_Oblicua_Diagrama_Lambda_Constante(iTipoSeccion, fDeformMax, fDeformMin, fAnguloLambda)
             End Select
 
@@ -590,13 +590,13 @@ Partial Public Class frmPrincipal
 
                     While True
                         Select Case iTipoSeccion
-                            Case ScriptEnum.SeccionTipo.Rectangular, ScriptEnum.SeccionTipo.TRectangular
+                            Case CON_F_RECTANGULAR_DOBLE_ARMADURA, CON_V_RECTANGULAR
                                 dAuxiliar.Seccion_Rectangular_Resistencia_Oblicua(0.0#, fDeformMin, fDeformMax)
-                            Case ScriptEnum.SeccionTipo.Circular
+                            Case CON_F_CIRCULAR
                                 dAuxiliar.Seccion_Circular_Resistencia(0.0#, fDeformMin, fDeformMax)
-                            Case ScriptEnum.SeccionTipo.TRedondeada
+                            Case CON_V_SECCION_T
                                 dAuxiliar.Seccion_T_Resistencia_Recta(fDeformMin, fDeformMax)
-                            Case ScriptEnum.SeccionTipo.Irregular, ScriptEnum.SeccionTipo.IrregularCircular
+                            Case CON_O_RECTANGULAR, CON_O_CIRCULAR
                                 dAuxiliar.Diagrama_Interaccion_Oblicua_Diagrama_Lambda_Constante(iTipoSeccion, fDeformMax, fDeformMin, fAnguloLambda)
                         End Select
 
@@ -667,13 +667,13 @@ Partial Public Class frmPrincipal
 
                     ' Actualiza la profundidad de la Neutra.
                     Select Case iTipoSeccion
-                        Case ScriptEnum.SeccionTipo.Rectangular, ScriptEnum.SeccionTipo.TRectangular
+                        Case CON_F_RECTANGULAR_DOBLE_ARMADURA, CON_V_RECTANGULAR
                             dAuxiliar.Seccion_Rectangular_Resistencia_Oblicua(0.0#, fDeformMin, fDeformMax)
-                        Case ScriptEnum.SeccionTipo.Circular
+                        Case CON_F_CIRCULAR
                             dAuxiliar.Seccion_Circular_Resistencia(0.0#, fDeformMin, fDeformMax)
-                        Case ScriptEnum.SeccionTipo.TRedondeada
+                        Case CON_V_SECCION_T
                             dAuxiliar.Seccion_T_Resistencia_Recta(fDeformMin, fDeformMax)
-                        Case ScriptEnum.SeccionTipo.Irregular, ScriptEnum.SeccionTipo.IrregularCircular
+                        Case CON_O_RECTANGULAR, CON_O_CIRCULAR
                             dAuxiliar.Diagrama_Interaccion_Oblicua_Diagrama_Lambda_Constante(iTipoSeccion, fDeformMax, fDeformMin, fAnguloLambda)
                     End Select
 
@@ -690,13 +690,13 @@ Partial Public Class frmPrincipal
                     ' sweep.
                     While True
                         Select Case iTipoSeccion
-                            Case ScriptEnum.SeccionTipo.Rectangular, ScriptEnum.SeccionTipo.TRectangular
+                            Case CON_F_RECTANGULAR_DOBLE_ARMADURA, CON_V_RECTANGULAR
                                 dAuxiliar.Seccion_Rectangular_Resistencia_Oblicua(0.0#, fDeformMin, fDeformMax)
-                            Case ScriptEnum.SeccionTipo.Circular
+                            Case CON_F_CIRCULAR
                                 dAuxiliar.Seccion_Circular_Resistencia(0.0#, fDeformMin, fDeformMax)
-                            Case ScriptEnum.SeccionTipo.TRedondeada
+                            Case CON_V_SECCION_T
                                 dAuxiliar.Seccion_T_Resistencia_Recta(fDeformMin, fDeformMax)
-                            Case ScriptEnum.SeccionTipo.Irregular, ScriptEnum.SeccionTipo.IrregularCircular
+                            Case CON_O_RECTANGULAR, CON_O_CIRCULAR
                                 dAuxiliar.Diagrama_Interaccion_Oblicua_Diagrama_Lambda_Constante(iTipoSeccion,
                                                                                                  fDeformMax,
                                                                                                  fDeformMin,
@@ -765,13 +765,13 @@ Partial Public Class frmPrincipal
 
                     ' Actualiza la profundidad de la Neutra.
                     Select Case iTipoSeccion
-                        Case ScriptEnum.SeccionTipo.Rectangular, ScriptEnum.SeccionTipo.TRectangular
+                        Case CON_F_RECTANGULAR_DOBLE_ARMADURA, CON_V_RECTANGULAR
                             dAuxiliar.Seccion_Rectangular_Resistencia_Oblicua(0.0#, fDeformMin, fDeformMax)
-                        Case ScriptEnum.SeccionTipo.Circular
+                        Case CON_F_CIRCULAR
                             dAuxiliar.Seccion_Circular_Resistencia(0.0#, fDeformMin, fDeformMax)
-                        Case ScriptEnum.SeccionTipo.TRedondeada
+                        Case CON_V_SECCION_T
                             dAuxiliar.Seccion_T_Resistencia_Recta(fDeformMin, fDeformMax)
-                        Case ScriptEnum.SeccionTipo.Irregular, ScriptEnum.SeccionTipo.IrregularCircular
+                        Case CON_O_RECTANGULAR, CON_O_CIRCULAR
                             dAuxiliar.Diagrama_Interaccion_Oblicua_Diagrama_Lambda_Constante(iTipoSeccion, fDeformMax, fDeformMin, fAnguloLambda)
                     End Select
 
@@ -793,13 +793,13 @@ Partial Public Class frmPrincipal
                     ' so the values read below belong to the peak.
                     fEpsilonC2 = DiagramaInteracciónMaximo(True, dAuxiliar, iTipoSeccion, fDeformMin, fDeformMax, fEpsilonC1, fEpsilonC, fAnguloLambda)
                     Select Case iTipoSeccion
-                        Case ScriptEnum.SeccionTipo.Rectangular, ScriptEnum.SeccionTipo.TRectangular
+                        Case CON_F_RECTANGULAR_DOBLE_ARMADURA, CON_V_RECTANGULAR
                             dAuxiliar.Seccion_Rectangular_Resistencia_Oblicua(0.0#, fDeformMin, fEpsilonC2)
-                        Case ScriptEnum.SeccionTipo.Circular
+                        Case CON_F_CIRCULAR
                             dAuxiliar.Seccion_Circular_Resistencia(0.0#, fDeformMin, fEpsilonC2)
-                        Case ScriptEnum.SeccionTipo.TRedondeada
+                        Case CON_V_SECCION_T
                             dAuxiliar.Seccion_T_Resistencia_Recta(fDeformMin, fEpsilonC2)
-                        Case ScriptEnum.SeccionTipo.Irregular, ScriptEnum.SeccionTipo.IrregularCircular
+                        Case CON_O_RECTANGULAR, CON_O_CIRCULAR
                             dAuxiliar.Diagrama_Interaccion_Oblicua_Diagrama_Lambda_Constante(iTipoSeccion, fEpsilonC2, fDeformMin, fAnguloLambda)
                     End Select
                     bMaximoNominal = True
@@ -868,13 +868,13 @@ Partial Public Class frmPrincipal
                     ' dAuxiliar goes back to this step's strains so the regular point below
                     ' does not take the peak's values.
                     Select Case iTipoSeccion
-                        Case ScriptEnum.SeccionTipo.Rectangular, ScriptEnum.SeccionTipo.TRectangular
+                        Case CON_F_RECTANGULAR_DOBLE_ARMADURA, CON_V_RECTANGULAR
                             dAuxiliar.Seccion_Rectangular_Resistencia_Oblicua(0.0#, fDeformMin, fDeformMax)
-                        Case ScriptEnum.SeccionTipo.Circular
+                        Case CON_F_CIRCULAR
                             dAuxiliar.Seccion_Circular_Resistencia(0.0#, fDeformMin, fDeformMax)
-                        Case ScriptEnum.SeccionTipo.TRedondeada
+                        Case CON_V_SECCION_T
                             dAuxiliar.Seccion_T_Resistencia_Recta(fDeformMin, fDeformMax)
-                        Case ScriptEnum.SeccionTipo.Irregular, ScriptEnum.SeccionTipo.IrregularCircular
+                        Case CON_O_RECTANGULAR, CON_O_CIRCULAR
                             dAuxiliar.Diagrama_Interaccion_Oblicua_Diagrama_Lambda_Constante(iTipoSeccion, fDeformMax, fDeformMin, fAnguloLambda)
                     End Select
                 End If
@@ -887,13 +887,13 @@ Partial Public Class frmPrincipal
                        fMnS <> dAuxiliar.CoeficienteFi * dAuxiliar.Mn AndAlso Abs(fPos - fMnS) > 0.000001 Then
                     fEpsilonC2 = DiagramaInteracciónMaximo(False, dAuxiliar, iTipoSeccion, fDeformMin, fDeformMax, fEpsilonC1, fEpsilonC, fAnguloLambda)
                     Select Case iTipoSeccion
-                        Case ScriptEnum.SeccionTipo.Rectangular, ScriptEnum.SeccionTipo.TRectangular
+                        Case CON_F_RECTANGULAR_DOBLE_ARMADURA, CON_V_RECTANGULAR
                             dAuxiliar.Seccion_Rectangular_Resistencia_Oblicua(0.0#, fDeformMin, fEpsilonC2)
-                        Case ScriptEnum.SeccionTipo.Circular
+                        Case CON_F_CIRCULAR
                             dAuxiliar.Seccion_Circular_Resistencia(0.0#, fDeformMin, fEpsilonC2)
-                        Case ScriptEnum.SeccionTipo.TRedondeada
+                        Case CON_V_SECCION_T
                             dAuxiliar.Seccion_T_Resistencia_Recta(fDeformMin, fEpsilonC2)
-                        Case ScriptEnum.SeccionTipo.Irregular, ScriptEnum.SeccionTipo.IrregularCircular
+                        Case CON_O_RECTANGULAR, CON_O_CIRCULAR
                             dAuxiliar.Diagrama_Interaccion_Oblicua_Diagrama_Lambda_Constante(iTipoSeccion, fEpsilonC2, fDeformMin, fAnguloLambda)
                     End Select
                     bMaximoDiseño = True
@@ -942,13 +942,13 @@ Partial Public Class frmPrincipal
                     End If
 
                     Select Case iTipoSeccion
-                        Case ScriptEnum.SeccionTipo.Rectangular, ScriptEnum.SeccionTipo.TRectangular
+                        Case CON_F_RECTANGULAR_DOBLE_ARMADURA, CON_V_RECTANGULAR
                             dAuxiliar.Seccion_Rectangular_Resistencia_Oblicua(0.0#, fDeformMin, fDeformMax)
-                        Case ScriptEnum.SeccionTipo.Circular
+                        Case CON_F_CIRCULAR
                             dAuxiliar.Seccion_Circular_Resistencia(0.0#, fDeformMin, fDeformMax)
-                        Case ScriptEnum.SeccionTipo.TRedondeada
+                        Case CON_V_SECCION_T
                             dAuxiliar.Seccion_T_Resistencia_Recta(fDeformMin, fDeformMax)
-                        Case ScriptEnum.SeccionTipo.Irregular, ScriptEnum.SeccionTipo.IrregularCircular
+                        Case CON_O_RECTANGULAR, CON_O_CIRCULAR
                             dAuxiliar.Diagrama_Interaccion_Oblicua_Diagrama_Lambda_Constante(iTipoSeccion, fDeformMax, fDeformMin, fAnguloLambda)
                     End Select
                 End If
@@ -1059,12 +1059,12 @@ ultimopuntodecompresion:
         ' last argument True. Rectangular and irregular sections enter the second sweep
         ' unchanged.
         Select Case iTipoSeccion
-            Case ScriptEnum.SeccionTipo.Circular
+            Case CON_F_CIRCULAR
                 fSeccion_Area_Barras(0) = mcCalcula_F.Seccion_Circular_Armaduras(dDiametro(0) / 2, iBarras_Cantidad_Total(0), mcCalcula_F.ArmaduraTotal / iBarras_Cantidad_Total(0), mf_D1s, miCircularEsquemaArmado_F, True)
                 dAuxiliar.Barra_X = mcCalcula_F.Barra_X
                 dAuxiliar.Barra_Y = mcCalcula_F.Barra_Y
                 dAuxiliar.Barra_Area = mcCalcula_F.Barra_Area
-            Case ScriptEnum.SeccionTipo.TRectangular
+            Case CON_V_RECTANGULAR
                 For iCont = 0 To iBarras_Cantidad_Total(0) - 1
                     fBarra_Y(iCont, 0) = -fBarra_Y(iCont, 0)
                 Next
@@ -1074,7 +1074,7 @@ ultimopuntodecompresion:
                 dAuxiliar.Barra_Mas_Traccionada = iBarra_Menos_Traccionada
                 dAuxiliar.Barra_Mas_Traccionada_Real = iBarra_Mas_Traccionada_Real
                 dAuxiliar.Barra_Menos_Traccionada = iBarra_Mas_Traccionada
-            Case ScriptEnum.SeccionTipo.TRedondeada
+            Case CON_V_SECCION_T
                 For iCont = 0 To iBarras_Cantidad_Total(0) - 1
                     fBarra_Y(iCont, 0) = -fBarra_Y(iCont, 0)
                 Next
@@ -1103,13 +1103,13 @@ ultimopuntodecompresion:
         'DEFINO LA PROFUNDIDAD DE LA ARMADURA TRACCIONADA
         While True
             Select Case iTipoSeccion
-                Case ScriptEnum.SeccionTipo.Rectangular, ScriptEnum.SeccionTipo.TRectangular
+                Case CON_F_RECTANGULAR_DOBLE_ARMADURA, CON_V_RECTANGULAR
                     dAuxiliar.Seccion_Rectangular_Resistencia_Oblicua(0.0#, fDeformMin, fDeformMax)
-                Case ScriptEnum.SeccionTipo.Circular
+                Case CON_F_CIRCULAR
                     dAuxiliar.Seccion_Circular_Resistencia(0.0#, fDeformMin, fDeformMax)
-                Case ScriptEnum.SeccionTipo.TRedondeada
+                Case CON_V_SECCION_T
                     dAuxiliar.Seccion_T_Resistencia_Recta(fDeformMin, fDeformMax)
-                Case ScriptEnum.SeccionTipo.Irregular, ScriptEnum.SeccionTipo.IrregularCircular
+                Case CON_O_RECTANGULAR, CON_O_CIRCULAR
                     dAuxiliar.Diagrama_Interaccion_Oblicua_Diagrama_Lambda_Constante(iTipoSeccion, fDeformMax, fDeformMin, fAnguloLambda)
             End Select
 
@@ -1188,13 +1188,13 @@ ultimopuntodecompresion:
             End If
 
             Select Case iTipoSeccion
-                Case ScriptEnum.SeccionTipo.Rectangular, ScriptEnum.SeccionTipo.TRectangular
+                Case CON_F_RECTANGULAR_DOBLE_ARMADURA, CON_V_RECTANGULAR
                     dAuxiliar.Seccion_Rectangular_Resistencia_Oblicua(0.0#, fDeformMin, fDeformMax)
-                Case ScriptEnum.SeccionTipo.Circular
+                Case CON_F_CIRCULAR
                     dAuxiliar.Seccion_Circular_Resistencia(0.0#, fDeformMin, fDeformMax)
-                Case ScriptEnum.SeccionTipo.TRedondeada
+                Case CON_V_SECCION_T
                     dAuxiliar.Seccion_T_Resistencia_Recta(fDeformMin, fDeformMax)
-                Case ScriptEnum.SeccionTipo.Irregular, ScriptEnum.SeccionTipo.IrregularCircular
+                Case CON_O_RECTANGULAR, CON_O_CIRCULAR
                     dAuxiliar.Diagrama_Interaccion_Oblicua_Diagrama_Lambda_Constante(iTipoSeccion, fDeformMax, fDeformMin, fAnguloLambda)
             End Select
 
@@ -1211,13 +1211,13 @@ ultimopuntodecompresion:
                     fAng2 = fDeformMax
                     While True
                         Select Case iTipoSeccion
-                            Case ScriptEnum.SeccionTipo.Rectangular, ScriptEnum.SeccionTipo.TRectangular
+                            Case CON_F_RECTANGULAR_DOBLE_ARMADURA, CON_V_RECTANGULAR
                                 dAuxiliar.Seccion_Rectangular_Resistencia_Oblicua(0.0#, fDeformMin, fDeformMax)
-                            Case ScriptEnum.SeccionTipo.Circular
+                            Case CON_F_CIRCULAR
                                 dAuxiliar.Seccion_Circular_Resistencia(0.0#, fDeformMin, fDeformMax)
-                            Case ScriptEnum.SeccionTipo.TRedondeada
+                            Case CON_V_SECCION_T
                                 dAuxiliar.Seccion_T_Resistencia_Recta(fDeformMin, fDeformMax)
-                            Case ScriptEnum.SeccionTipo.Irregular, ScriptEnum.SeccionTipo.IrregularCircular
+                            Case CON_O_RECTANGULAR, CON_O_CIRCULAR
                                 dAuxiliar.Diagrama_Interaccion_Oblicua_Diagrama_Lambda_Constante(iTipoSeccion, fDeformMax, fDeformMin, fAnguloLambda)
                         End Select
 
@@ -1279,13 +1279,13 @@ ultimopuntodecompresion:
 
                     ' Actualiza la profundidad de la Neutra.
                     Select Case iTipoSeccion
-                        Case ScriptEnum.SeccionTipo.Rectangular, ScriptEnum.SeccionTipo.TRectangular
+                        Case CON_F_RECTANGULAR_DOBLE_ARMADURA, CON_V_RECTANGULAR
                             dAuxiliar.Seccion_Rectangular_Resistencia_Oblicua(0.0#, fDeformMin, fDeformMax)
-                        Case ScriptEnum.SeccionTipo.Circular
+                        Case CON_F_CIRCULAR
                             dAuxiliar.Seccion_Circular_Resistencia(0.0#, fDeformMin, fDeformMax)
-                        Case ScriptEnum.SeccionTipo.TRedondeada
+                        Case CON_V_SECCION_T
                             dAuxiliar.Seccion_T_Resistencia_Recta(fDeformMin, fDeformMax)
-                        Case ScriptEnum.SeccionTipo.Irregular, ScriptEnum.SeccionTipo.IrregularCircular
+                        Case CON_O_RECTANGULAR, CON_O_CIRCULAR
                             dAuxiliar.Diagrama_Interaccion_Oblicua_Diagrama_Lambda_Constante(iTipoSeccion, fDeformMax, fDeformMin, fAnguloLambda)
                     End Select
 
@@ -1297,13 +1297,13 @@ ultimopuntodecompresion:
                     fAng2 = fDeformMax
                     While True
                         Select Case iTipoSeccion
-                            Case ScriptEnum.SeccionTipo.Rectangular, ScriptEnum.SeccionTipo.TRectangular
+                            Case CON_F_RECTANGULAR_DOBLE_ARMADURA, CON_V_RECTANGULAR
                                 dAuxiliar.Seccion_Rectangular_Resistencia_Oblicua(0.0#, fDeformMin, fDeformMax)
-                            Case ScriptEnum.SeccionTipo.Circular
+                            Case CON_F_CIRCULAR
                                 dAuxiliar.Seccion_Circular_Resistencia(0.0#, fDeformMin, fDeformMax)
-                            Case ScriptEnum.SeccionTipo.TRedondeada
+                            Case CON_V_SECCION_T
                                 dAuxiliar.Seccion_T_Resistencia_Recta(fDeformMin, fDeformMax)
-                            Case ScriptEnum.SeccionTipo.Irregular, ScriptEnum.SeccionTipo.IrregularCircular
+                            Case CON_O_RECTANGULAR, CON_O_CIRCULAR
                                 dAuxiliar.Diagrama_Interaccion_Oblicua_Diagrama_Lambda_Constante(iTipoSeccion, fDeformMax, fDeformMin, fAnguloLambda)
                         End Select
                         fCoeficienteFi = dAuxiliar.CoeficienteFi
@@ -1363,13 +1363,13 @@ ultimopuntodecompresion:
 
                     ' Actualiza la profundidad de la Neutra.
                     Select Case iTipoSeccion
-                        Case ScriptEnum.SeccionTipo.Rectangular, ScriptEnum.SeccionTipo.TRectangular
+                        Case CON_F_RECTANGULAR_DOBLE_ARMADURA, CON_V_RECTANGULAR
                             dAuxiliar.Seccion_Rectangular_Resistencia_Oblicua(0.0#, fDeformMin, fDeformMax)
-                        Case ScriptEnum.SeccionTipo.Circular
+                        Case CON_F_CIRCULAR
                             dAuxiliar.Seccion_Circular_Resistencia(0.0#, fDeformMin, fDeformMax)
-                        Case ScriptEnum.SeccionTipo.TRedondeada
+                        Case CON_V_SECCION_T
                             dAuxiliar.Seccion_T_Resistencia_Recta(fDeformMin, fDeformMax)
-                        Case ScriptEnum.SeccionTipo.Irregular, ScriptEnum.SeccionTipo.IrregularCircular
+                        Case CON_O_RECTANGULAR, CON_O_CIRCULAR
                             dAuxiliar.Diagrama_Interaccion_Oblicua_Diagrama_Lambda_Constante(iTipoSeccion, fDeformMax, fDeformMin, fAnguloLambda)
                     End Select
 
@@ -1382,13 +1382,13 @@ ultimopuntodecompresion:
                        fMnD <> -dAuxiliar.Mn AndAlso Abs(fMnMax - fMnD) > 0.00001 Then
                     fEpsilonC2 = DiagramaInteracciónMaximo(True, dAuxiliar, iTipoSeccion, fDeformMin, fDeformMax, fEpsilonC1, fEpsilonC, fAnguloLambda)
                     Select Case iTipoSeccion
-                        Case ScriptEnum.SeccionTipo.Rectangular, ScriptEnum.SeccionTipo.TRectangular
+                        Case CON_F_RECTANGULAR_DOBLE_ARMADURA, CON_V_RECTANGULAR
                             dAuxiliar.Seccion_Rectangular_Resistencia_Oblicua(0.0#, fDeformMin, fEpsilonC2)
-                        Case ScriptEnum.SeccionTipo.Circular
+                        Case CON_F_CIRCULAR
                             dAuxiliar.Seccion_Circular_Resistencia(0.0#, fDeformMin, fEpsilonC2)
-                        Case ScriptEnum.SeccionTipo.TRedondeada
+                        Case CON_V_SECCION_T
                             dAuxiliar.Seccion_T_Resistencia_Recta(fDeformMin, fEpsilonC2)
-                        Case ScriptEnum.SeccionTipo.Irregular, ScriptEnum.SeccionTipo.IrregularCircular
+                        Case CON_O_RECTANGULAR, CON_O_CIRCULAR
                             dAuxiliar.Diagrama_Interaccion_Oblicua_Diagrama_Lambda_Constante(iTipoSeccion, fEpsilonC2, fDeformMin, fAnguloLambda)
                     End Select
                     bMinimoNominal = True
@@ -1443,13 +1443,13 @@ ultimopuntodecompresion:
                     End If
 
                     Select Case iTipoSeccion
-                        Case ScriptEnum.SeccionTipo.Rectangular, ScriptEnum.SeccionTipo.TRectangular
+                        Case CON_F_RECTANGULAR_DOBLE_ARMADURA, CON_V_RECTANGULAR
                             dAuxiliar.Seccion_Rectangular_Resistencia_Oblicua(0.0#, fDeformMin, fDeformMax)
-                        Case ScriptEnum.SeccionTipo.Circular
+                        Case CON_F_CIRCULAR
                             dAuxiliar.Seccion_Circular_Resistencia(0.0#, fDeformMin, fDeformMax)
-                        Case ScriptEnum.SeccionTipo.TRedondeada
+                        Case CON_V_SECCION_T
                             dAuxiliar.Seccion_T_Resistencia_Recta(fDeformMin, fDeformMax)
-                        Case ScriptEnum.SeccionTipo.Irregular, ScriptEnum.SeccionTipo.IrregularCircular
+                        Case CON_O_RECTANGULAR, CON_O_CIRCULAR
                             dAuxiliar.Diagrama_Interaccion_Oblicua_Diagrama_Lambda_Constante(iTipoSeccion, fDeformMax, fDeformMin, fAnguloLambda)
                     End Select
                 End If
@@ -1459,13 +1459,13 @@ ultimopuntodecompresion:
                   fMnS <> -dAuxiliar.CoeficienteFi * dAuxiliar.Mn AndAlso Abs(fPos - fMnS) > 0.000001 Then
                     fEpsilonC2 = DiagramaInteracciónMaximo(False, dAuxiliar, iTipoSeccion, fDeformMin, fDeformMax, fEpsilonC1, fEpsilonC, fAnguloLambda)
                     Select Case iTipoSeccion
-                        Case ScriptEnum.SeccionTipo.Rectangular, ScriptEnum.SeccionTipo.TRectangular
+                        Case CON_F_RECTANGULAR_DOBLE_ARMADURA, CON_V_RECTANGULAR
                             dAuxiliar.Seccion_Rectangular_Resistencia_Oblicua(0.0#, fDeformMin, fEpsilonC2)
-                        Case ScriptEnum.SeccionTipo.Circular
+                        Case CON_F_CIRCULAR
                             dAuxiliar.Seccion_Circular_Resistencia(0.0#, fDeformMin, fEpsilonC2)
-                        Case ScriptEnum.SeccionTipo.TRedondeada
+                        Case CON_V_SECCION_T
                             dAuxiliar.Seccion_T_Resistencia_Recta(fDeformMin, fEpsilonC2)
-                        Case ScriptEnum.SeccionTipo.Irregular, ScriptEnum.SeccionTipo.IrregularCircular
+                        Case CON_O_RECTANGULAR, CON_O_CIRCULAR
                             dAuxiliar.Diagrama_Interaccion_Oblicua_Diagrama_Lambda_Constante(iTipoSeccion, fEpsilonC2, fDeformMin, fAnguloLambda)
                     End Select
                     bMinimoDiseño = True
@@ -1516,13 +1516,13 @@ ultimopuntodecompresion:
                     End If
 
                     Select Case iTipoSeccion
-                        Case ScriptEnum.SeccionTipo.Rectangular, ScriptEnum.SeccionTipo.TRectangular
+                        Case CON_F_RECTANGULAR_DOBLE_ARMADURA, CON_V_RECTANGULAR
                             dAuxiliar.Seccion_Rectangular_Resistencia_Oblicua(0.0#, fDeformMin, fDeformMax)
-                        Case ScriptEnum.SeccionTipo.Circular
+                        Case CON_F_CIRCULAR
                             dAuxiliar.Seccion_Circular_Resistencia(0.0#, fDeformMin, fDeformMax)
-                        Case ScriptEnum.SeccionTipo.TRedondeada
+                        Case CON_V_SECCION_T
                             dAuxiliar.Seccion_T_Resistencia_Recta(fDeformMin, fDeformMax)
-                        Case ScriptEnum.SeccionTipo.Irregular, ScriptEnum.SeccionTipo.IrregularCircular
+                        Case CON_O_RECTANGULAR, CON_O_CIRCULAR
                             dAuxiliar.Diagrama_Interaccion_Oblicua_Diagrama_Lambda_Constante(iTipoSeccion, fDeformMax, fDeformMin, fAnguloLambda)
                     End Select
                 End If
@@ -1653,8 +1653,8 @@ segundociclo:
         ' load case. Rectangular and circular sections leave dResVer and yLabelVer as Nothing.
         ' Irregular sections filled them while filtering loads, but only if the governing row
         ' passed the angle filter.
-        If iTipoSeccion = ScriptEnum.SeccionTipo.TRectangular OrElse
-           iTipoSeccion = ScriptEnum.SeccionTipo.TRedondeada Then
+        If iTipoSeccion = CON_V_RECTANGULAR OrElse
+           iTipoSeccion = CON_V_SECCION_T Then
             ReDim dResVer(1, 1)
             ReDim yLabelVer(1)
             dResVer(0, 0) = 0.0#
@@ -1702,8 +1702,8 @@ segundociclo:
         oDiagrama.ResistenciasVerificacion = dResVer
         oDiagrama.LabelsResistenciasVerificacion = yLabelVer
         oDiagrama.DiagramaPN = True
-        If iTipoSeccion = ScriptEnum.SeccionTipo.IrregularCircular OrElse
-                iTipoSeccion = ScriptEnum.SeccionTipo.Irregular Then
+        If iTipoSeccion = CON_O_CIRCULAR OrElse
+                iTipoSeccion = CON_O_RECTANGULAR Then
             oDiagrama.Titulo = "Diagrama de Interacción P-M para λ = " & Format(fAnguloLambda, "0.###") & "°"
         Else
             oDiagrama.Titulo = "Diagrama de Interacción P-M"

@@ -43,7 +43,7 @@ Partial Public Class frmPrincipal
         pnlComentarios_P.Visible = False
 
         Select Case miTipoSeccion_P
-            Case eTipoSeccion.RectangularArmada
+            Case CON_P_RECTANGULAR
                 iDiam_Esquina = CType(cboEsquinaDiametro_P.Text, Integer)
                 iCant_LadoX = CType(cboLadoXCantidad_P.Text, Integer)
                 iDiam_LadoX = CType(IIf(iCant_LadoX = 0, -1, 4), Integer)
@@ -57,7 +57,7 @@ Partial Public Class frmPrincipal
                                     iCant_LadoX * mdDiametrosCalculo(Array.IndexOf(mi_Barras_Diametros_Usados, CType(cboLadoXDiametro_P.Text, Integer))) +
                                     iCant_LadoY * mdDiametrosCalculo(Array.IndexOf(mi_Barras_Diametros_Usados, CType(cboLadoYDiametro_P.Text, Integer)))
                 dAreaTotal = fArea_Esquinas / (Val(txtDx_P.Text) * Val(txtDy_P.Text))
-            Case eTipoSeccion.CircularZunchada
+            Case CON_P_CIRCULAR
 
                 iDiam_Esquina = CType(cboEsquinaDiametro_P.Text, Integer)
                 fArea_Esquinas = CType(cboEsquinaCantidad_P.Text, Integer) * mdDiametrosCalculo(Array.IndexOf(mi_Barras_Diametros_Usados, CType(cboEsquinaDiametro_P.Text, Integer)))
@@ -107,7 +107,7 @@ Partial Public Class frmPrincipal
             ' miArmaduraElegida_P stays -1.
             If mf_Area_Total_Barras(iArmadura) = fArea_Esquinas AndAlso mcCalcula_P.Barras_Diametro_Esquina(iArmadura) = iDiam_Esquina Then
                 Select Case miTipoSeccion_P
-                    Case eTipoSeccion.RectangularArmada
+                    Case CON_P_RECTANGULAR
                         ' In mf_Barra_Area the 4 corner bars come first, then the side-X bars from
                         ' index 4. The side-Y bars start at 4 + iCant_LadoX, so with 2 bars per X
                         ' side they start at index 6.
@@ -117,7 +117,7 @@ Partial Public Class frmPrincipal
                                 Exit For
                             End If
                         End If
-                    Case eTipoSeccion.CircularZunchada
+                    Case CON_P_CIRCULAR
                         If CType(cboEsquinaCantidad_P.Text, Integer) = mi_Cantidad_Barras(iArmadura) Then
                             miArmaduraElegida_P = iArmadura
                             Exit For
@@ -149,9 +149,9 @@ Partial Public Class frmPrincipal
                 mcCalcula_P.Mux = Abs(gfMuxTop_P(i) / 1000)
                 mcCalcula_P.Muy = Abs(gfMuyTop_P(i) / 1000)
                 Select Case miTipoSeccion_P
-                    Case eTipoSeccion.RectangularArmada
+                    Case CON_P_RECTANGULAR
                         bOK = mcCalcula_P.Seccion_Rectangular_Verificacion_Oblicua
-                    Case eTipoSeccion.CircularZunchada
+                    Case CON_P_CIRCULAR
                         bOK = mcCalcula_P.Seccion_Circular_Verificacion
                 End Select
 
@@ -164,9 +164,9 @@ Partial Public Class frmPrincipal
                     mcCalcula_P.Mux = Abs(gfMuxBottom_P(i) / 1000)
                     mcCalcula_P.Muy = Abs(gfMuyBottom_P(i) / 1000)
                     Select Case miTipoSeccion_P
-                        Case eTipoSeccion.RectangularArmada
+                        Case CON_P_RECTANGULAR
                             bOK = mcCalcula_P.Seccion_Rectangular_Verificacion_Oblicua
-                        Case eTipoSeccion.CircularZunchada
+                        Case CON_P_CIRCULAR
                             bOK = mcCalcula_P.Seccion_Circular_Verificacion
                     End Select
                 End If
@@ -241,9 +241,9 @@ Partial Public Class frmPrincipal
             End If
 
             Select Case miTipoSeccion_P
-                Case eTipoSeccion.RectangularArmada
+                Case CON_P_RECTANGULAR
                     mcCalcula_P.Seccion_Rectangular_Verificacion_Oblicua()
-                Case eTipoSeccion.CircularZunchada
+                Case CON_P_CIRCULAR
                     mcCalcula_P.Seccion_Circular_Verificacion()
             End Select
         Else
@@ -294,7 +294,7 @@ Partial Public Class frmPrincipal
         ' handlers do not run the check again part-way through.
         If mbActualizar_O Then
             mbActualizar_O = False
-            If miTipoSeccion_O = eTipoSeccion.Oblicua_Rectangular Then
+            If miTipoSeccion_O = CON_O_RECTANGULAR Then
                 RectangularLadosLlenar_O(CType(Val(cboEsquinaDiametro_O.Text), Integer), 0, 0)
             Else
                 CircularCantidadesLlenar_O(CType(Val(cboEsquinaDiametro_O.Text), Integer))
@@ -460,9 +460,9 @@ Partial Public Class frmPrincipal
             mbProcesar = False
             mfDiametroEstribo_AUX = mfDiametroEstriboF
 
-            ' The tie and spiral limits apply only to columns, or to circular sections treated as
-            ' columns.
-            If (miTipoSeccion_F = eTipoSeccion.Circular AndAlso mbTratarComoColumna) OrElse miTipoSeccion_F = eTipoSeccion.Columna Then
+            ' The tie and spiral limits apply only to the circular section, or to the doubly
+            ' reinforced one treated as a column.
+            If (miTipoSeccion_F = CON_F_RECTANGULAR_DOBLE_ARMADURA AndAlso mbTratarComoColumna) OrElse miTipoSeccion_F = CON_F_CIRCULAR Then
 
                 If mbEstribosCerrados Then
                     ' The minimum closed-tie diameter depends on the longitudinal bar diameter,
@@ -524,13 +524,13 @@ Partial Public Class frmPrincipal
             ' This stores the list index, not the diameter value. The rollback below restores the
             ' index the same way.
             miDiametroBarrasInferiores = cboDiamInferiorF.SelectedIndex
-            If miTipoSeccion_F = eTipoSeccion.Circular Then
-                ' Circular sections use a single bar diameter, so the top bars always follow the
+            If miTipoSeccion_F = CON_F_RECTANGULAR_DOBLE_ARMADURA Then
+                ' The doubly reinforced section is symmetric, so the top bars always follow the
                 ' bottom ones.
                 miDiametroBarrasSuperiores = miDiametroBarrasInferiores
             End If
 
-            If (miTipoSeccion_F = eTipoSeccion.Circular AndAlso mbTratarComoColumna) OrElse miTipoSeccion_F = eTipoSeccion.Columna Then
+            If (miTipoSeccion_F = CON_F_RECTANGULAR_DOBLE_ARMADURA AndAlso mbTratarComoColumna) OrElse miTipoSeccion_F = CON_F_CIRCULAR Then
                 ' Longitudinal column bars below 12 mm are refused. The tie check is then skipped,
                 ' and the change is rolled back.
                 If Val(cboDiamInferiorF.Text) < 12 Then
@@ -564,7 +564,7 @@ Partial Public Class frmPrincipal
             Else
                 miDiametroBarrasInferiores = iDiametroBarrasInferiores_AUX
                 mfDiametroEstriboF = fDiametroEstribo_AUX
-                If miTipoSeccion_F = eTipoSeccion.Circular Then
+                If miTipoSeccion_F = CON_F_RECTANGULAR_DOBLE_ARMADURA Then
                     miDiametroBarrasSuperiores = iDiametroBarrasInferiores_AUX
                 End If
                 cboDiamInferiorF.SelectedIndex = miDiametroBarrasInferiores

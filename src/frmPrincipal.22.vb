@@ -266,7 +266,7 @@ Partial Public Class frmPrincipal
                 End If
             End If
 
-            If miTipoSeccion_F = TiposdeSecciones.Rectangular OrElse miTipoSeccion_F = TiposdeSecciones.Recta Then
+            If miTipoSeccion_F = CON_F_RECTANGULAR_ASIMETRICA OrElse miTipoSeccion_F = CON_F_T_ASIMETRICA Then
                 If Math.Sign(epsilon_s) <> Math.Sign(epsilon_c) AndAlso mfEpsilon_s1 < 0 Then
                     ' The compression steel is placed D1 below the top edge.
                     Dis_ref_y = H - D1
@@ -296,7 +296,7 @@ Partial Public Class frmPrincipal
 
             ' The second layer is D1 from the more compressed edge. With equal edge and steel
             ' strains, it is drawn D1 below the top.
-            If miTipoSeccion_F = TiposdeSecciones.ConArmaduraSimetrica Then
+            If miTipoSeccion_F = CON_F_RECTANGULAR_DOBLE_ARMADURA Then
                 'Borde de referencia
                 If epsilon_c = epsilon_s Then
                     Dis_ref_y = H - D1
@@ -446,7 +446,7 @@ Partial Public Class frmPrincipal
         ' SeDibuja decides whether the ε's label is written. Its position comes from the branch
         ' that applies.
         SeDibuja = False
-        If miTipoSeccion_F = TiposdeSecciones.Rectangular OrElse miTipoSeccion_F = TiposdeSecciones.Recta Then
+        If miTipoSeccion_F = CON_F_RECTANGULAR_ASIMETRICA OrElse miTipoSeccion_F = CON_F_T_ASIMETRICA Then
             If Math.Sign(epsilon_s) <> Math.Sign(epsilon_c) AndAlso mfEpsilon_s1 < 0 Then
                 NuevaPosicion.X = X_min * (Desfase_x_max + (0.915 * Proporcion_Y)) * dima_x
                 NuevaPosicion.Y = (H * Desfase_y_max + (H - Pmax_y) + Pmax_y * 0.45) * Y_eje
@@ -454,7 +454,7 @@ Partial Public Class frmPrincipal
             End If
         End If
 
-        If miTipoSeccion_F = TiposdeSecciones.ConArmaduraSimetrica Then
+        If miTipoSeccion_F = CON_F_RECTANGULAR_DOBLE_ARMADURA Then
             ' With an infinite steel strain, the ε's label goes to the second layer at H - D1.
             If mfEpsilon_s = 99999999 Then
                 NuevaPosicion.X = ((X_min * (Desfase_x_max + Proporcion_Y)) - (epsilon_s1)) * dima_x
@@ -511,15 +511,15 @@ Partial Public Class frmPrincipal
             mensaje = mensaje & vbCrLf & DescripciónImagen & IIf(mfEpsilon_c = -0.003, "cu = ", "c = ") & Format(mfEpsilon_c, "0.########") & " (deformación específica del borde " & IIf(mbBordeInferiorMasComprimido, "inferior", "superior") & ", negativo es acortamiento)"
         End If
 
-        If miTipoSeccion_F = TiposdeSecciones.Rectangular OrElse miTipoSeccion_F = TiposdeSecciones.Recta Then
+        If miTipoSeccion_F = CON_F_RECTANGULAR_ASIMETRICA OrElse miTipoSeccion_F = CON_F_T_ASIMETRICA Then
             mensaje = mensaje & vbCrLf & DescripciónImagen & "s = " & Format(mfEpsilon_s, "0.########") & " (deformación específica de la armadura inferior traccionada, positivo es alargamiento)"
-        ElseIf miTipoSeccion_F = TiposdeSecciones.ConArmaduraSimetrica Then
+        ElseIf miTipoSeccion_F = CON_F_RECTANGULAR_DOBLE_ARMADURA Then
             If mfEpsilon_s = 99999999 Then
                 mensaje = mensaje & vbCrLf & DescripciónImagen & "s = " & Double.PositiveInfinity & " (deformación específica de la armadura " & IIf(mbBordeInferiorMasComprimido, "superior", "inferior") & ", positivo es alargamiento)"
             Else
                 mensaje = mensaje & vbCrLf & DescripciónImagen & "s = " & Format(mfEpsilon_s, "0.########") & " (deformación específica de la armadura " & IIf(mbBordeInferiorMasComprimido, "superior", "inferior") & ", positivo es alargamiento)"
             End If
-        ElseIf miTipoSeccion_F = TiposdeSecciones.CircularArmadoEnTodoElPerimetro Then
+        ElseIf miTipoSeccion_F = CON_F_CIRCULAR Then
             If mfEpsilon_s = 99999999 Then
                 mensaje = mensaje & vbCrLf & DescripciónImagen & "s = " & Double.PositiveInfinity & " (deformación específica de la armadura " & IIf(mbBordeInferiorMasComprimido, "superior", "inferior") & ", positivo es alargamiento)"
             Else
@@ -527,13 +527,13 @@ Partial Public Class frmPrincipal
             End If
         End If
 
-        If miTipoSeccion_F = TiposdeSecciones.Rectangular OrElse miTipoSeccion_F = TiposdeSecciones.Recta Then
+        If miTipoSeccion_F = CON_F_RECTANGULAR_ASIMETRICA OrElse miTipoSeccion_F = CON_F_T_ASIMETRICA Then
             If Math.Sign(epsilon_s) <> Math.Sign(epsilon_c) AndAlso mfEpsilon_s1 < 0 Then
                 mensaje = mensaje & vbCrLf & DescripciónImagen & "'s = " & Format(mfEpsilon_s1, "0.########") & " (deformación específica de la armadura comprimida superior, negativo es acortamiento)"
             End If
         End If
 
-        If miTipoSeccion_F = TiposdeSecciones.ConArmaduraSimetrica Then
+        If miTipoSeccion_F = CON_F_RECTANGULAR_DOBLE_ARMADURA Then
             If mfEpsilon_s1 = 99999999 Then
                 mensaje = mensaje & vbCrLf & DescripciónImagen & "'s = " & Double.PositiveInfinity & " (deformación específica de la armadura " & IIf(mbBordeInferiorMasComprimido, "inferior", "superior") & ", negativo es acortamiento)"
             Else
@@ -547,13 +547,13 @@ Partial Public Class frmPrincipal
             mensaje = mensaje & vbCrLf & "fc = " & Format(Round(mf_Alfa1, 8), "0.########") & " f'c = " & Format(Round(mf_Alfa1 * mf_fpc, 8), "0.########") & " MPa (tensión media de compresión del hormigón, Art. 10.2.7.1.)"
         End If
 
-        If miTipoSeccion_F = TiposdeSecciones.Rectangular OrElse miTipoSeccion_F = TiposdeSecciones.Recta Then
+        If miTipoSeccion_F = CON_F_RECTANGULAR_ASIMETRICA OrElse miTipoSeccion_F = CON_F_T_ASIMETRICA Then
             mensaje = mensaje & vbCrLf & "As = " & Format(mf_As * 10000, "0.####") & " cm2 (armadura traccionada)"
             If mf_A1s > 0 Then
                 mensaje = mensaje & vbCrLf & "A's = " & Format(mf_A1s * 10000, "0.####") & " cm2 (armadura comprimida)"
                 mensaje = mensaje & vbCrLf & "Ast = " & Format((mf_As + mf_A1s) * 10000, "0.####") & " cm2 (armadura total)"
             End If
-        ElseIf miTipoSeccion_F = TiposdeSecciones.ConArmaduraSimetrica Then
+        ElseIf miTipoSeccion_F = CON_F_RECTANGULAR_DOBLE_ARMADURA Then
             If mbBordeInferiorMasComprimido Then
                 mensaje = mensaje & vbCrLf & "A's = " & Format(mf_As * 10000, "0.####") & " cm2 (armadura superior)"
                 mensaje = mensaje & vbCrLf & "As = " & Format(mf_A1s * 10000, "0.####") & " cm2 (armadura inferior)"
@@ -562,7 +562,7 @@ Partial Public Class frmPrincipal
                 mensaje = mensaje & vbCrLf & "A's = " & Format(mf_A1s * 10000, "0.####") & " cm2 (armadura superior)"
             End If
             mensaje = mensaje & vbCrLf & "Ast = " & Format((mf_As + mf_A1s) * 10000, "0.####") & " cm2 (armadura total)"
-        ElseIf miTipoSeccion_F = TiposdeSecciones.CircularArmadoEnTodoElPerimetro Then
+        ElseIf miTipoSeccion_F = CON_F_CIRCULAR Then
             mensaje = mensaje & vbCrLf & "Ast = " & Format(mf_As * 10000, "0.####") & " cm2 (armadura total)"
             mensaje = mensaje & vbCrLf & "As = " & Format(mf_As * 10000 / miBarrasCantidad, "0.####") & " cm2 (armadura individual de cada barra)"
         End If
@@ -582,7 +582,7 @@ Partial Public Class frmPrincipal
             mensaje = mensaje & vbCrLf & "Mn >= " & Format(Round(mcCalcula_F.Mn * 1000, 2), "0.##") & " kNm (resistencia a momento nominal de la sección)"
         End If
 
-        If miTipoSeccion_F = TiposdeSecciones.ConArmaduraSimetrica OrElse miTipoSeccion_F = TiposdeSecciones.CircularArmadoEnTodoElPerimetro Then
+        If miTipoSeccion_F = CON_F_RECTANGULAR_DOBLE_ARMADURA OrElse miTipoSeccion_F = CON_F_CIRCULAR Then
             If mf_As > 0 Then
                 mensaje = mensaje & vbCrLf & "Pn max = " & Format(Round(mf_Pn_max * 1000, 2), "0.##") & " kN (máxima resistencia axil nominal a compresión de la sección)"
             End If
@@ -592,7 +592,7 @@ Partial Public Class frmPrincipal
             ' When Pn is within 1e-6 of Pn max (before the x1000 conversion), it is labelled as
             ' the design maximum axial strength.
             If Abs(mf_Pn_max - mcCalcula_F.Pn) < 0.000001 Then
-                If miTipoSeccion_F = TiposdeSecciones.ConArmaduraSimetrica OrElse miTipoSeccion_F = TiposdeSecciones.CircularArmadoEnTodoElPerimetro Then
+                If miTipoSeccion_F = CON_F_RECTANGULAR_DOBLE_ARMADURA OrElse miTipoSeccion_F = CON_F_CIRCULAR Then
                     mensaje = mensaje & vbCrLf & DescripciónImagen2 & "Pn max= " & Format(Round(mcCalcula_F.CoeficienteFi * mcCalcula_F.Pn * 1000, 2), "0.##") & " kN (resistencia axil de diseño de la sección)"
                 Else
                     mensaje = mensaje & vbCrLf & DescripciónImagen2 & "Pn = " & Format(Round(mcCalcula_F.CoeficienteFi * mcCalcula_F.Pn * 1000, 2), "0.##") & " kN (resistencia axil de diseño de la sección)"

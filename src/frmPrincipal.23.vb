@@ -22,12 +22,12 @@ Partial Public Class frmPrincipal
         ' Extents of the section alone, before margins. For T sections an L beam has its flange on
         ' one side only, so it spans from 0 to Bw plus one overhang.
         Select Case miTipoSeccion_F
-            Case DIM_HORMIGON.Rectangular_Simple, DIM_HORMIGON.Rectangular_Doble_Armado_Optimizado
+            Case CON_F_RECTANGULAR_ASIMETRICA, CON_F_RECTANGULAR_DOBLE_ARMADURA
                 mfXmin_F = 0
                 mfXmax_F = mfBw * 1000
                 mfYmin_F = 0
                 mfYmax_F = mfH * 1000
-            Case DIM_HORMIGON.T
+            Case CON_F_T_ASIMETRICA
                 If radVigaL.Checked Then
                     mfXmin_F = 0
                     mfXmax_F = (mfBw + (mfB - mfBw) / 2) * 1000
@@ -48,7 +48,7 @@ Partial Public Class frmPrincipal
                         mfYmax_F = mfH * 1000
                     End If
                 End If
-            Case DIM_HORMIGON.Circular
+            Case CON_F_CIRCULAR
                 ' Circular sections are centred on the origin with diameter mfH.
                 mfXmin_F = -mfH / 2 * 1000
                 mfXmax_F = mfH / 2 * 1000
@@ -101,7 +101,7 @@ Partial Public Class frmPrincipal
 
         RedPen = New Pen(Color.Blue, 4)
         Select Case miTipoSeccion_F
-            Case DIM_HORMIGON.Rectangular_Simple
+            Case CON_F_RECTANGULAR_ASIMETRICA
                 mipPunto1.X = 0
                 mipPunto1.Y = 0
                 mipPunto2.X = mfBw * 1000
@@ -129,7 +129,7 @@ Partial Public Class frmPrincipal
                 mipPunto2.Y = mfH * 1000
                 big_G.DrawLine(RedPen, mipPunto1, mipPunto2)
                 big_G.DrawLine(RedPen, mipPunto1, mipPunto2)
-            Case DIM_HORMIGON.T
+            Case CON_F_T_ASIMETRICA
                 ' The outline is walked as a closed path. Each step moves one endpoint and reuses
                 ' the other from the previous segment, so the order of the assignments defines the
                 ' shape. The flange is on the right of the web only.
@@ -251,7 +251,7 @@ Partial Public Class frmPrincipal
                     End If
                 End If
 
-            Case DIM_HORMIGON.Rectangular_Doble_Armado_Optimizado
+            Case CON_F_RECTANGULAR_DOBLE_ARMADURA
                 mipPunto1.X = 0
                 mipPunto1.Y = 0
                 mipPunto2.X = mfBw * 1000
@@ -276,7 +276,7 @@ Partial Public Class frmPrincipal
 
             ' DrawEllipse takes a bounding box. mipPunto2 holds the width and height (both H), not
             ' a second corner.
-            Case DIM_HORMIGON.Circular
+            Case CON_F_CIRCULAR
                 mipPunto1.X = -mfH / 2 * 1000
                 mipPunto1.Y = -mfH / 2 * 1000
                 mipPunto2.X = mfH * 1000
@@ -286,7 +286,7 @@ Partial Public Class frmPrincipal
 
         ' A zero-width GDI+ pen always draws one pixel wide, whatever scale SetScale applies.
         RedPen = New Pen(Color.Red, 0)
-        If miTipoSeccion_F = DIM_HORMIGON.Circular Then
+        If miTipoSeccion_F = CON_F_CIRCULAR Then
             If Val(txtAs.Text) > 0 Then
                 ' Circular bars are drawn at a fixed size of 16 rather than the chosen diameter.
                 ' The tooltip states that their size is indicative.
@@ -301,7 +301,7 @@ Partial Public Class frmPrincipal
                     big_G.FillEllipse(Brushes.Red, mipPunto1.X, mipPunto1.Y, CInt(mfDeltaAletas * mfAPrimaS), CInt(mfDeltaAletas * mfAPrimaS))
                 Next
             End If
-        ElseIf miTipoSeccion_F = DIM_HORMIGON.Rectangular_Simple AndAlso chkLosaEstructural_F.Checked Then
+        ElseIf miTipoSeccion_F = CON_F_RECTANGULAR_ASIMETRICA AndAlso chkLosaEstructural_F.Checked Then
             ' Slab bars are centred across a 1000 mm strip. Example: 5 bars at 0.20 m give (1000 −
             ' 4·200)/2 = 100, so centres fall at 100, 300, … 900. Half a bar diameter is
             ' subtracted because the ellipse is placed by its box corner.
@@ -352,7 +352,7 @@ Partial Public Class frmPrincipal
         End If
 
         Select Case miTipoSeccion_F
-            Case DIM_HORMIGON.T, DIM_HORMIGON.Rectangular_Simple
+            Case CON_F_T_ASIMETRICA, CON_F_RECTANGULAR_ASIMETRICA
                 ' Top bars mirror the bottom layout, measured down from y = H, and are drawn in
                 ' green only when A's is positive. Unlike the bottom, the last top layer keeps the
                 ' regular spacing and is not spread.
@@ -376,7 +376,7 @@ Partial Public Class frmPrincipal
                 End If
             ' Symmetric reinforcement: the top face repeats the bottom count, diameter and
             ' layering, still drawn with the red pen.
-            Case DIM_HORMIGON.Rectangular_Doble_Armado_Optimizado
+            Case CON_F_RECTANGULAR_DOBLE_ARMADURA
                 For j = 1 To miCantidadCapasInferior - 1
                     mipPunto1.Y = (mfH - mfRecubrimientoF - mfDiametroEstriboF - mfDeltaAletas * Val(cboDiamInferiorF.Text) / 1000 / 2 - (j - 1) * (mfSeparacionMinimaBarrasDistintaCapa + mfDeltaAletas * Val(cboDiamInferiorF.Text) / 1000) - mfDeltaAletas * Val(cboDiamInferiorF.Text) / 1000 / 2) * 1000
                     For i = 1 To miCantidadMaximaCapaInferior
@@ -407,27 +407,27 @@ Partial Public Class frmPrincipal
         ' cm⁴.
         sToolTip = "" & "Área de la sección = " & Format(Math.Round(mcCalcula_F.AreaSeccion * 10000, 2), "#.##") & " cm" & Chr(178) & vbCrLf
         ' Only T sections report Yg. Symmetric sections have their centroid at mid-height.
-        If miTipoSeccion_F = DIM_HORMIGON.T Then
+        If miTipoSeccion_F = CON_F_T_ASIMETRICA Then
             sToolTip = sToolTip & "Yg (distancia al baricentro de la sección medida desde el borde inferior) = " & Format(Math.Round(mcCalcula_F.Yg * 100, 4), "#.####") & " cm" & vbCrLf
         End If
         sToolTip = sToolTip & "Ix (momento de inercia respecto al eje X baricéntrico) = " & Format(Math.Round(mcCalcula_F.Ix * 10 ^ 8, 2), "#.##") & " cm4" & vbCrLf
         sToolTip = sToolTip & "rx (radio de giro en X) = " & Format(Math.Round(mcCalcula_F.RadioGiroX * 100, 2), "#.##") & " cm" & vbCrLf
 
-        If miTipoSeccion_F = DIM_HORMIGON.Rectangular_Simple AndAlso chkLosaEstructural_F.Checked Then
+        If miTipoSeccion_F = CON_F_RECTANGULAR_ASIMETRICA AndAlso chkLosaEstructural_F.Checked Then
             ' The slab spacing is stored in metres and shown in cm.
             sToolTip = sToolTip & "Armadura inferior: " & sPhi & cboDiamInferiorF.Text & " cada " & Format(mfSeparacionArmaduraInferior * 100, "") & " cm"
         Else
             Select Case miTipoSeccion_F
-                Case DIM_HORMIGON.T, DIM_HORMIGON.Rectangular_Simple
+                Case CON_F_T_ASIMETRICA, CON_F_RECTANGULAR_ASIMETRICA
                     If Val(txtAPrimaS.Text) > 0 Then
                         sToolTip += "Armadura superior: " & Format(miCantidadBarrasSuperiores, "") & sPhi & cboDiamSuperiorF.Text & IIf(miCantidadCapasSuperior > 1, " en " & Format(miCantidadCapasSuperior, "") & " capas", "") & vbCrLf
                     End If
                     sToolTip += "Armadura inferior: " & Format(miCantidadBarrasInferiores, "") & sPhi & cboDiamInferiorF.Text & IIf(miCantidadCapasInferior > 1, " en " & Format(miCantidadCapasInferior, "") & " capas", "")
-                    If miTipoSeccion_F <> DIM_HORMIGON.Rectangular_Simple OrElse Not chkLosaEstructural_F.Checked Then
+                    If miTipoSeccion_F <> CON_F_RECTANGULAR_ASIMETRICA OrElse Not chkLosaEstructural_F.Checked Then
                         ' When mf_H exceeds 0.9 the side bars of Art. 10.6.7 are left to the user.
                         If mf_H > 0.9 Then sToolTip = sToolTip & vbCrLf & vbCrLf & "Las armaduras laterales según el Art. 10.6.7. serán dispuestas por el usuario."
                     End If
-                Case DIM_HORMIGON.Rectangular_Doble_Armado_Optimizado
+                Case CON_F_RECTANGULAR_DOBLE_ARMADURA
                     sToolTip += "Armadura en cada cara: " & Format(miCantidadBarrasInferiores, "") & sPhi & cboDiamInferiorF.Text & IIf(miCantidadCapasInferior > 1, " en " & Format(miCantidadCapasInferior, "") & " capas", "")
                     sToolTip = sToolTip & vbCrLf & "Armadura total: " & Format(2 * miCantidadBarrasInferiores, "") & sPhi & cboDiamInferiorF.Text
                     If radColumna_F.Checked Then
@@ -440,7 +440,7 @@ Partial Public Class frmPrincipal
                     Else
                         If mf_H > 0.9 Then sToolTip = sToolTip & vbCrLf & vbCrLf & "Las armaduras laterales según el Art. 10.6.7. serán dispuestas por el usuario."
                     End If
-                Case DIM_HORMIGON.Circular
+                Case CON_F_CIRCULAR
                     If Val(txtAs.Text) > 0 Then sToolTip = sToolTip & vbCrLf & "El tamaño de las barras de armadura es indicativo."
             End Select
         End If

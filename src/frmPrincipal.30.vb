@@ -133,7 +133,7 @@ Partial Public Class frmPrincipal
         End If
 
         Select Case miTipoSeccion_P
-            Case eSecciones.Rectangular
+            Case CON_P_RECTANGULAR
                 If mcCalcula_P.Seccion_Rectangular_Biblioteca_Armaduras(mbAreaEfectivaReducida) Then
                     ' Loads are divided by 1000 here, the same scaling used wherever loads are
                     ' passed to mcCalcula_P. The search starts at the smallest library entry able
@@ -144,7 +144,7 @@ Partial Public Class frmPrincipal
                     Return False
                 End If
 
-            Case eSecciones.Circular
+            Case CON_P_CIRCULAR
                 If mcCalcula_P.Seccion_Circular_Biblioteca_Armaduras(mbAreaEfectivaReducida) Then
                     iArmaduraMenorDimensionComp = mcCalcula_P.Seccion_Circular_Menor_Armadura(fPguUpwardComp / 1000, fPguDownwardComp / 1000)
                 Else
@@ -184,7 +184,7 @@ Partial Public Class frmPrincipal
                     mcCalcula_P.Columnas_Cuantia_Minima_Usuario = mf_Columnas_Cuantia_Minima_Usuario
                 End If
                 Select Case miTipoSeccion_P
-                    Case eSecciones.Rectangular
+                    Case CON_P_RECTANGULAR
                         If mcCalcula_P.Seccion_Rectangular_Biblioteca_Armaduras(False) = True Then
                             iArmaduraMenorDimensionComp = mcCalcula_P.Seccion_Rectangular_Menor_Armadura(fPguUpwardComp / 1000, fPguDownwardComp / 1000)
                         Else
@@ -192,7 +192,7 @@ Partial Public Class frmPrincipal
                             Return False
                         End If
 
-                    Case eSecciones.Circular
+                    Case CON_P_CIRCULAR
                         If mcCalcula_P.Seccion_Circular_Biblioteca_Armaduras(False) = True Then
                             iArmaduraMenorDimensionComp = mcCalcula_P.Seccion_Circular_Menor_Armadura(fPguUpwardComp / 1000, fPguDownwardComp / 1000)
                         Else
@@ -259,12 +259,12 @@ Partial Public Class frmPrincipal
                 End If
 
                 Select Case miTipoSeccion_P
-                    Case eSecciones.Rectangular
+                    Case CON_P_RECTANGULAR
                         If mcCalcula_P.Seccion_Rectangular_Biblioteca_Armaduras(mbAreaEfectivaReducida) = False Then
                             txtDx_P.Focus()
                             Return False
                         End If
-                    Case eSecciones.Circular
+                    Case CON_P_CIRCULAR
                         If mcCalcula_P.Seccion_Circular_Biblioteca_Armaduras(mbAreaEfectivaReducida) = False Then
                             txtD_P.Focus()
                             Return False
@@ -344,9 +344,9 @@ Partial Public Class frmPrincipal
             End If
 
             Select Case miTipoSeccion_P
-                Case eSecciones.Rectangular
+                Case CON_P_RECTANGULAR
                     mcCalcula_P.Seccion_Rectangular_Verificacion_Oblicua()
-                Case eSecciones.Circular
+                Case CON_P_CIRCULAR
                     mcCalcula_P.Seccion_Circular_Verificacion()
             End Select
 
@@ -399,7 +399,7 @@ Partial Public Class frmPrincipal
         ArmaduraEsquinaLlenar_P()
 
         Select Case miTipoSeccion_P
-            Case eSecciones.Rectangular
+            Case CON_P_RECTANGULAR
 
                 RectangularLadosLlenar_P(mcCalcula_P.Barras_Diametro_Esquina(miArmaduraElegida_P), _
                 mcCalcula_P.Barras_Diametro_X(miArmaduraElegida_P), _
@@ -419,7 +419,7 @@ Partial Public Class frmPrincipal
                 cboLadoYCantidad_P.Text = Format(mcCalcula_P.Barras_Cantidad_Y(miArmaduraElegida_P), "")
                 cboLadoYDiametro_P.Text = Format(mcCalcula_P.Barras_Diametro_Y(miArmaduraElegida_P), "")
 
-            Case eSecciones.Circular
+            Case CON_P_CIRCULAR
 
                 ' A circular section has only one bar group, so its total bar count goes in the
                 ' corner quantity box and the side controls are hidden.

@@ -571,10 +571,10 @@ Partial Public Class frmPrincipal
         ' Circular sections get the full interaction surface and rectangular ones the diagram with
         ' 0 as second argument. Any other section type does nothing.
         Select Case miTipoSeccion_O
-            Case Secciones.C_Circular
-                SuperficieInteraccion(Secciones.C_Circular)
-            Case Secciones.C_Rectangular
-                DiagramaInteraccion(Secciones.C_Rectangular, 0)
+            Case CON_O_CIRCULAR
+                SuperficieInteraccion(CON_O_CIRCULAR)
+            Case CON_O_RECTANGULAR
+                DiagramaInteraccion(CON_O_RECTANGULAR, 0)
         End Select
     End Sub
 

@@ -23,19 +23,19 @@ Partial Public Class frmPrincipal
         Dim liCant As Integer = 0
         Dim b As Boolean
 
-        ' Rectangular_Doble_T never gets this bottom-layer warning. Rectangular_Simple_T gets a
-        ' message without "inferior".
-        If miCantidadCapasInferior > 1 AndAlso miTipoSeccion_F <> DimCirsoc201.TipoSeccionFlexion.Rectangular_Doble_T Then
+        ' The circular section (CON_F_CIRCULAR) never gets this bottom-layer warning. The doubly
+        ' reinforced one (CON_F_RECTANGULAR_DOBLE_ARMADURA) gets a message without "inferior".
+        If miCantidadCapasInferior > 1 AndAlso miTipoSeccion_F <> CON_F_CIRCULAR Then
             b = True
             liCant = liCant + 1
-            If miTipoSeccion_F = DimCirsoc201.TipoSeccionFlexion.Rectangular_Simple_T Then
+            If miTipoSeccion_F = CON_F_RECTANGULAR_DOBLE_ARMADURA Then
                 lsMsg = lsMsg & Format(liCant, "") & ") Hay más de una capa de armaduras." & vbCrLf
             Else
                 lsMsg = lsMsg & Format(liCant, "") & ") Hay más de una capa de armaduras en la parte inferior." & vbCrLf
             End If
         End If
 
-        If miTipoSeccion_F = DimCirsoc201.TipoSeccionFlexion.Rectangular_Doble_Armadura OrElse miTipoSeccion_F = DimCirsoc201.TipoSeccionFlexion.Tes_Rect Then
+        If miTipoSeccion_F = CON_F_RECTANGULAR_ASIMETRICA OrElse miTipoSeccion_F = CON_F_T_ASIMETRICA Then
             If miCantidadCapasSuperior > 1 Then
                 b = True
                 liCant = liCant + 1
@@ -43,7 +43,7 @@ Partial Public Class frmPrincipal
             End If
         End If
 
-        If miTipoSeccion_F = DimCirsoc201.TipoSeccionFlexion.Rectangular_Doble_Armadura OrElse miTipoSeccion_F = DimCirsoc201.TipoSeccionFlexion.Tes_Rect Then
+        If miTipoSeccion_F = CON_F_RECTANGULAR_ASIMETRICA OrElse miTipoSeccion_F = CON_F_T_ASIMETRICA Then
             ' AndAlso short-circuits, so the ratio is only computed once the cover exceeds d's by
             ' more than 0.001. For example, cover 0.05 and d's 0.04 give a ratio of 0.8 and a
             ' warning, while d's 0.046 gives 0.92 and no warning.
@@ -58,7 +58,7 @@ Partial Public Class frmPrincipal
             End If
         End If
 
-        If miTipoSeccion_F = DimCirsoc201.TipoSeccionFlexion.Rectangular_Doble_Armadura OrElse miTipoSeccion_F = DimCirsoc201.TipoSeccionFlexion.Tes_Rect Then
+        If miTipoSeccion_F = CON_F_RECTANGULAR_ASIMETRICA OrElse miTipoSeccion_F = CON_F_T_ASIMETRICA Then
             ' The top effective cover is compared against mf_D1, the same estimate used for the
             ' bottom cover of the other section types.
             If Me.mfRecubrimientoSuperiorEfectivo - Me.mf_D1 > 0.001 AndAlso (Me.mf_D1 / Me.mfRecubrimientoSuperiorEfectivo) < 0.9 Then
@@ -252,21 +252,21 @@ Partial Public Class frmPrincipal
             End If
         Next
 
-        If miTipoSeccion_O = TipoSeccionColumnas.Rectangular AndAlso Not IsNumeric(Me.txtDx_O.Text) OrElse Val(Me.txtDx_O.Text) <= 0 Then
+        If miTipoSeccion_O = CON_O_RECTANGULAR AndAlso Not IsNumeric(Me.txtDx_O.Text) OrElse Val(Me.txtDx_O.Text) <= 0 Then
             MsgBox("Valor incorrecto de Dx, ingrese un valor válido.", MsgBoxStyle.Critical, "Atención")
             Me.txtDx_O.Focus()
             Return False
-        ElseIf miTipoSeccion_O = TipoSeccionColumnas.Rectangular AndAlso Not IsNumeric(Me.txtDy_O.Text) OrElse Val(Me.txtDy_O.Text) <= 0 Then
+        ElseIf miTipoSeccion_O = CON_O_RECTANGULAR AndAlso Not IsNumeric(Me.txtDy_O.Text) OrElse Val(Me.txtDy_O.Text) <= 0 Then
             MsgBox("Valor incorrecto de Dy, ingrese un valor válido.", MsgBoxStyle.Critical, "Atención")
             Me.txtDy_O.Focus()
             Return False
-        ElseIf miTipoSeccion_O = TipoSeccionColumnas.Circular AndAlso Not IsNumeric(Me.txtD_O.Text) OrElse Val(Me.txtD_O.Text) <= 0 Then
+        ElseIf miTipoSeccion_O = CON_O_CIRCULAR AndAlso Not IsNumeric(Me.txtD_O.Text) OrElse Val(Me.txtD_O.Text) <= 0 Then
             MsgBox("Valor incorrecto de D, ingrese un valor válido.", MsgBoxStyle.Critical, "Atención")
             Me.txtD_O.Focus()
             Return False
         End If
 
-        If miTipoSeccion_O = TipoSeccionColumnas.Rectangular Then
+        If miTipoSeccion_O = CON_O_RECTANGULAR Then
             ' Dimensions are in metres, so 0.2 is the 200 mm of the message. Answering Yes lets
             ' the check continue.
             If Val(Me.txtDx_O.Text) < 0.2 OrElse Val(Me.txtDy_O.Text) < 0.2 Then
@@ -275,7 +275,7 @@ Partial Public Class frmPrincipal
                     Return False
                 End If
             End If
-        ElseIf miTipoSeccion_O = TipoSeccionColumnas.Circular Then
+        ElseIf miTipoSeccion_O = CON_O_CIRCULAR Then
             ' Closed ties and spirals are checked separately. A circular section with closed ties
             ' needs 200 mm and one with spirals needs 300 mm, both overridable.
             If Me.radEstribosCerrados_O.Checked = True Then
@@ -296,7 +296,7 @@ Partial Public Class frmPrincipal
             End If
         End If
 
-        If miTipoSeccion_O = TipoSeccionColumnas.Rectangular OrElse miTipoSeccion_O = TipoSeccionColumnas.Circular Then
+        If miTipoSeccion_O = CON_O_RECTANGULAR OrElse miTipoSeccion_O = CON_O_CIRCULAR Then
             ' The cover is required to be numeric only for rectangular and circular sections.
             If Not IsNumeric(Me.txtRec_O.Text) Then
                 MsgBox("Valor incorrecto del recubrimiento geométrico, ingrese un valor válido.", MsgBoxStyle.Critical, "Atención")
@@ -310,12 +310,12 @@ Partial Public Class frmPrincipal
         If Me.radEstribosCerrados_O.Checked = True AndAlso Val(Me.txtRec_O.Text) < 0.02 Then
             MsgBox("El valor del recubrimiento para estribos cerrados no puede ser menor a 20 mm (Art. 7.7.1.c).", MsgBoxStyle.Critical, "Atención")
             Return False
-        ElseIf miTipoSeccion_O = TipoSeccionColumnas.Circular AndAlso Me.radZunchos_O.Checked = True AndAlso Val(Me.txtRec_O.Text) < 0.04 Then
+        ElseIf miTipoSeccion_O = CON_O_CIRCULAR AndAlso Me.radZunchos_O.Checked = True AndAlso Val(Me.txtRec_O.Text) < 0.04 Then
             MsgBox("El valor del recubrimiento para zunchos en espiral no puede ser menor a 40 mm (Art. 7.7.1.c).", MsgBoxStyle.Critical, "Atención")
             Return False
         End If
 
-        If miTipoSeccion_O = TipoSeccionColumnas.Rectangular Then
+        If miTipoSeccion_O = CON_O_RECTANGULAR Then
             ' Two covers plus 0.05 m must fit within each side. For example, a cover of 0.025
             ' needs at least 0.1 m, so Dx = 0.09 is rejected.
             If 2 * Val(Me.txtRec_O.Text) + 0.05 > Val(Me.txtDx_O.Text) OrElse 2 * Val(Me.txtRec_O.Text) + 0.05 > Val(Me.txtDy_O.Text) Then
@@ -326,7 +326,7 @@ Partial Public Class frmPrincipal
 
         ' The same rule as for the sides, applied to the diameter: two covers plus 0.05 m must not
         ' exceed D.
-        If miTipoSeccion_O = TipoSeccionColumnas.Circular AndAlso 2 * Val(Me.txtRec_O.Text) + 0.05 > Val(Me.txtD_O.Text) Then
+        If miTipoSeccion_O = CON_O_CIRCULAR AndAlso 2 * Val(Me.txtRec_O.Text) + 0.05 > Val(Me.txtD_O.Text) Then
             MsgBox("Revise el valor del recubrimiento, no es compatible con el valor del diámetro de la sección.", MsgBoxStyle.Critical, "Atención")
             Return False
         End If
