@@ -413,7 +413,7 @@ Partial Public Class DimCirsoc201_2005
             i_Pos_Longitudinal_Mayor_Rango = mi_Columnas_Circulares_Barras_Minimas ' Mínimo de barras en la sección.
             ' An odd minimum is rounded up to the next even count (5 becomes 6) because layouts
             ' step by two.
-            If i_Pos_Longitudinal_Mayor_Rango \ 2 * 2 <> i_Pos_Longitudinal_Mayor_Rango Then
+            If (i_Pos_Longitudinal_Mayor_Rango \ 2) * 2 <> i_Pos_Longitudinal_Mayor_Rango Then
                 i_Pos_Longitudinal_Mayor_Rango = (i_Pos_Longitudinal_Mayor_Rango \ 2 + 1) * 2
             End If
             ' Inciso correspondiente a las circunferencias circunscriptas a anillos de barras espaciados de manera uniforme,
@@ -425,8 +425,8 @@ Partial Public Class DimCirsoc201_2005
                 i_Pos_Longitudinal_Mayor = 0
             End If
             ' The maximum is rounded down to an even count for the same reason.
-            If i_Pos_Longitudinal_Mayor \ 2 * 2 <> i_Pos_Longitudinal_Mayor Then
-                i_Pos_Longitudinal_Mayor = i_Pos_Longitudinal_Mayor \ 2 * 2
+            If (i_Pos_Longitudinal_Mayor \ 2) * 2 <> i_Pos_Longitudinal_Mayor Then
+                i_Pos_Longitudinal_Mayor = (i_Pos_Longitudinal_Mayor \ 2) * 2
             End If
             If i_Pos_Longitudinal_Mayor >= mi_Columnas_Circulares_Barras_Minimas Then
                 For i_Auxiliar = i_Pos_Longitudinal_Mayor_Rango To i_Pos_Longitudinal_Mayor Step 2

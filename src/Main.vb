@@ -215,7 +215,7 @@ Module Main
         For Each oScreen As Screen In Screen.AllScreens
             If StartPosX >= oScreen.Bounds.Left Then
                 If EndPosX <= oScreen.Bounds.Right Then
-                    bm = New Bitmap(Math.Abs(EndPosX - StartPosX), Math.Abs(EndPosY - StartPosY) + 25, System.Drawing.Imaging.PixelFormat.Format64bppArgb)
+                    bm = New Bitmap(Math.Abs(EndPosX - StartPosX), Math.Abs(EndPosY - StartPosY) + 25, System.Drawing.Imaging.PixelFormat.Format32bppArgb) ' libgdiplus (Mono) has no Format64bppArgb
                     Dim g As Graphics = Graphics.FromImage(bm)
 
                     g.CopyFromScreen(StartPosX, StartPosY, 0, 25, New Size(oScreen.WorkingArea.Width, oScreen.WorkingArea.Height))

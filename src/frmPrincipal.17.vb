@@ -457,7 +457,7 @@ Partial Public Class frmPrincipal
         mcCalcula_O.Columnas_Cuadradas_Simetricas = mb_Columnas_Cuadradas_Simetricas
         ' When mbEstribosCerrados is False, the minimum circular bar count is fixed at 6;
         ' otherwise mi_Columnas_Circulares_Barras_Minimas is used.
-        mcCalcula_O.Columnas_Circulares_Barras_Minimas = CInt(IIf(mbEstribosCerrados, mi_Columnas_Circulares_Barras_Minimas, 6))
+        mcCalcula_O.Columnas_Circulares_Barras_Minimas = CInt(IIf(radEstribosCerrados_O.Checked, mi_Columnas_Circulares_Barras_Minimas, 6))
         mcCalcula_O.Columnas_Circulares_Esquema = mi_Columnas_Circulares_Esquema
         mcCalcula_O.Recubrimiento = Val(txtRec_O.Text)
         ' Dx, Dy and H are all passed whatever the section type. Val turns an empty box into 0.

@@ -143,7 +143,7 @@ Partial Public Class frmPrincipal
                With dgvArmaduras_V
                   .RowCount += 1
                   .Rows(.RowCount - 1).Cells(0).Value = dgvArmaduras_V.RowCount
-                  .Rows(.RowCount - 1).Cells(1).Value = Format(Math.Round(mf_H - mfRecubrimientoF - mfDiametroEstriboF - 0.5 * mf_Barras_Comerciales_Diametros(miDiametroBarrasSuperiores) / 1000 - (A - 1) * (mfSeparacionMinimaBarrasDistintaCapa + mf_Barras_Comerciales_Diametros(miDiametroBarrasSuperiores) / 1000) + 0.0001, 3), "0.#0#")
+                  .Rows(.RowCount - 1).Cells(1).Value = Format(Math.Round(mf_H - mfRecubrimientoF - mfDiametroEstriboF - 0.5 * mf_Barras_Comerciales_Diametros(miDiametroBarrasSuperiores) - (A - 1) * (mfSeparacionMinimaBarrasDistintaCapa + mf_Barras_Comerciales_Diametros(miDiametroBarrasSuperiores)) + 0.0001, 3), "0.#0#")
                   If A = miCantidadCapasSuperior AndAlso miCantidadBarrasSuperiores <> miCantidadMaximaCapaSuperior Then
                      If miCantidadBarrasSuperiores Mod miCantidadMaximaCapaSuperior = 0 Then
                         .Rows(.RowCount - 1).Cells(2).Value = Format(Math.Round(miCantidadMaximaCapaSuperior * mf_Barras_Comerciales_Areas(miDiametroBarrasSuperiores) * 10000, 3), "0.#0#")

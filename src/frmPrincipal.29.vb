@@ -485,7 +485,7 @@ NO_HAY_BARRAS:
         mcCalcula_P.Columnas_Cuadradas_Simetricas = mb_Columnas_Cuadradas_Simetricas
         ' When mbEstribosCerrados is False, the minimum circular bar count is fixed at 6 whatever
         ' the setting.
-        mcCalcula_P.Columnas_Circulares_Barras_Minimas = IIf(mbEstribosCerrados, mi_Columnas_Circulares_Barras_Minimas, 6)
+        mcCalcula_P.Columnas_Circulares_Barras_Minimas = IIf(radEstribosCerrados_P.Checked, mi_Columnas_Circulares_Barras_Minimas, 6)
         mcCalcula_P.Columnas_Circulares_Esquema = mi_Columnas_Circulares_Esquema
         ' The 10/11 option maps to 0 and any other option maps to 1.
         If radColumnas_Rigidez_10_11.Checked Then
@@ -510,10 +510,10 @@ NO_HAY_BARRAS:
 
         lblCalculando_P.Visible = False
 
-        ' The notice appears only when the option is on, the governing state has a positive value
-        ' in column 1, and the chosen reinforcement is below the 1% minimum.
+        ' The notice appears only when the option is on, the governing state has a positive Pu,
+        ' and the chosen reinforcement is below the 1% minimum.
         If mbAreaEfectivaReducida Then
-            If Val(dgvEsfuerzos_O.Rows(miEstadoMasDesfavorable_P).Cells(1).Value) > 0 Then
+            If gfPu_P(miEstadoMasDesfavorable_P) > 0 Then
                 If mcCalcula_P.Seccion_Cuantia(miArmaduraElegida_P) < CON_COLUMNAS_CUANTIA_MINIMA Then
                     MsgBox("Se ha aplicado el Art. 10.8.4. y todos los cálculos, dibujos y gráficos se han hecho utilizando el 'Area efectiva reducida'.", _
                         MsgBoxStyle.Information, "Atención")
