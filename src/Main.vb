@@ -218,7 +218,7 @@ Module Main
                     bm = New Bitmap(Math.Abs(EndPosX - StartPosX), Math.Abs(EndPosY - StartPosY) + 25, System.Drawing.Imaging.PixelFormat.Format32bppArgb) ' libgdiplus (Mono) has no Format64bppArgb
                     Dim g As Graphics = Graphics.FromImage(bm)
 
-                    g.CopyFromScreen(StartPosX, StartPosY, 0, 25, New Size(oScreen.WorkingArea.Width, oScreen.WorkingArea.Height))
+                    g.CopyFromScreen(StartPosX, StartPosY, 0, 25, New Size(bm.Width, bm.Height - 25)) ' Mono's CopyFromScreen fails on a region past the screen's edge
 
                     g.FillRectangle(Brushes.White, 0, 0, Math.Abs(StartPosX - EndPosX), 25)
                     g.DrawString(sTitle & "  -  Programa DimCIRSOC201-05 v" & String.Format("{0}", My.Application.Info.Version.Major) & "." & String.Format("{0}", My.Application.Info.Version.Minor) & "." & IIf(String.Format("{0}", My.Application.Info.Version.Build) = "0", "", String.Format("{0}", My.Application.Info.Version.Build) & ".") & IIf(String.Format("{0}", My.Application.Info.Version.Revision) = "0", "", String.Format("{0}", My.Application.Info.Version.Revision) & "."), New Font("Arial", 14), Brushes.Black, 10, 3)
@@ -245,7 +245,7 @@ Module Main
                     sIndex = ""
                 End If
 
-                bm.Save(gsPathArchivos & "\" & sTitle & sIndex & ".jpg", System.Drawing.Imaging.ImageFormat.Jpeg)
+                bm.Save(IO.Path.Combine(gsPathArchivos, sTitle & sIndex & ".jpg"), System.Drawing.Imaging.ImageFormat.Jpeg) ' libgdiplus (Mono) does not map a backslash in the path
                 sFilePath = gsPathArchivos & "\" & sTitle & sIndex & ".jpg"
             Else
                 Clipboard.SetImage(bm)

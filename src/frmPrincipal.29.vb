@@ -244,11 +244,15 @@ NO_HAY_BARRAS:
                     lfaBarra_Y(I, 0) = lfaBarra_Y(I, 0) * mcCalcula_V.Dy / lfH
                 Next I
 
-                ' Inicio runs again for the new dimensions, so the bar arrays have to be handed
-                ' over again after it. Without that, the second verification would not use the
-                ' bars built here.
+                ' Inicio runs again for the new dimensions, so the reduced sides and the bar arrays
+                ' have to be handed over again after it. Without that, the second verification
+                ' would not use the section built here.
                 mcCalcula_V.Inicio() ' Vuelve a calcular con las nuevas dimensiones
 
+                laiDx(0) = mcCalcula_V.Dx
+                laiDy(0) = mcCalcula_V.Dy
+                mcCalcula_V.Lado_X = laiDx
+                mcCalcula_V.Lado_Y = laiDy
                 mcCalcula_V.Barra_X = lfaBarra_X
                 mcCalcula_V.Barra_Y = lfaBarra_Y
                 mcCalcula_V.Barra_Area = lfaBarra_Area

@@ -260,6 +260,7 @@ Partial Public Class frmPrincipal
                 ' footing). Either way no stirrups are placed.
                 If (fRelac0 <= 0.5 Or Val(txtH_C.Text) <= fDiametroMinimoZonaNoArmada) And chkLosaZapata_C.Checked = False And chkZonasSinArmar_C.Checked = True Or miTipoSeccion_C = CON_C_RECTANGULAR And chkLosaZapata_C.Checked = True Then
                     mfVs = 0
+                    mf_EstribosAreaNecesaria = 0 ' Nothing is required: MostrarResultados_C must not compare with a previous run
                     txtVs.Text = Format(Math.Round(mfVs * 1000, 2), "0.00")
                     lblMensajeCorteResistencia.Text = "Vu <= 0.5 Φ Vc" & vbNewLine & vbNewLine & "No es necesaria armadura de corte según Art. 11.5.6.1."
                     pnlCorteEsfuerzos.Visible = True

@@ -1,0 +1,51 @@
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Answers the modal windows (MsgBox, InputBox, dialogs) that a form opens while a test drives it:
+''' records each one's texts, writes the given answer into its first text box and accepts or closes it.
+''' </summary>
+Public Module Dialogos
+
+    Public Function Responder(ByVal sRespuesta As String, ByVal accion As Action) As List(Of String)
+        Dim lTextos As New List(Of String)
+        Dim lPrevias As New List(Of Form)(Application.OpenForms.Cast(Of Form))
+        Dim oTimer As New Timer With {.Interval = 100}
+        AddHandler oTimer.Tick, Sub()
+                                    For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                        If lPrevias.Contains(f) OrElse Not f.Modal Then Continue For
+                                        lTextos.Add(f.Text & ": " & String.Join(" ", Textos(f)))
+                                        Dim txt = Controles(f).OfType(Of TextBox).FirstOrDefault()
+                                        If txt IsNot Nothing AndAlso sRespuesta IsNot Nothing Then txt.Text = sRespuesta
+                                        If f.AcceptButton IsNot Nothing Then f.AcceptButton.PerformClick() Else f.Close()
+                                    Next
+                                End Sub
+        oTimer.Start()
+        Try
+            accion()
+        Finally
+            oTimer.Stop()
+        End Try
+        Return lTextos
+    End Function
+
+    Public Function Controles(ByVal c As Control) As IEnumerable(Of Control)
+        Return c.Controls.Cast(Of Control).SelectMany(Function(h) {h}.Concat(Controles(h)))
+    End Function
+
+    Private Function Textos(ByVal f As Form) As IEnumerable(Of String)
+        Return Controles(f).Where(Function(c) TypeOf c Is Label).Select(Function(c) c.Text)
+    End Function
+
+    Public Sub Invocar(ByVal o As Object, ByVal sMetodo As String, ParamArray args() As Object)
+        o.GetType().GetMethod(sMetodo, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance).Invoke(o, args)
+    End Sub
+
+    Public Function Campo(ByVal o As Object, ByVal sCampo As String) As Object
+        Return o.GetType().GetField(sCampo, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(o)
+    End Function
+
+    Public Sub Asignar(ByVal o As Object, ByVal sCampo As String, ByVal valor As Object)
+        o.GetType().GetField(sCampo, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(o, valor)
+    End Sub
+
+End Module
