@@ -1,0 +1,29 @@
+Public Class CorteTests
+
+    <Fact>
+    Public Sub CalculoSinArmaduraNecesariaTrasUnoConEstribosEscasosMuestraQueVerifica()
+        Using frm As New frmPrincipal
+            frm.Show()
+            frm.tabPrincipal.SelectedTab = frm.tabCorte
+            Invocar(frm, "picMenuC1_Click", frm.picMenuC1, EventArgs.Empty)
+            frm.chkZonasSinArmar_C.Checked = True
+            frm.chkProcedimientoDetallado_C.Checked = False
+            frm.txtB_C.Text = "0.20"
+            frm.txtH_C.Text = "0.50"
+            frm.txtDPrimaS_C.Text = "0.04"
+            frm.dgvEsfuerzos_C.Rows(0).SetValues("1", "200")
+            Invocar(frm, "btnCalcularC_Click", frm.btnCalcular_C, EventArgs.Empty)
+            frm.cboEstribosSeparacion.SelectedItem = "10"
+            frm.cboEstriboDiametroC.SelectedItem = "6"
+            Assert.True(frm.picNotOK_C.Visible, frm.lblEstribosAreaMensaje.Text)
+
+            frm.dgvEsfuerzos_C.Rows(0).SetValues("1", "20")
+            Invocar(frm, "btnCalcularC_Click", frm.btnCalcular_C, EventArgs.Empty)
+            Assert.Contains("No es necesaria armadura", frm.lblMensajeCorteResistencia.Text)
+            Assert.Equal("ΦVn >= Vu", frm.lblCorteMensajeFinal.Text)
+            Assert.True(frm.picOK_C.Visible)
+            Assert.False(frm.picNotOK_C.Visible)
+        End Using
+    End Sub
+
+End Class
