@@ -5,6 +5,8 @@ Public Class VerificacionTests
         Using frm As New frmPrincipal
             frm.Show()
             Invocar(frm, "picMenu1_V_Click", frm.picMenu_V1, EventArgs.Empty)
+            frm.txtFc.Text = "20"
+            frm.txtFy.Text = "420"
             frm.radColumna_V.Checked = True
             frm.txtBw_V.Text = "0.40"
             frm.txtH_V.Text = "0.60"
