@@ -567,7 +567,7 @@ Partial Public Class frmPrincipal
         End If
     End Sub
 
-    Private Sub PasteData(ByRef dgv As DataGridView, ByVal iLastColToPaste As Integer)
+    Friend Shared Sub PasteData(ByRef dgv As DataGridView, ByVal iLastColToPaste As Integer)
         Dim aFilas() As String
         Dim aCols() As String
         Dim i, j As Int32
