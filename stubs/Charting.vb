@@ -166,6 +166,7 @@ Namespace Global.System.Windows.Forms.DataVisualization.Charting
         Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
             Dim oPanel As New ZedGraph.GraphPane(ClientRectangle, "", "", "")
             Dim oCurva As ZedGraph.LineItem
+            Dim oMarca As ZedGraph.LineItem
             Dim oTexto As ZedGraph.TextObj
             Dim eMarca As MarkerStyle
 
@@ -174,22 +175,22 @@ Namespace Global.System.Windows.Forms.DataVisualization.Charting
             Call CopiarEje(ChartAreas(0).AxisX, oPanel.XAxis)
             Call CopiarEje(ChartAreas(0).AxisY, oPanel.YAxis)
             For Each oSerie As DataVisualization.Charting.Series In Series
-                ' Lines for Line series; the markers are drawn point by point below.
+                ' A Point series draws its marker at every point (and in the legend); a Line series
+                ' draws the line, and the markers point by point below.
                 oCurva = oPanel.AddCurve(IIf(oSerie.LegendText = "", oSerie.Name, oSerie.LegendText), New ZedGraph.PointPairList, oSerie.Color, ZedGraph.SymbolType.None)
                 oCurva.Label.IsVisible = oSerie.IsVisibleInLegend
                 oCurva.Line.IsVisible = (oSerie.ChartType = SeriesChartType.Line)
                 oCurva.Line.Width = oSerie.BorderWidth
                 If oSerie.BorderDashStyle = ChartDashStyle.Dot Then oCurva.Line.Style = Drawing2D.DashStyle.Dot
+                If oSerie.ChartType = SeriesChartType.Point Then Call Marcar(oCurva, oSerie, oSerie.MarkerStyle, oSerie.MarkerSize)
                 For Each oPunto As DataPoint In oSerie.Points
                     If Not oPunto.IsEmpty Then
                         oCurva.AddPoint(oPunto.XValue, oPunto.YValues(0))
                         eMarca = If(oPunto.MarkerStyle, oSerie.MarkerStyle)
-                        If eMarca <> MarkerStyle.None Then
-                            With oPanel.AddCurve("", {oPunto.XValue}, {oPunto.YValues(0)}, IIf(oSerie.MarkerColor.IsEmpty, oSerie.Color, oSerie.MarkerColor), IIf(eMarca = MarkerStyle.Circle, ZedGraph.SymbolType.Circle, ZedGraph.SymbolType.Square))
-                                .Label.IsVisible = False
-                                .Symbol.Size = If(oPunto.MarkerSize, oSerie.MarkerSize)
-                                .Symbol.Fill = New ZedGraph.Fill(.Color)
-                            End With
+                        If oSerie.ChartType = SeriesChartType.Line AndAlso eMarca <> MarkerStyle.None Then
+                            oMarca = oPanel.AddCurve("", {oPunto.XValue}, {oPunto.YValues(0)}, Color.Empty)
+                            oMarca.Label.IsVisible = False
+                            Call Marcar(oMarca, oSerie, eMarca, If(oPunto.MarkerSize, oSerie.MarkerSize))
                         End If
                         If oPunto.Label <> "" Then
                             oTexto = New ZedGraph.TextObj(oPunto.Label, oPunto.XValue, oPunto.YValues(0), ZedGraph.CoordType.AxisXYScale, ZedGraph.AlignH.Left, ZedGraph.AlignV.Bottom)
@@ -204,6 +205,13 @@ Namespace Global.System.Windows.Forms.DataVisualization.Charting
             Next
             oPanel.AxisChange(e.Graphics)
             oPanel.Draw(e.Graphics)
+        End Sub
+
+        Private Sub Marcar(ByVal oCurva As ZedGraph.LineItem, ByVal oSerie As Series, ByVal eMarca As MarkerStyle, ByVal iTamaño As Integer)
+            oCurva.Symbol.Type = IIf(eMarca = MarkerStyle.Circle, ZedGraph.SymbolType.Circle, IIf(eMarca = MarkerStyle.None, ZedGraph.SymbolType.None, ZedGraph.SymbolType.Square))
+            oCurva.Symbol.Size = iTamaño
+            oCurva.Symbol.Border.Color = IIf(oSerie.MarkerColor.IsEmpty, oSerie.Color, oSerie.MarkerColor)
+            oCurva.Symbol.Fill = New ZedGraph.Fill(oCurva.Symbol.Border.Color)
         End Sub
 
         Private Sub CopiarEje(ByVal oEje As Axis, ByVal oEjeZ As ZedGraph.Axis)
