@@ -1,0 +1,71 @@
+Public Class PandeoTests
+
+    ''' <summary>
+    ''' Pandeo de una sección rectangular 0.20 x 0.40 (lu = 5 m y 3 m, k = 1, indesplazable) con tres
+    ''' estados ingresados en el diálogo "Cargas"; el estado 2 es el determinante. El Cm x dado del
+    ''' estado 2 se usa tal cual y el Cm y vacío se calcula.
+    ''' </summary>
+    <Fact>
+    Public Sub PandeoConCargasDelDialogoMuestraElEstadoDeterminante()
+        Dim bAgregarHabilitado As Boolean = True
+        gsHabilitaciones = "00000000"
+        Using frm As New frmPrincipal
+            frm.Show()
+            frm.tabPrincipal.SelectedTab = frm.tabPandeo
+            Invocar(frm, "picMenu_P1_Click", frm.picMenu_P1, EventArgs.Empty)
+            ' Esbelteces como las deja un "Aceptar" correcto de frmPandeoEsbelteces.
+            gbPandeoEjeX = True : gbPandeoEjeY = True : gbPandeoSwayX = False : gbPandeoSwayY = False
+            gfPandeoLux = 5 : gfPandeoLuy = 3 : gfPandeoKxns = 1 : gfPandeoKyns = 1
+            gbPandeoEsbeltecesOK = True
+
+            Dim oTimer As New Timer With {.Interval = 100}
+            AddHandler oTimer.Tick, Sub()
+                                        Dim dlg = Application.OpenForms.OfType(Of frmPandeoCargas).FirstOrDefault()
+                                        If dlg Is Nothing Then Exit Sub
+                                        oTimer.Stop()
+                                        ' Sin la licencia de pegar "Agregar" está apagado: las filas se escriben en la grilla.
+                                        bAgregarHabilitado = dlg.btnAgregar.Enabled
+                                        dlg.btnBorrar.PerformClick()
+                                        dlg.dgvCargas.Rows.Add(2)
+                                        For Each aFila In {New String() {"1", "250", "10", "-10", "5", "5", "0.6", "", ""},
+                                                           New String() {"2", "500", "25", "20", "12", "10", "0.6", "1", ""},
+                                                           New String() {"3", "300", "10", "10", "5", "-5", "0.6", "", ""}}
+                                            For i = 0 To 8
+                                                dlg.dgvCargas(i, CInt(aFila(0)) - 1).Value = aFila(i)
+                                            Next
+                                        Next
+                                        dlg.btnAceptar.PerformClick()
+                                    End Sub
+            oTimer.Start()
+            frm.btnPandroCargas_P.PerformClick()
+            oTimer.Dispose()
+            Assert.False(bAgregarHabilitado)
+            Assert.True(gbPandeoCargasOK)
+
+            Assert.Empty(Responder(Nothing, Sub() frm.btnCalcular_P.PerformClick()))
+            Assert.Contains("Estado: 2", frm.rtfPandeoCargas.Text)
+            Assert.Contains("500 kN", frm.rtfPandeoCargas.Text)
+            Assert.Contains("Cm = 1", frm.rtfPandeoX.Text)
+            Assert.Contains("Cm = 0.60 + 0.40 M1/M2", frm.rtfPandeoY.Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub CargasRechazaUnPuNoNumerico()
+        Dim aPuAntes = gfPu_P
+        Dim lTextos As List(Of String)
+        Using dlg As New frmPandeoCargas
+            dlg.Show()
+            dlg.dgvCargas(1, 0).Value = "abc"
+            dlg.dgvCargas(2, 0).Value = "10"
+            lTextos = Responder(Nothing, Sub() dlg.btnAceptar.PerformClick())
+            Assert.Single(lTextos)
+            Assert.StartsWith("Atención", lTextos(0))
+            Assert.True(dlg.Visible)
+            Assert.False(dlg.DatosCorrectos)
+            Assert.Equal(1, dlg.dgvCargas.CurrentCell.ColumnIndex)
+            Assert.Same(aPuAntes, gfPu_P)
+        End Using
+    End Sub
+
+End Class
