@@ -68,4 +68,36 @@ Public Class PandeoTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub PandeoConMasEstadosQueLaOblicuaAvisaElAreaEfectivaReducidaPorSuPu()
+        Using frm As New frmPrincipal
+            frm.Show()
+            frm.tabPrincipal.SelectedTab = frm.tabPandeo
+            Invocar(frm, "picMenu_P1_Click", frm.picMenu_P1, EventArgs.Empty)
+            frm.txtDx_P.Text = "0.40"
+            frm.txtDy_P.Text = "0.60"
+            gbPandeoEjeX = True : gbPandeoEjeY = True : gbPandeoSwayX = False : gbPandeoSwayY = False
+            gfPandeoLux = 3 : gfPandeoLuy = 3 : gfPandeoKxns = 1 : gfPandeoKyns = 1
+            gbPandeoEsbeltecesOK = True
+            Dim oTimer As New Timer With {.Interval = 100}
+            AddHandler oTimer.Tick, Sub()
+                                        Dim dlg = Application.OpenForms.OfType(Of frmPandeoCargas).FirstOrDefault()
+                                        If dlg Is Nothing Then Exit Sub
+                                        oTimer.Stop()
+                                        dlg.btnBorrar.PerformClick()
+                                        dlg.dgvCargas.Rows.Add(1)
+                                        dlg.dgvCargas.Rows(0).SetValues("1", "100", "5", "5", "5", "5", "0.6")
+                                        dlg.dgvCargas.Rows(1).SetValues("2", "300", "20", "10", "20", "10", "0.6")
+                                        dlg.btnAceptar.PerformClick()
+                                    End Sub
+            oTimer.Start()
+            frm.btnPandroCargas_P.PerformClick()
+            oTimer.Dispose()
+            Assert.Equal(1, frm.dgvEsfuerzos_O.RowCount)
+
+            Assert.Single(Responder(Nothing, Sub() frm.btnCalcular_P.PerformClick()))
+            Assert.Equal(1, CInt(Campo(frm, "miEstadoMasDesfavorable_P")))
+        End Using
+    End Sub
+
 End Class
