@@ -1,0 +1,122 @@
+Partial Public Class frmPrincipal
+    Inherits System.Windows.Forms.Form
+
+#Region "Flexión Simple Recta"
+
+    ''' <summary>
+    ''' Shows the reinforcement that ArmaduraDimensionar_F or ArmaduraCambios_F left in the fields; it
+    ''' sizes nothing. It runs with mbProcesar False, so the combos it sets leave their handlers idle.
+    ''' Besides the text boxes it writes the effective covers read by Advertencias_F and the bar
+    ''' spacing (and, for a slab, the bars per metre) read by DibujaArmaduras_F.
+    ''' </summary>
+    Private Sub ArmaduraMostrar_F()
+        Dim lbLosa As Boolean = (miTipoSeccion_F = 0 AndAlso chkLosaEstructural_F.Checked)
+        ' Only sections 0 and 1 have a top column, and only with compression bars. Section 2 shows
+        ' one column, per face.
+        Dim lbSuperior As Boolean = ((miTipoSeccion_F = 0 OrElse miTipoSeccion_F = 1) AndAlso Val(txtAPrimaS.Text) > 0)
+        Dim lfAreaInferior As Double, lfAreaSuperior As Double
+        Dim lfDiametro As Double, lfEstribo As Double, lfSuma As Double
+        Dim liCapa As Integer, liBarras As Integer
+
+        ' Circular section: nothing is sized per face and pnlFlexionCircularMensaje takes the middle
+        ' column, so only the drawing is shown.
+        If miTipoSeccion_F = 4 Then
+            DibujaArmaduras_F()
+            Exit Sub
+        End If
+
+        cboDiamInferiorF.SelectedIndex = miDiametroBarrasInferiores
+        cboDiamSuperiorF.SelectedIndex = miDiametroBarrasSuperiores
+        If mfDiametroEstriboF = 0.0042 Then
+            cboEstriboDiametro_F.Text = "4.2"
+        Else
+            cboEstriboDiametro_F.Text = Format(mfDiametroEstriboF * 1000, "")
+        End If
+
+        lfDiametro = mf_Barras_Comerciales_Diametros(miDiametroBarrasInferiores)
+        If lbLosa Then
+            ' A slab is shown per metre of width (Bw = 1.00). The bars in that metre are rounded up,
+            ' so they carry at least the area of the spacing. A slab has no stirrups.
+            miCantidadBarrasInferiores = Math.Ceiling(1 / mfSeparacionArmaduraInferior)
+            lfEstribo = 0
+        Else
+            ' Centre spacing of a full first layer spread over the clear width, as in
+            ' ArmaduraDimensionar_F.
+            liBarras = Math.Min(miCantidadBarrasInferiores, miCantidadMaximaCapaInferior)
+            mfSeparacionArmaduraInferior = (mf_Bw - 2 * mfRecubrimientoF - 2 * mfDiametroEstriboF - mfDiametroMandrilDoblado - mfDeltaAletas * lfDiametro) / (liBarras - 1)
+            lfEstribo = mfDiametroEstriboF
+        End If
+
+        ' Effective cover: distance from the edge to the centroid of the bars. Layer j sits at cover +
+        ' stirrup + d/2 + (j-1)·(layer gap + d), as btnVerificar_F places it; only the last layer
+        ' can be partial.
+        lfSuma = 0
+        For liCapa = 1 To miCantidadCapasInferior
+            liBarras = Math.Min(miCantidadMaximaCapaInferior, miCantidadBarrasInferiores - (liCapa - 1) * miCantidadMaximaCapaInferior)
+            lfSuma = lfSuma + liBarras * (mfRecubrimientoF + lfEstribo + lfDiametro / 2 + (liCapa - 1) * (mfSeparacionMinimaBarrasDistintaCapa + lfDiametro))
+        Next
+        mfRecubrimientoInferiorEfectivo = lfSuma / miCantidadBarrasInferiores
+        lfAreaInferior = miCantidadBarrasInferiores * mf_Barras_Comerciales_Areas(miDiametroBarrasInferiores) * 10000
+
+        txtSeccionEfectivaInferior.Text = Format(Math.Round(lfAreaInferior, 2), "0.#0")
+        txtTotalBarrasInferior.Text = Format(miCantidadBarrasInferiores, "")
+        txtRecubrimientoEfectivoInferior.Text = Format(Math.Round(mfRecubrimientoInferiorEfectivo, 3), "0.###")
+        ' Ratios as btnCalcularF_Click computes them for the required areas.
+        If miTipoSeccion_F = 2 Then
+            If mbTratarComoColumna Then
+                txtCuantiaInferiorEfectiva.Text = Format(Math.Round((2 * lfAreaInferior / (mf_Bw * mf_H * 100)), 2), "0.#0")
+            Else
+                txtCuantiaInferiorEfectiva.Text = Format(Math.Round((lfAreaInferior / (mf_Bw * (mf_H - mf_D1) * 100)), 2), "0.#0")
+            End If
+        ElseIf lbLosa Then
+            txtCuantiaInferiorEfectiva.Text = Format(Math.Round((lfAreaInferior / (mf_Bw * (mf_H) * 100)), 2), "0.#0")
+        Else
+            txtCuantiaInferiorEfectiva.Text = Format(Math.Round((lfAreaInferior / (mf_Bw * (mf_H - mf_D1s) * 100)), 2), "0.#0")
+        End If
+
+        If lbSuperior Then
+            lfDiametro = mf_Barras_Comerciales_Diametros(miDiametroBarrasSuperiores)
+            liBarras = Math.Min(miCantidadBarrasSuperiores, miCantidadMaximaCapaSuperior)
+            mfSeparacionArmaduraSuperior = (mf_Bw - 2 * mfRecubrimientoF - 2 * mfDiametroEstriboF - mfDiametroMandrilDoblado - mfDeltaAletas * lfDiametro) / (liBarras - 1)
+
+            lfSuma = 0
+            For liCapa = 1 To miCantidadCapasSuperior
+                liBarras = Math.Min(miCantidadMaximaCapaSuperior, miCantidadBarrasSuperiores - (liCapa - 1) * miCantidadMaximaCapaSuperior)
+                lfSuma = lfSuma + liBarras * (mfRecubrimientoF + mfDiametroEstriboF + lfDiametro / 2 + (liCapa - 1) * (mfSeparacionMinimaBarrasDistintaCapa + lfDiametro))
+            Next
+            mfRecubrimientoSuperiorEfectivo = lfSuma / miCantidadBarrasSuperiores
+            lfAreaSuperior = miCantidadBarrasSuperiores * mf_Barras_Comerciales_Areas(miDiametroBarrasSuperiores) * 10000
+
+            txtSeccionEfectivaSuperior.Text = Format(Math.Round(lfAreaSuperior, 2), "0.#0")
+            txtTotalBarrasSuperior.Text = Format(miCantidadBarrasSuperiores, "")
+            txtRecubrimientoEfectivoSuperior.Text = Format(Math.Round(mfRecubrimientoSuperiorEfectivo, 3), "0.###")
+            txtCuantiaSuperiorEfectiva.Text = Format(Math.Round((lfAreaSuperior / (mf_Bw * (mf_H - mf_D1) * 100)), 2), "0.#0")
+        Else
+            ' No top bars: Advertencias_F then has no top cover to warn about.
+            mfRecubrimientoSuperiorEfectivo = 0
+        End If
+
+        lblSeccionEfectiva.Visible = True
+        lblTotalBarras.Visible = True
+        lblRecubrimientoEfectivo.Visible = True
+        lblCuantiasEfectivas.Visible = True
+        txtSeccionEfectivaInferior.Visible = True
+        txtTotalBarrasInferior.Visible = True
+        txtRecubrimientoEfectivoInferior.Visible = True
+        txtCuantiaInferiorEfectiva.Visible = True
+        txtSeccionEfectivaSuperior.Visible = lbSuperior
+        txtTotalBarrasSuperior.Visible = lbSuperior
+        txtRecubrimientoEfectivoSuperior.Visible = lbSuperior
+        txtCuantiaSuperiorEfectiva.Visible = lbSuperior
+
+        lblMensajeArmadurasF.Text = msMensajeArmadurasF
+        lblMensajeArmadurasF.Visible = True
+        btnVerificar_F.Visible = True
+
+        pnlDetalleArmaduras_F.Visible = True
+        pnlArmaduraSeccion_F.Visible = True
+        DibujaArmaduras_F()
+    End Sub
+
+#End Region
+End Class
