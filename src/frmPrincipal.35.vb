@@ -872,7 +872,7 @@ Partial Class frmPrincipal
         '
         Me.lblSeccionEfectiva.AutoSize = True
         Me.lblSeccionEfectiva.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblSeccionEfectiva.Location = New System.Drawing.Point(2, 187)
+        Me.lblSeccionEfectiva.Location = New System.Drawing.Point(2, 11)
         Me.lblSeccionEfectiva.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
         Me.lblSeccionEfectiva.Name = "lblSeccionEfectiva"
         Me.lblSeccionEfectiva.Size = New System.Drawing.Size(153, 16)

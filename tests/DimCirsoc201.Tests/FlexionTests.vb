@@ -1,0 +1,36 @@
+Imports System.Reflection
+
+Public Class FlexionTests
+
+    <Fact>
+    Public Sub FlexionMuestraLaArmaduraAdoptadaYLaRehaceAlCambiarElDiametro()
+        gsHabilitaciones = "00000000"
+        Using frm As New frmPrincipal
+            frm.Show()
+            frm.tabPrincipal.SelectedTab = frm.tabFCRectaDimensionamiento
+            ' Sección rectangular, elegida por el handler de su dibujo; b = 0.20, h = 0.50, d's = 0.04.
+            GetType(frmPrincipal).GetMethod("picMenu1_F_Click", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(frm, {frm.picMenu_F1, EventArgs.Empty})
+            frm.dgvEsfuerzos_F.Rows(0).Cells(1).Value = "0"
+            frm.dgvEsfuerzos_F.Rows(0).Cells(2).Value = "120"
+            frm.btnCalcular_F.PerformClick()
+            Application.DoEvents()
+
+            Assert.True(frm.pnlDetalleArmaduras_F.Visible)
+            Assert.True(frm.pnlArmaduraSeccion_F.Visible)
+            Assert.True(frm.picArmaduras_F.Visible)
+            Assert.False(frm.txtSeccionEfectivaSuperior.Visible)
+            ' 4 Φ16 en una capa: recubrimiento 0.02 + estribo 0.006 + 0.008.
+            Assert.Equal("16", frm.cboDiamInferiorF.Text)
+            Assert.Equal("8.04", frm.txtSeccionEfectivaInferior.Text)
+            Assert.Equal("4", frm.txtTotalBarrasInferior.Text)
+            Assert.Equal("0.034", frm.txtRecubrimientoEfectivoInferior.Text)
+
+            frm.cboDiamInferiorF.SelectedIndex = 6 ' Φ20
+            Application.DoEvents()
+            Assert.Equal("9.42", frm.txtSeccionEfectivaInferior.Text)
+            Assert.Equal("3", frm.txtTotalBarrasInferior.Text)
+            Assert.Equal("0.036", frm.txtRecubrimientoEfectivoInferior.Text)
+        End Using
+    End Sub
+
+End Class
