@@ -33,4 +33,21 @@ Public Class FlexionTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub VerificarSeccionTLlevaLaCapaSuperiorAHMenosRecubrimientoEstriboYMedioDiametro()
+        Using frm As New frmPrincipal
+            frm.Show()
+            frm.tabPrincipal.SelectedTab = frm.tabFCRectaDimensionamiento
+            Invocar(frm, "picMenu2_F_Click", frm.picMenu_F2, EventArgs.Empty)
+            frm.radVigaAislada.Checked = True
+            frm.txtBw_F.Text = "0.20"
+            frm.txtH_F.Text = "0.50"
+            frm.dgvEsfuerzos_F.Rows(0).SetValues("1", "0", "700")
+            Responder(Nothing, Sub() frm.btnCalcular_F.PerformClick())
+            Responder(Nothing, Sub() frm.btnVerificar_F.PerformClick())
+            ' h - recubrimiento - estribo - d/2 = 0.50 - 0.02 - 0.006 - 0.032/2
+            Assert.Equal("0.458", frm.dgvArmaduras_V.Rows(frm.dgvArmaduras_V.RowCount - 1).Cells(1).Value)
+        End Using
+    End Sub
+
 End Class
