@@ -300,7 +300,7 @@ Partial Class frmPrincipal
         Me.pnlDimensiones_F.Controls.Add(Me.lblGeometria)
         Me.pnlDimensiones_F.Controls.Add(Me.radZunchos_F)
         Me.pnlDimensiones_F.Controls.Add(Me.radEstribosCerrados_F)
-        Me.pnlDimensiones_F.Location = New System.Drawing.Point(188, 187)
+        Me.pnlDimensiones_F.Location = New System.Drawing.Point(188, 14)
         Me.pnlDimensiones_F.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)
         Me.pnlDimensiones_F.Name = "pnlDimensiones_F"
         Me.pnlDimensiones_F.Size = New System.Drawing.Size(177, 261)
@@ -605,7 +605,7 @@ Partial Class frmPrincipal
         Me.pnlEsfuerzos_F.Controls.Add(Me.btnAgregar_F)
         Me.pnlEsfuerzos_F.Controls.Add(Me.btnBorrar_F)
         Me.pnlEsfuerzos_F.Controls.Add(Me.lblInfo2_F)
-        Me.pnlEsfuerzos_F.Location = New System.Drawing.Point(625, 187)
+        Me.pnlEsfuerzos_F.Location = New System.Drawing.Point(625, 14)
         Me.pnlEsfuerzos_F.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)
         Me.pnlEsfuerzos_F.Name = "pnlEsfuerzos_F"
         Me.pnlEsfuerzos_F.Size = New System.Drawing.Size(328, 226)
@@ -1043,7 +1043,7 @@ Partial Class frmPrincipal
         Me.pnlSeccion_F.Controls.Add(Me.picMenu_F2A)
         Me.pnlSeccion_F.Controls.Add(Me.picMenu_F1)
         Me.pnlSeccion_F.Controls.Add(Me.picMenu_F1A)
-        Me.pnlSeccion_F.Location = New System.Drawing.Point(3, 187)
+        Me.pnlSeccion_F.Location = New System.Drawing.Point(3, 14)
         Me.pnlSeccion_F.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)
         Me.pnlSeccion_F.Name = "pnlSeccion_F"
         Me.pnlSeccion_F.Size = New System.Drawing.Size(173, 261)

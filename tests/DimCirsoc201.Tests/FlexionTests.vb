@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 Public Class FlexionTests
 
     <Fact>
@@ -9,7 +7,7 @@ Public Class FlexionTests
             frm.Show()
             frm.tabPrincipal.SelectedTab = frm.tabFCRectaDimensionamiento
             ' Sección rectangular, elegida por el handler de su dibujo; b = 0.20, h = 0.50, d's = 0.04.
-            GetType(frmPrincipal).GetMethod("picMenu1_F_Click", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(frm, {frm.picMenu_F1, EventArgs.Empty})
+            Invocar(frm, "picMenu1_F_Click", frm.picMenu_F1, EventArgs.Empty)
             frm.dgvEsfuerzos_F.Rows(0).Cells(1).Value = "0"
             frm.dgvEsfuerzos_F.Rows(0).Cells(2).Value = "120"
             frm.btnCalcular_F.PerformClick()
