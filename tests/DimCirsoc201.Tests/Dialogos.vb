@@ -32,7 +32,10 @@ Public Module Dialogos
         Return c.Controls.Cast(Of Control).SelectMany(Function(h) {h}.Concat(Controles(h)))
     End Function
 
+    ' Mono's MsgBox draws its text (field msgbox_text) instead of using a label.
     Private Function Textos(ByVal f As Form) As IEnumerable(Of String)
+        Dim oCampo = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        If oCampo IsNot Nothing Then Return {CStr(oCampo.GetValue(f))}
         Return Controles(f).Where(Function(c) TypeOf c Is Label).Select(Function(c) c.Text)
     End Function
 
