@@ -74,7 +74,7 @@ Module Main
     'APLICACION DE CONFIGURACIONES PARA EL SERVICIO WEB
     '******************************************************************************************
     Public gBinding As New BasicHttpBinding
-    Public gEndpointAdress As New EndpointAddress("http://www.webservice.example/servicio.svc")
+    Public gEndpointAdress As New EndpointAddress(My.Settings.DireccionServicioWeb)
     '******************************************************************************************
 
     '******************************************************************************************
@@ -260,7 +260,7 @@ Module Main
     Private Function CheckForInternetConnection() As Boolean
         Dim ping As New System.Net.NetworkInformation.Ping()
         Try
-            Dim reply As System.Net.NetworkInformation.PingReply = ping.Send("www.google.com")
+            Dim reply As System.Net.NetworkInformation.PingReply = ping.Send(My.Settings.HostConexionInternet)
 
             Return reply.Status = System.Net.NetworkInformation.IPStatus.Success
         Catch

@@ -43,6 +43,24 @@ Namespace My
                 Return defaultInstance
             End Get
         End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("http://localhost:8731/servicio.svc")>  _
+        Public ReadOnly Property DireccionServicioWeb() As String
+            Get
+                Return CType(Me("DireccionServicioWeb"),String)
+            End Get
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("localhost")>  _
+        Public ReadOnly Property HostConexionInternet() As String
+            Get
+                Return CType(Me("HostConexionInternet"),String)
+            End Get
+        End Property
     End Class
 End Namespace
 
