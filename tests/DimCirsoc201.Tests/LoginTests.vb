@@ -1,0 +1,110 @@
+'Ingreso por frmLogin contra el servicio de prueba stubs/ServicioLogin (lo inicia ServicioLoginFixture desde la
+'carpeta de los tests, en un puerto libre de la dirección configurada). Un timer cierra las ventanas modales que
+'abre frmLogin (MsgBox, InputBox) y responde al InputBox con el código de verificación que escribió el servicio.
+Public Class LoginTests
+    Implements IClassFixture(Of ServicioLoginFixture), IDisposable
+
+    Private mServicio As ServicioLoginFixture
+    Private mTitulos As New List(Of String)
+    Private WithEvents mTimer As New Timer With {.Interval = 100}
+
+    Public Sub New(ByVal oServicio As ServicioLoginFixture)
+        mServicio = oServicio
+        gbLoginOK = False
+        mTimer.Start()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        mTimer.Dispose()
+    End Sub
+
+    Private Sub mTimer_Tick(sender As Object, e As EventArgs) Handles mTimer.Tick
+        For Each f As Form In Application.OpenForms
+            If f.Modal Then
+                For Each txt In f.Controls.OfType(Of TextBox)()
+                    txt.Text = IO.File.ReadAllText(mServicio.ArchivoCodigo)
+                Next
+                mTitulos.Add(f.Text)
+                f.DialogResult = DialogResult.OK
+                Exit For
+            End If
+        Next
+    End Sub
+
+    Private Sub CrearUsuario(ByVal frm As frmLogin, ByVal sUsuario As String)
+        frm.GetType.GetMethod("lblCrearUsuario_LinkClicked", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm, {Nothing, Nothing})
+        frm.txtUsername.Text = sUsuario
+        frm.txtPassword.Text = "Clave123"
+        frm.txtRepetirPassword.Text = "Clave123"
+        frm.txtNombre.Text = "Juan"
+        frm.txtApellido.Text = "Perez"
+        frm.txtEmail.Text = sUsuario & "@correo.com"
+        frm.txtRepetirEmail.Text = frm.txtEmail.Text
+        frm.txtEmpresaEstudio.Text = "Estudio"
+        frm.txtTelefonoOficina.Text = "1234"
+        frm.txtCelular.Text = "5678"
+        frm.btnAceptar.PerformClick()
+    End Sub
+
+    Private Sub Loguearse(ByVal frm As frmLogin, ByVal sUsuario As String, ByVal sPassword As String)
+        frm.txtUsername.Text = sUsuario
+        frm.txtPassword.Text = sPassword
+        frm.btnAceptar.PerformClick()
+    End Sub
+
+    <Fact>
+    Public Sub UsuarioCreadoConCodigoIngresaSinLicencia()
+        Using frm As New frmLogin
+            frm.Show()
+            CrearUsuario(frm, "usuario1")
+            Loguearse(frm, "usuario1", "Clave123")
+            Assert.True(gbLoginOK)
+            Assert.Equal("00000000", frm.Habilitaciones)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub PasswordIncorrectoRechazado()
+        Using frm As New frmLogin
+            frm.Show()
+            CrearUsuario(frm, "usuario2")
+            Loguearse(frm, "usuario2", "Clave124")
+            Assert.False(gbLoginOK)
+            Assert.True(frm.Visible)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub UsuarioVacioRechazadoSinLlamarAlServicio()
+        Using frm As New frmLogin
+            frm.Show()
+            Loguearse(frm, "", "Clave123")
+            Assert.False(gbLoginOK)
+            Assert.Equal({"Nombre de usuario en blanco"}, mTitulos)
+        End Using
+    End Sub
+
+End Class
+
+'Inicia stubs/ServicioLogin (copiado junto a los tests) en un puerto libre y apunta Main.gEndpointAdress a él
+Public Class ServicioLoginFixture
+    Implements IDisposable
+
+    Public ArchivoCodigo As String = IO.Path.GetTempFileName()
+    Private mProceso As Process
+
+    Public Sub New()
+        Dim oPuerto As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        oPuerto.Start()
+        Dim sDireccion As String = New UriBuilder(gEndpointAdress.Uri) With {.Port = CType(oPuerto.LocalEndpoint, Net.IPEndPoint).Port}.Uri.ToString
+        oPuerto.Stop()
+        mProceso = Process.Start(New ProcessStartInfo(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "ServicioLogin.exe"), sDireccion & " " & ArchivoCodigo) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        If mProceso.StandardOutput.ReadLine() Is Nothing Then Throw New Exception("El servicio de prueba no pudo iniciarse en " & sDireccion)
+        gEndpointAdress = New ServiceModel.EndpointAddress(sDireccion)
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        mProceso.Kill()
+        IO.File.Delete(ArchivoCodigo)
+    End Sub
+End Class
