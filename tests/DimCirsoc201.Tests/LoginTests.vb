@@ -32,7 +32,7 @@ Public Class LoginTests
     End Sub
 
     Private Sub CrearUsuario(ByVal frm As frmLogin, ByVal sUsuario As String)
-        frm.GetType.GetMethod("lblCrearUsuario_LinkClicked", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm, {Nothing, Nothing})
+        Invocar(frm, "lblCrearUsuario_LinkClicked", frm.lblCrearUsuario, Nothing)
         frm.txtUsername.Text = sUsuario
         frm.txtPassword.Text = "Clave123"
         frm.txtRepetirPassword.Text = "Clave123"
