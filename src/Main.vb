@@ -14,6 +14,9 @@ Module Main
 
     <STAThread()> _
     Public Sub Main()
+        'En Mono, HttpWebRequest continúa en el contexto de sincronización de Windows Forms mientras la ventana espera
+        'la respuesta del servicio web, y la llamada queda detenida hasta el timeout: no se instala ese contexto
+        WindowsFormsSynchronizationContext.AutoInstall = False
         Dim frmSplash As New frmSplash
         Dim sPrimerLogueo As String = "0"
 

@@ -94,6 +94,7 @@ Public Class ServicioLoginFixture
     Private mProceso As Process
 
     Public Sub New()
+        WindowsFormsSynchronizationContext.AutoInstall = False 'como Main.Main (Mono)
         Dim oPuerto As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
         oPuerto.Start()
         Dim sDireccion As String = New UriBuilder(gEndpointAdress.Uri) With {.Port = CType(oPuerto.LocalEndpoint, Net.IPEndPoint).Port}.Uri.ToString
