@@ -7,6 +7,7 @@ Public Class LoginTests
     Private mServicio As ServicioLoginFixture
     Private mTitulos As New List(Of String)
     Private WithEvents mTimer As New Timer With {.Interval = 100}
+    Private mbLoginOK As Boolean = gbLoginOK
 
     Public Sub New(ByVal oServicio As ServicioLoginFixture)
         mServicio = oServicio
@@ -16,6 +17,7 @@ Public Class LoginTests
 
     Public Sub Dispose() Implements IDisposable.Dispose
         mTimer.Dispose()
+        gbLoginOK = mbLoginOK
     End Sub
 
     Private Sub mTimer_Tick(sender As Object, e As EventArgs) Handles mTimer.Tick
