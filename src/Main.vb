@@ -14,6 +14,9 @@ Module Main
 
     <STAThread()> _
     Public Sub Main()
+        'En Mono, HttpWebRequest continúa en el contexto de sincronización de Windows Forms mientras la ventana espera
+        'la respuesta del servicio web, y la llamada queda detenida hasta el timeout: no se instala ese contexto
+        WindowsFormsSynchronizationContext.AutoInstall = False
         Dim frmSplash As New frmSplash
         Dim sPrimerLogueo As String = "0"
 
@@ -74,7 +77,7 @@ Module Main
     'APLICACION DE CONFIGURACIONES PARA EL SERVICIO WEB
     '******************************************************************************************
     Public gBinding As New BasicHttpBinding
-    Public gEndpointAdress As New EndpointAddress("http://www.webservice.example/servicio.svc")
+    Public gEndpointAdress As New EndpointAddress(My.Settings.DireccionServicioWeb)
     '******************************************************************************************
 
     '******************************************************************************************
@@ -260,7 +263,7 @@ Module Main
     Private Function CheckForInternetConnection() As Boolean
         Dim ping As New System.Net.NetworkInformation.Ping()
         Try
-            Dim reply As System.Net.NetworkInformation.PingReply = ping.Send("www.google.com")
+            Dim reply As System.Net.NetworkInformation.PingReply = ping.Send(My.Settings.HostConexionInternet)
 
             Return reply.Status = System.Net.NetworkInformation.IPStatus.Success
         Catch
