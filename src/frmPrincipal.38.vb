@@ -15,8 +15,8 @@ Partial Public Class frmPrincipal
         ' one column, per face.
         Dim lbSuperior As Boolean = ((miTipoSeccion_F = 0 OrElse miTipoSeccion_F = 1) AndAlso Val(txtAPrimaS.Text) > 0)
         Dim lfAreaInferior As Double, lfAreaSuperior As Double
-        Dim lfDiametro As Double, lfEstribo As Double, lfSuma As Double
-        Dim liCapa As Integer, liBarras As Integer
+        Dim lfDiametro As Double, lfEstribo As Double
+        Dim liBarras As Integer
 
         ' Circular section: nothing is sized per face and pnlFlexionCircularMensaje takes the middle
         ' column, so only the drawing is shown.
@@ -47,15 +47,7 @@ Partial Public Class frmPrincipal
             lfEstribo = mfDiametroEstriboF
         End If
 
-        ' Effective cover: distance from the edge to the centroid of the bars. Layer j sits at cover +
-        ' stirrup + d/2 + (j-1)·(layer gap + d), as btnVerificar_F places it; only the last layer
-        ' can be partial.
-        lfSuma = 0
-        For liCapa = 1 To miCantidadCapasInferior
-            liBarras = Math.Min(miCantidadMaximaCapaInferior, miCantidadBarrasInferiores - (liCapa - 1) * miCantidadMaximaCapaInferior)
-            lfSuma = lfSuma + liBarras * (mfRecubrimientoF + lfEstribo + lfDiametro / 2 + (liCapa - 1) * (mfSeparacionMinimaBarrasDistintaCapa + lfDiametro))
-        Next
-        mfRecubrimientoInferiorEfectivo = lfSuma / miCantidadBarrasInferiores
+        mfRecubrimientoInferiorEfectivo = RecubrimientoEfectivo_F(miCantidadBarrasInferiores, miCantidadMaximaCapaInferior, miCantidadCapasInferior, lfDiametro, lfEstribo)
         lfAreaInferior = miCantidadBarrasInferiores * mf_Barras_Comerciales_Areas(miDiametroBarrasInferiores) * 10000
 
         txtSeccionEfectivaInferior.Text = Format(Math.Round(lfAreaInferior, 2), "0.#0")
@@ -79,12 +71,7 @@ Partial Public Class frmPrincipal
             liBarras = Math.Min(miCantidadBarrasSuperiores, miCantidadMaximaCapaSuperior)
             mfSeparacionArmaduraSuperior = (mf_Bw - 2 * mfRecubrimientoF - 2 * mfDiametroEstriboF - mfDiametroMandrilDoblado - mfDeltaAletas * lfDiametro) / (liBarras - 1)
 
-            lfSuma = 0
-            For liCapa = 1 To miCantidadCapasSuperior
-                liBarras = Math.Min(miCantidadMaximaCapaSuperior, miCantidadBarrasSuperiores - (liCapa - 1) * miCantidadMaximaCapaSuperior)
-                lfSuma = lfSuma + liBarras * (mfRecubrimientoF + mfDiametroEstriboF + lfDiametro / 2 + (liCapa - 1) * (mfSeparacionMinimaBarrasDistintaCapa + lfDiametro))
-            Next
-            mfRecubrimientoSuperiorEfectivo = lfSuma / miCantidadBarrasSuperiores
+            mfRecubrimientoSuperiorEfectivo = RecubrimientoEfectivo_F(miCantidadBarrasSuperiores, miCantidadMaximaCapaSuperior, miCantidadCapasSuperior, lfDiametro, mfDiametroEstriboF)
             lfAreaSuperior = miCantidadBarrasSuperiores * mf_Barras_Comerciales_Areas(miDiametroBarrasSuperiores) * 10000
 
             txtSeccionEfectivaSuperior.Text = Format(Math.Round(lfAreaSuperior, 2), "0.#0")
@@ -117,6 +104,19 @@ Partial Public Class frmPrincipal
         pnlArmaduraSeccion_F.Visible = True
         DibujaArmaduras_F()
     End Sub
+
+    ''' <summary>
+    ''' Effective cover: distance from the edge to the centroid of the bars. Layer j sits at cover +
+    ''' stirrup + d/2 + (j-1)·(layer gap + d), as btnVerificar_F places it; only the last layer can
+    ''' be partial.
+    ''' </summary>
+    Private Function RecubrimientoEfectivo_F(ByVal iBarras As Integer, ByVal iMaximaCapa As Integer, ByVal iCapas As Integer, ByVal fDiametro As Double, ByVal fEstribo As Double) As Double
+        Dim fSuma As Double
+        For iCapa As Integer = 1 To iCapas
+            fSuma += Math.Min(iMaximaCapa, iBarras - (iCapa - 1) * iMaximaCapa) * (mfRecubrimientoF + fEstribo + fDiametro / 2 + (iCapa - 1) * (mfSeparacionMinimaBarrasDistintaCapa + fDiametro))
+        Next
+        Return fSuma / iBarras
+    End Function
 
 #End Region
 End Class
