@@ -7,6 +7,13 @@
 Public Module Dialogos
 
     Public Function Responder(ByVal sRespuesta As String, ByVal accion As Action) As List(Of String)
+        Return ResponderLeyendo(Function() sRespuesta, accion)
+    End Function
+
+    ''' <summary>
+    ''' The answer is read when each window opens (e.g. a code that only exists after the first call).
+    ''' </summary>
+    Public Function ResponderLeyendo(ByVal respuesta As Func(Of String), ByVal accion As Action) As List(Of String)
         Dim lTextos As New List(Of String)
         Dim lPrevias As New List(Of Form)(Application.OpenForms.Cast(Of Form))
         Dim oTimer As New Timer With {.Interval = 100}
@@ -15,7 +22,7 @@ Public Module Dialogos
                                         If lPrevias.Contains(f) OrElse Not f.Modal Then Continue For
                                         lTextos.Add(f.Text & ": " & String.Join(" ", Textos(f)))
                                         Dim txt = Controles(f).OfType(Of TextBox).FirstOrDefault()
-                                        If txt IsNot Nothing AndAlso sRespuesta IsNot Nothing Then txt.Text = sRespuesta
+                                        If txt IsNot Nothing AndAlso respuesta() IsNot Nothing Then txt.Text = respuesta()
                                         If f.AcceptButton IsNot Nothing Then f.AcceptButton.PerformClick() Else f.Close()
                                     Next
                                 End Sub

@@ -1,37 +1,24 @@
 'Ingreso por frmLogin contra el servicio de prueba stubs/ServicioLogin (lo inicia ServicioLoginFixture desde la
-'carpeta de los tests, en un puerto libre de la dirección configurada). Un timer cierra las ventanas modales que
+'carpeta de los tests, en un puerto libre de la dirección configurada). ResponderLeyendo cierra las ventanas modales que
 'abre frmLogin (MsgBox, InputBox) y responde al InputBox con el código de verificación que escribió el servicio.
 Public Class LoginTests
     Implements IClassFixture(Of ServicioLoginFixture), IDisposable
 
     Private mServicio As ServicioLoginFixture
-    Private mTitulos As New List(Of String)
-    Private WithEvents mTimer As New Timer With {.Interval = 100}
     Private mbLoginOK As Boolean = gbLoginOK
 
     Public Sub New(ByVal oServicio As ServicioLoginFixture)
         mServicio = oServicio
         gbLoginOK = False
-        mTimer.Start()
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        mTimer.Dispose()
         gbLoginOK = mbLoginOK
     End Sub
 
-    Private Sub mTimer_Tick(sender As Object, e As EventArgs) Handles mTimer.Tick
-        For Each f As Form In Application.OpenForms
-            If f.Modal Then
-                For Each txt In f.Controls.OfType(Of TextBox)()
-                    txt.Text = IO.File.ReadAllText(mServicio.ArchivoCodigo)
-                Next
-                mTitulos.Add(f.Text)
-                f.DialogResult = DialogResult.OK
-                Exit For
-            End If
-        Next
-    End Sub
+    Private Function Aceptar(ByVal frm As frmLogin) As List(Of String)
+        Return ResponderLeyendo(Function() IO.File.ReadAllText(mServicio.ArchivoCodigo), Sub() frm.btnAceptar.PerformClick())
+    End Function
 
     Private Sub CrearUsuario(ByVal frm As frmLogin, ByVal sUsuario As String)
         Invocar(frm, "lblCrearUsuario_LinkClicked", frm.lblCrearUsuario, Nothing)
@@ -45,14 +32,14 @@ Public Class LoginTests
         frm.txtEmpresaEstudio.Text = "Estudio"
         frm.txtTelefonoOficina.Text = "1234"
         frm.txtCelular.Text = "5678"
-        frm.btnAceptar.PerformClick()
+        Aceptar(frm)
     End Sub
 
-    Private Sub Loguearse(ByVal frm As frmLogin, ByVal sUsuario As String, ByVal sPassword As String)
+    Private Function Loguearse(ByVal frm As frmLogin, ByVal sUsuario As String, ByVal sPassword As String) As List(Of String)
         frm.txtUsername.Text = sUsuario
         frm.txtPassword.Text = sPassword
-        frm.btnAceptar.PerformClick()
-    End Sub
+        Return Aceptar(frm)
+    End Function
 
     <Fact>
     Public Sub UsuarioCreadoConCodigoIngresaSinLicencia()
@@ -80,9 +67,9 @@ Public Class LoginTests
     Public Sub UsuarioVacioRechazadoSinLlamarAlServicio()
         Using frm As New frmLogin
             frm.Show()
-            Loguearse(frm, "", "Clave123")
+            Dim lTextos = Loguearse(frm, "", "Clave123")
             Assert.False(gbLoginOK)
-            Assert.Equal({"Nombre de usuario en blanco"}, mTitulos)
+            Assert.Equal({"Nombre de usuario en blanco"}, lTextos.Select(Function(s) s.Split(":"c)(0)))
         End Using
     End Sub
 
