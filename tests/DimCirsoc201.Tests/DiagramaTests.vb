@@ -20,20 +20,7 @@ Public Class DiagramaTests
             Responder(Nothing, Sub() frm.btnCalcular_V.PerformClick())
             Assert.True(frm.btnDiagramaInteraccion_V.Visible)
 
-            Dim oTimer As New Timer With {.Interval = 100}
-            AddHandler oTimer.Tick, Sub()
-                                        Dim oDiagrama = Application.OpenForms.OfType(Of frmDiagramaInteraccion).FirstOrDefault()
-                                        If oDiagrama Is Nothing Then Exit Sub
-                                        oTimer.Stop()
-                                        Try
-                                            accion(oDiagrama)
-                                        Finally
-                                            oDiagrama.Close()
-                                        End Try
-                                    End Sub
-            oTimer.Start()
-            frm.btnDiagramaInteraccion_V.PerformClick()
-            oTimer.Dispose()
+            ConDialogo(Sub() frm.btnDiagramaInteraccion_V.PerformClick(), accion)
         End Using
     End Sub
 

@@ -35,6 +35,26 @@ Public Module Dialogos
         Return lTextos
     End Function
 
+    ''' <summary>
+    ''' Runs accion on the dialog of type T once abrir has opened it, and closes it if accion left it open.
+    ''' </summary>
+    Public Sub ConDialogo(Of T As Form)(ByVal abrir As Action, ByVal accion As Action(Of T))
+        Dim oTimer As New Timer With {.Interval = 100}
+        AddHandler oTimer.Tick, Sub()
+                                    Dim oDialogo = Application.OpenForms.OfType(Of T).FirstOrDefault()
+                                    If oDialogo Is Nothing Then Exit Sub
+                                    oTimer.Stop()
+                                    Try
+                                        accion(oDialogo)
+                                    Finally
+                                        If oDialogo.Visible Then oDialogo.Close()
+                                    End Try
+                                End Sub
+        oTimer.Start()
+        abrir()
+        oTimer.Dispose()
+    End Sub
+
     Public Function Controles(ByVal c As Control) As IEnumerable(Of Control)
         Return c.Controls.Cast(Of Control).SelectMany(Function(h) {h}.Concat(Controles(h)))
     End Function

@@ -18,27 +18,21 @@ Public Class PandeoTests
             gfPandeoLux = 5 : gfPandeoLuy = 3 : gfPandeoKxns = 1 : gfPandeoKyns = 1
             gbPandeoEsbeltecesOK = True
 
-            Dim oTimer As New Timer With {.Interval = 100}
-            AddHandler oTimer.Tick, Sub()
-                                        Dim dlg = Application.OpenForms.OfType(Of frmPandeoCargas).FirstOrDefault()
-                                        If dlg Is Nothing Then Exit Sub
-                                        oTimer.Stop()
-                                        ' Sin la licencia de pegar "Agregar" está apagado: las filas se escriben en la grilla.
-                                        bAgregarHabilitado = dlg.btnAgregar.Enabled
-                                        dlg.btnBorrar.PerformClick()
-                                        dlg.dgvCargas.Rows.Add(2)
-                                        For Each aFila In {New String() {"1", "250", "10", "-10", "5", "5", "0.6", "", ""},
-                                                           New String() {"2", "500", "25", "20", "12", "10", "0.6", "1", ""},
-                                                           New String() {"3", "300", "10", "10", "5", "-5", "0.6", "", ""}}
-                                            For i = 0 To 8
-                                                dlg.dgvCargas(i, CInt(aFila(0)) - 1).Value = aFila(i)
-                                            Next
-                                        Next
-                                        dlg.btnAceptar.PerformClick()
-                                    End Sub
-            oTimer.Start()
-            frm.btnPandroCargas_P.PerformClick()
-            oTimer.Dispose()
+            ConDialogo(Of frmPandeoCargas)(Sub() frm.btnPandroCargas_P.PerformClick(),
+                                           Sub(dlg)
+                                               ' Sin la licencia de pegar "Agregar" está apagado: las filas se escriben en la grilla.
+                                               bAgregarHabilitado = dlg.btnAgregar.Enabled
+                                               dlg.btnBorrar.PerformClick()
+                                               dlg.dgvCargas.Rows.Add(2)
+                                               For Each aFila In {New String() {"1", "250", "10", "-10", "5", "5", "0.6", "", ""},
+                                                                  New String() {"2", "500", "25", "20", "12", "10", "0.6", "1", ""},
+                                                                  New String() {"3", "300", "10", "10", "5", "-5", "0.6", "", ""}}
+                                                   For i = 0 To 8
+                                                       dlg.dgvCargas(i, CInt(aFila(0)) - 1).Value = aFila(i)
+                                                   Next
+                                               Next
+                                               dlg.btnAceptar.PerformClick()
+                                           End Sub)
             Assert.False(bAgregarHabilitado)
             Assert.True(gbPandeoCargasOK)
 
@@ -79,20 +73,14 @@ Public Class PandeoTests
             gbPandeoEjeX = True : gbPandeoEjeY = True : gbPandeoSwayX = False : gbPandeoSwayY = False
             gfPandeoLux = 3 : gfPandeoLuy = 3 : gfPandeoKxns = 1 : gfPandeoKyns = 1
             gbPandeoEsbeltecesOK = True
-            Dim oTimer As New Timer With {.Interval = 100}
-            AddHandler oTimer.Tick, Sub()
-                                        Dim dlg = Application.OpenForms.OfType(Of frmPandeoCargas).FirstOrDefault()
-                                        If dlg Is Nothing Then Exit Sub
-                                        oTimer.Stop()
-                                        dlg.btnBorrar.PerformClick()
-                                        dlg.dgvCargas.Rows.Add(1)
-                                        dlg.dgvCargas.Rows(0).SetValues("1", "100", "5", "5", "5", "5", "0.6")
-                                        dlg.dgvCargas.Rows(1).SetValues("2", "300", "20", "10", "20", "10", "0.6")
-                                        dlg.btnAceptar.PerformClick()
-                                    End Sub
-            oTimer.Start()
-            frm.btnPandroCargas_P.PerformClick()
-            oTimer.Dispose()
+            ConDialogo(Of frmPandeoCargas)(Sub() frm.btnPandroCargas_P.PerformClick(),
+                                           Sub(dlg)
+                                               dlg.btnBorrar.PerformClick()
+                                               dlg.dgvCargas.Rows.Add(1)
+                                               dlg.dgvCargas.Rows(0).SetValues("1", "100", "5", "5", "5", "5", "0.6")
+                                               dlg.dgvCargas.Rows(1).SetValues("2", "300", "20", "10", "20", "10", "0.6")
+                                               dlg.btnAceptar.PerformClick()
+                                           End Sub)
             Assert.Equal(1, frm.dgvEsfuerzos_O.RowCount)
 
             Assert.Single(Responder(Nothing, Sub() frm.btnCalcular_P.PerformClick()))
