@@ -89,9 +89,9 @@ Partial Public Class frmPrincipal
         ' them". In this case iDiametroLadoY is ignored. Otherwise both side diameters are taken
         ' as given.
         If iDiametroLadoX = 0 Then
-            ' Clearing items and assigning Text below raise the combos' TextChanged events. The
-            ' flag stays False until the lists are consistent, so those handlers do nothing
-            ' meanwhile.
+            ' Clearing items and assigning Text below raise the combos' SelectedIndexChanged
+            ' events. The flag stays False until the lists are consistent, so those handlers do
+            ' nothing meanwhile.
             mbActualizar_P = False
             ' The current side selections are read before the lists are rebuilt so they can be
             ' restored afterwards.
@@ -385,7 +385,7 @@ Partial Public Class frmPrincipal
     ''' The guard is cleared while the side lists are rebuilt, so the side combo handlers do not
     ''' react to the changes this makes.
     ''' </summary>
-    Private Sub cboEsquinaDiametro_P_TextChanged(sender As Object, e As EventArgs) Handles cboEsquinaDiametro_P.TextChanged
+    Private Sub cboEsquinaDiametro_P_TextChanged(sender As Object, e As EventArgs) Handles cboEsquinaDiametro_P.SelectedIndexChanged
         If mbActualizar_P Then
             mbActualizar_P = False
             If miTipoSeccion_P = CON_P_RECTANGULAR Then
@@ -399,7 +399,7 @@ Partial Public Class frmPrincipal
         End If
     End Sub
 
-    Private Sub cboLadoXCantidad_P_TextChanged(sender As Object, e As EventArgs) Handles cboLadoXCantidad_P.TextChanged
+    Private Sub cboLadoXCantidad_P_TextChanged(sender As Object, e As EventArgs) Handles cboLadoXCantidad_P.SelectedIndexChanged
         If mbActualizar_P Then
             ' When Dx equals Dy and the symmetric square option is set, both faces must carry the
             ' same bar count. Equality is tested on the numbers parsed from the text boxes.
@@ -423,7 +423,7 @@ Partial Public Class frmPrincipal
         End If
     End Sub
 
-    Private Sub cboLadoXDiametro_P_TextChanged(sender As Object, e As EventArgs) Handles cboLadoXDiametro_P.TextChanged
+    Private Sub cboLadoXDiametro_P_TextChanged(sender As Object, e As EventArgs) Handles cboLadoXDiametro_P.SelectedIndexChanged
         If mbActualizar_P Then
             If Val(txtDx_P.Text) = Val(txtDy_P.Text) AndAlso mb_Columnas_Cuadradas_Simetricas Then
                 If cboLadoXDiametro_P.Text <> cboLadoYDiametro_P.Text Then
@@ -444,7 +444,7 @@ Partial Public Class frmPrincipal
         End If
     End Sub
 
-    Private Sub cboLadoYCantidad_P_TextChanged(sender As Object, e As EventArgs) Handles cboLadoYCantidad_P.TextChanged
+    Private Sub cboLadoYCantidad_P_TextChanged(sender As Object, e As EventArgs) Handles cboLadoYCantidad_P.SelectedIndexChanged
         If mbActualizar_P Then
             If Val(txtDx_P.Text) = Val(txtDy_P.Text) AndAlso mb_Columnas_Cuadradas_Simetricas Then
                 If cboLadoXCantidad_P.Text <> cboLadoYCantidad_P.Text Then
@@ -466,7 +466,7 @@ Partial Public Class frmPrincipal
         End If
     End Sub
 
-    Private Sub cboLadoYDiametro_P_TextChanged(sender As Object, e As EventArgs) Handles cboLadoYDiametro_P.TextChanged
+    Private Sub cboLadoYDiametro_P_TextChanged(sender As Object, e As EventArgs) Handles cboLadoYDiametro_P.SelectedIndexChanged
         If mbActualizar_P Then
             If Val(txtDx_P.Text) = Val(txtDy_P.Text) AndAlso mb_Columnas_Cuadradas_Simetricas Then
                 If cboLadoXDiametro_P.Text <> cboLadoYDiametro_P.Text Then
@@ -523,7 +523,7 @@ Partial Public Class frmPrincipal
     ''' A change in the corner bar count does not change which side options are allowed, so only the
     ''' check is run again.
     ''' </summary>
-    Private Sub cboEsquinaCantidad_P_TextChanged(sender As Object, e As EventArgs) Handles cboEsquinaCantidad_P.TextChanged
+    Private Sub cboEsquinaCantidad_P_TextChanged(sender As Object, e As EventArgs) Handles cboEsquinaCantidad_P.SelectedIndexChanged
         If mbActualizar_P Then
             Pandeo_Verificacion_P()
         End If

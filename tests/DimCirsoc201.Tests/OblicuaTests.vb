@@ -30,4 +30,19 @@ Public Class OblicuaTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub ElegirOtraCantidadDeBarrasTrasCalcularVerificaLaNuevaArmadura()
+        Using frm As New frmPrincipal
+            frm.Show()
+            CalcularCircular_O(frm)
+            Dim cCalcula As DimCirsoc201_2005 = Campo(frm, "mcCalcula_O")
+            Dim sCoefAntes = frm.txtCoef_O.Text
+            Dim iNueva = frm.cboEsquinaCantidad_O.SelectedIndex + 1
+            Assert.Empty(Responder(Nothing, Sub() frm.cboEsquinaCantidad_O.SelectedIndex = iNueva))
+            Dim iArmadura = Enumerable.Range(0, cCalcula.Cantidad_Armaduras).First(Function(i) cCalcula.Barras_Diametro_Esquina(i) = CInt(frm.cboEsquinaDiametro_O.Text) AndAlso cCalcula.Barras_Cantidad_Total(i) = CInt(frm.cboEsquinaCantidad_O.Items(iNueva)))
+            Assert.Equal(Format(cCalcula.Seccion_Area_Barras(iArmadura) * 10000, "0.##"), frm.txtAsTot_O.Text)
+            Assert.True(Val(frm.txtCoef_O.Text) > Val(sCoefAntes))
+        End Using
+    End Sub
+
 End Class

@@ -88,4 +88,36 @@ Public Class PandeoTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub ElegirOtraCantidadDelLadoYTrasCalcularVerificaLaNuevaArmadura()
+        Using frm As New frmPrincipal
+            frm.Show()
+            frm.tabPrincipal.SelectedTab = frm.tabPandeo
+            Invocar(frm, "picMenu_P1_Click", frm.picMenu_P1, EventArgs.Empty)
+            frm.txtDx_P.Text = "0.20"
+            frm.txtDy_P.Text = "0.40"
+            gbPandeoEjeX = True : gbPandeoEjeY = True : gbPandeoSwayX = False : gbPandeoSwayY = False
+            gfPandeoLux = 3 : gfPandeoLuy = 3 : gfPandeoKxns = 1 : gfPandeoKyns = 1
+            gbPandeoEsbeltecesOK = True
+            ConDialogo(Of frmPandeoCargas)(Sub() frm.btnPandroCargas_P.PerformClick(),
+                                           Sub(dlg)
+                                               dlg.btnBorrar.PerformClick()
+                                               dlg.dgvCargas.Rows(0).SetValues("1", "500", "25", "20", "12", "10", "0.6")
+                                               dlg.btnAceptar.PerformClick()
+                                           End Sub)
+            Assert.Empty(Responder(Nothing, Sub() frm.btnCalcular_P.PerformClick()))
+            Dim cCalcula As DimCirsoc201_2005 = Campo(frm, "mcCalcula_P")
+            Dim iAntes As Integer = Campo(frm, "miArmaduraElegida_P")
+            Dim sCoefAntes = frm.txtCoefSeg_P.Text
+            Dim iNueva = frm.cboLadoYCantidad_P.SelectedIndex + 1
+            Assert.Empty(Responder(Nothing, Sub() frm.cboLadoYCantidad_P.SelectedIndex = iNueva))
+            Dim iArmadura = Enumerable.Range(0, cCalcula.Cantidad_Armaduras).First(
+                Function(i) cCalcula.Barras_Diametro_Esquina(i) = cCalcula.Barras_Diametro_Esquina(iAntes) AndAlso
+                            cCalcula.Barras_Cantidad_X(i) = cCalcula.Barras_Cantidad_X(iAntes) AndAlso cCalcula.Barras_Diametro_X(i) = cCalcula.Barras_Diametro_X(iAntes) AndAlso
+                            cCalcula.Barras_Cantidad_Y(i) = CInt(frm.cboLadoYCantidad_P.Items(iNueva)) AndAlso cCalcula.Barras_Diametro_Y(i) = cCalcula.Barras_Diametro_Y(iAntes))
+            Assert.Equal(Format(Math.Round(cCalcula.Seccion_Cuantia(iArmadura) * 100, 2), "0.#0"), frm.txtCuantia_P.Text)
+            Assert.True(Val(frm.txtCoefSeg_P.Text) > Val(sCoefAntes))
+        End Using
+    End Sub
+
 End Class
