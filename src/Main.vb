@@ -215,6 +215,7 @@ Module Main
     Public Function PrintReport(ByVal StartPosX As Integer, ByVal StartPosY As Integer, ByVal EndPosX As Integer, ByVal EndPosY As Integer, ByVal sTitle As String, ByVal bSaveFile As Boolean) As String
         Dim bm As Bitmap, flag As Boolean, sFilePath As String = ""
 
+        Application.DoEvents() ' X11 without a compositor paints uncovered regions and newly shown controls only when their paint events are processed
         For Each oScreen As Screen In Screen.AllScreens
             If StartPosX >= oScreen.Bounds.Left Then
                 If EndPosX <= oScreen.Bounds.Right Then
@@ -249,7 +250,7 @@ Module Main
                 End If
 
                 bm.Save(IO.Path.Combine(gsPathArchivos, sTitle & sIndex & ".jpg"), System.Drawing.Imaging.ImageFormat.Jpeg) ' libgdiplus (Mono) does not map a backslash in the path
-                sFilePath = gsPathArchivos & "\" & sTitle & sIndex & ".jpg"
+                sFilePath = IO.Path.Combine(gsPathArchivos, sTitle & sIndex & ".jpg")
             Else
                 Clipboard.SetImage(bm)
             End If

@@ -761,8 +761,8 @@ Public Class frmDiagramaInteraccion
             sNombre = InputBox("Denominación del elemento", "Identifique el elemento", "Escriba aquí")
         End If
 
-        ' The pause and the Refresh let the input box disappear and the form repaint before the
-        ' screen area is captured.
+        ' The pause and the Refresh ask to repaint the input box's area; PrintReport lets that be
+        ' done before the screen area is captured.
         System.Threading.Thread.Sleep(500)
         Me.Refresh()
         sFN = PrintReport(x, y, xMax, yMax, sNombre, bSaveFile)

@@ -71,8 +71,8 @@ Partial Public Class frmPrincipal
             pnlMateriales_F.Top = pnlSeccion_F.Top
             pnlMateriales_F.Visible = True
 
-            ' Refresh repaints now, so the hidden controls and the moved panel are already drawn
-            ' before the capture starts. Here the half-second pause comes after the repaint; the
+            ' Refresh asks to repaint the hidden controls and the moved panel; PrintReport lets that
+            ' be done before the capture. Here the half-second pause comes after the Refresh; the
             ' other capture routines pause before hiding anything.
             Refresh()
             System.Threading.Thread.Sleep(500)

@@ -27,15 +27,27 @@ Public Class MonoTests
     Public Sub GuardarEscribeLaImagenConElTituloYNumeraLaSiguiente()
         Dim sCarpeta = IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())
         IO.Directory.CreateDirectory(sCarpeta)
+        Dim rMateriales As Drawing.Rectangle, lTextos As New List(Of String)
         Using frm As New frmPrincipal
             frm.Show()
+            frm.tabPrincipal.SelectedTab = frm.tabFCRectaDimensionamiento
             gsPathArchivos = sCarpeta
             For i = 1 To 2
-                Responder("Viga V1", Sub() Invocar(frm, "btnGuardar_F_Click", frm.btnGuardar_F, EventArgs.Empty))
+                lTextos.AddRange(Responder("Viga V1", Sub() Invocar(frm, "btnGuardar_F_Click", frm.btnGuardar_F, EventArgs.Empty)))
             Next
+            ' Where the capture put the materials panel, relative to the image (the title band is 25 px high).
+            rMateriales = frm.tabFCRectaDimensionamiento.RectangleToScreen(frm.pnlMateriales_F.Bounds)
+            rMateriales.Offset(-(frm.Left + 10), -(frm.Top + 57 - 25))
         End Using
         Assert.True(IO.File.Exists(IO.Path.Combine(sCarpeta, "Viga V1.jpg")))
         Assert.True(IO.File.Exists(IO.Path.Combine(sCarpeta, "Viga V1 - 001.jpg")))
+        Assert.Contains("Acción realizada: Se ha guardado el archivo '" & IO.Path.Combine(sCarpeta, "Viga V1 - 001.jpg"), lTextos)
+        ' The capture is taken on white; the panel (pale green, black text) must cover most of its place.
+        Using bm As New Drawing.Bitmap(IO.Path.Combine(sCarpeta, "Viga V1.jpg"))
+            rMateriales.Intersect(New Drawing.Rectangle(0, 0, bm.Width, bm.Height))
+            Dim iPintados = Enumerable.Range(rMateriales.Left, rMateriales.Width).Sum(Function(x) Enumerable.Range(rMateriales.Top, rMateriales.Height).Count(Function(y) bm.GetPixel(x, y).R < 225))
+            Assert.True(iPintados > rMateriales.Width * rMateriales.Height \ 2, iPintados & " of " & rMateriales.ToString())
+        End Using
     End Sub
 
 End Class
