@@ -137,15 +137,15 @@ Partial Public Class frmPrincipal
             End If
         End If
 
-        If miTipoSeccion_C = CON_C_RECTANGULAR AndAlso Not IsNumeric(Me.txtB_C.Text) OrElse Val(Me.txtB_C.Text) <= 0 Then
+        If miTipoSeccion_C = CON_C_RECTANGULAR AndAlso (Not IsNumeric(Me.txtB_C.Text) OrElse Val(Me.txtB_C.Text) <= 0) Then
             MsgBox("Valor incorrecto de bw, ingrese un valor válido.", MsgBoxStyle.Critical, "Atención")
             Me.txtB_C.Focus()
             Return False
-        ElseIf miTipoSeccion_C = CON_C_RECTANGULAR AndAlso Not IsNumeric(Me.txtH_C.Text) OrElse Val(Me.txtH_C.Text) <= 0 Then
+        ElseIf miTipoSeccion_C = CON_C_RECTANGULAR AndAlso (Not IsNumeric(Me.txtH_C.Text) OrElse Val(Me.txtH_C.Text) <= 0) Then
             MsgBox("Valor incorrecto de H, ingrese un valor válido.", MsgBoxStyle.Critical, "Atención")
             Me.txtH_C.Focus()
             Return False
-        ElseIf miTipoSeccion_C = CON_C_RECTANGULAR AndAlso Not IsNumeric(Me.txtDPrimaS_C.Text) OrElse Val(Me.txtDPrimaS_C.Text) <= 0 Then
+        ElseIf miTipoSeccion_C = CON_C_RECTANGULAR AndAlso (Not IsNumeric(Me.txtDPrimaS_C.Text) OrElse Val(Me.txtDPrimaS_C.Text) <= 0) Then
             MsgBox("Valor incorrecto de d's, ingrese un valor válido.", MsgBoxStyle.Critical, "Atención")
             Me.txtDPrimaS_C.Focus()
             Return False
@@ -165,7 +165,7 @@ Partial Public Class frmPrincipal
         If miTipoSeccion_C = CON_C_RECTANGULAR AndAlso Val(Me.txtDPrimaS_C.Text) > Val(Me.txtH_C.Text) Then
             MsgBox("Revise el valor de d's, excede la altura de la sección.", MsgBoxStyle.Critical, "Atención")
             Return False
-        ElseIf miTipoSeccion_C = CON_C_CIRCULAR AndAlso Not IsNumeric(Me.txtH_C.Text) OrElse Val(Me.txtH_C.Text) <= 0 Then
+        ElseIf miTipoSeccion_C = CON_C_CIRCULAR AndAlso (Not IsNumeric(Me.txtH_C.Text) OrElse Val(Me.txtH_C.Text) <= 0) Then
             MsgBox("Valor incorrecto de D, ingrese un valor válido.", MsgBoxStyle.Critical, "Atención")
             Me.txtH_C.Focus()
             Return False
@@ -252,15 +252,15 @@ Partial Public Class frmPrincipal
             End If
         Next
 
-        If miTipoSeccion_O = CON_O_RECTANGULAR AndAlso Not IsNumeric(Me.txtDx_O.Text) OrElse Val(Me.txtDx_O.Text) <= 0 Then
+        If miTipoSeccion_O = CON_O_RECTANGULAR AndAlso (Not IsNumeric(Me.txtDx_O.Text) OrElse Val(Me.txtDx_O.Text) <= 0) Then
             MsgBox("Valor incorrecto de Dx, ingrese un valor válido.", MsgBoxStyle.Critical, "Atención")
             Me.txtDx_O.Focus()
             Return False
-        ElseIf miTipoSeccion_O = CON_O_RECTANGULAR AndAlso Not IsNumeric(Me.txtDy_O.Text) OrElse Val(Me.txtDy_O.Text) <= 0 Then
+        ElseIf miTipoSeccion_O = CON_O_RECTANGULAR AndAlso (Not IsNumeric(Me.txtDy_O.Text) OrElse Val(Me.txtDy_O.Text) <= 0) Then
             MsgBox("Valor incorrecto de Dy, ingrese un valor válido.", MsgBoxStyle.Critical, "Atención")
             Me.txtDy_O.Focus()
             Return False
-        ElseIf miTipoSeccion_O = CON_O_CIRCULAR AndAlso Not IsNumeric(Me.txtD_O.Text) OrElse Val(Me.txtD_O.Text) <= 0 Then
+        ElseIf miTipoSeccion_O = CON_O_CIRCULAR AndAlso (Not IsNumeric(Me.txtD_O.Text) OrElse Val(Me.txtD_O.Text) <= 0) Then
             MsgBox("Valor incorrecto de D, ingrese un valor válido.", MsgBoxStyle.Critical, "Atención")
             Me.txtD_O.Focus()
             Return False

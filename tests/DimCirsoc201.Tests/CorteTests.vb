@@ -26,4 +26,21 @@ Public Class CorteTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub SeccionCircularCalculaConElAnchoOcultoEnCero()
+        Using frm As New frmPrincipal
+            frm.Show()
+            frm.tabPrincipal.SelectedTab = frm.tabCorte
+            Invocar(frm, "picMenuC1_Click", frm.picMenuC1, EventArgs.Empty)
+            frm.txtB_C.Text = "0"
+            frm.txtDPrimaS_C.Text = "0"
+            Invocar(frm, "picMenuC2_Click", frm.picMenuC2, EventArgs.Empty)
+            frm.chkProcedimientoDetallado_C.Checked = False
+            frm.txtH_C.Text = "0.40"
+            frm.dgvEsfuerzos_C.Rows(0).SetValues("1", "100")
+            Assert.Empty(Responder(Nothing, Sub() Invocar(frm, "btnCalcularC_Click", frm.btnCalcular_C, EventArgs.Empty)))
+            Assert.True(frm.picOK_C.Visible OrElse frm.picNotOK_C.Visible)
+        End Using
+    End Sub
+
 End Class
