@@ -309,7 +309,7 @@ Public Class frmPandeoRigidezParaK
             Me.btnAceptar.Focus()
             Return True
         Else
-            pnlValoresCalculados.Visible = False
+            AnulaCalculo()
             ' This message appears on every failed recalculation, including each time a dimension
             ' box loses focus.
             MsgBox("Hay algún error en la geometría de la sección, revise los datos.", MsgBoxStyle.Critical, "Atención")

@@ -88,4 +88,20 @@ Public Class PandeoTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub RigidezConErrorEnLaGeometriaNoGuardaElEI()
+        gdblEc = 25000
+        giPandeoTipoSeccion(2, 0) = 1 : gfPandeoB(2, 0) = 0.2 : gdblPandeoH(2, 0) = 0.5 : gfPandeoEI(2, 0) = 0
+        Using dlg As New frmPandeoRigidezParaK
+            dlg.Elemento = 2
+            dlg.Eje = 0
+            dlg.Show()
+            dlg.txtB.Text = "abc"
+            Assert.Single(Responder(Nothing, Sub() Invocar(dlg, "txtB_Leave", dlg.txtB, EventArgs.Empty)))
+            dlg.btnAceptar.PerformClick()
+        End Using
+        Assert.Equal(0, gfPandeoEI(2, 0))
+        Assert.Equal(0.2, gfPandeoB(2, 0))
+    End Sub
+
 End Class
