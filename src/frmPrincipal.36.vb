@@ -722,7 +722,7 @@ Partial Public Class frmPrincipal
         Me.pnlSeccion_V.Controls.Add(Me.picMenu_V1A)
         Me.pnlSeccion_V.Controls.Add(Me.picMenu_V2)
         Me.pnlSeccion_V.Controls.Add(Me.picMenu_V2A)
-        Me.pnlSeccion_V.Location = New System.Drawing.Point(70, 40)
+        Me.pnlSeccion_V.Location = New System.Drawing.Point(4, 40)
         Me.pnlSeccion_V.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)
         Me.pnlSeccion_V.Name = "pnlSeccion_V"
         Me.pnlSeccion_V.Size = New System.Drawing.Size(180, 209)
