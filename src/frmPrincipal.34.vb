@@ -18,6 +18,7 @@ Partial Public Class frmPrincipal
         Dim sArchivo As String
         Dim bArmadurasVisible As Boolean
         Dim bDiagramaVisible As Boolean
+        Dim bCalcularBVisible As Boolean
         Dim bFlexionCircularMsg As Boolean
         Dim backGroundColor As Color
 
@@ -58,6 +59,7 @@ Partial Public Class frmPrincipal
             lblPegar_F.Visible = False
             bDiagramaVisible = btnDiagramaInteraccion_F.Visible
             btnDiagramaInteraccion_F.Visible = False
+            bCalcularBVisible = btnCalcular_B.Visible
             btnCalcular_B.Visible = False
             bFlexionCircularMsg = pnlFlexionCircularMensaje.Visible
             pnlFlexionCircularMensaje.Visible = False
@@ -93,7 +95,7 @@ Partial Public Class frmPrincipal
             btnBorrar_F.Visible = True
             lblPegar_F.Visible = bArmadurasVisible
             btnDiagramaInteraccion_F.Visible = bDiagramaVisible
-            btnCalcular_B.Visible = True
+            btnCalcular_B.Visible = bCalcularBVisible
             pnlFlexionCircularMensaje.Visible = bFlexionCircularMsg
             btnVerificar_F.Visible = True
             btnGuardar_F.Visible = True

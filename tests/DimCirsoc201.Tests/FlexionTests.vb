@@ -48,4 +48,18 @@ Public Class FlexionTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub GuardarEnUnaVigaTAisladaDejaOcultoCalcularB()
+        gsPathArchivos = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())).FullName
+        Using frm As New frmPrincipal
+            frm.Show()
+            frm.tabPrincipal.SelectedTab = frm.tabFCRectaDimensionamiento
+            Invocar(frm, "picMenu2_F_Click", frm.picMenu_F2, EventArgs.Empty)
+            frm.radVigaAislada.Checked = True
+            Assert.False(frm.btnCalcular_B.Visible)
+            Responder("Viga V1", Sub() Invocar(frm, "btnGuardar_F_Click", frm.btnGuardar_F, EventArgs.Empty))
+            Assert.False(frm.btnCalcular_B.Visible)
+        End Using
+    End Sub
+
 End Class
