@@ -113,14 +113,8 @@ Public Class frmPandeoCargas
     ''' and an empty Cm stays empty (not given).
     ''' </summary>
     Private Sub dgvCargas_CellValueChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvCargas.CellValueChanged
-        Dim sValor As String
         If e.RowIndex <> -1 Then
-            If e.ColumnIndex <> 0 AndAlso IsNumeric(dgvCargas(e.ColumnIndex, e.RowIndex).Value) Then
-                sValor = Format(Val(dgvCargas(e.ColumnIndex, e.RowIndex).Value), "0.###")
-                ' Mono raises CellValueChanged again even for an equal value, so only a different
-                ' text is written back.
-                If sValor <> dgvCargas(e.ColumnIndex, e.RowIndex).Value.ToString Then dgvCargas(e.ColumnIndex, e.RowIndex).Value = sValor
-            End If
+            If e.ColumnIndex <> 0 AndAlso IsNumeric(dgvCargas(e.ColumnIndex, e.RowIndex).Value) Then frmPrincipal.FormatearCelda(dgvCargas(e.ColumnIndex, e.RowIndex), "0.###")
             If mbEditing = True Then mbModificado = True
         End If
     End Sub

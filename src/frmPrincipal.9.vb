@@ -445,8 +445,7 @@ Partial Public Class frmPrincipal
         If e.RowIndex <> -1 Then
             ' Column 0 holds the row number and column 3 the computed areas, so neither is
             ' reformatted. Text Val cannot read becomes "0".
-            ' Mono raises CellValueChanged again when an equal value is written: write only a changed text.
-            If e.ColumnIndex <> 0 AndAlso e.ColumnIndex <> 3 AndAlso dgvEsfuerzos_F.Rows(e.RowIndex).Cells(e.ColumnIndex).Value & "" <> Format(Val(dgvEsfuerzos_F.Rows(e.RowIndex).Cells(e.ColumnIndex).Value), "0.###") Then dgvEsfuerzos_F.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = Format(Val(dgvEsfuerzos_F.Rows(e.RowIndex).Cells(e.ColumnIndex).Value), "0.###")
+            If e.ColumnIndex <> 0 AndAlso e.ColumnIndex <> 3 Then FormatearCelda(dgvEsfuerzos_F.Rows(e.RowIndex).Cells(e.ColumnIndex), "0.###")
             ' Column 3 is excluded because OcultarTodo_F(False) writes "" into column 3 of every
             ' row before it resets mbOcultarResultados_F. Reacting to those writes would call it
             ' again from inside itself.
@@ -478,8 +477,7 @@ Partial Public Class frmPrincipal
 
     Private Sub dgvEsfuerzos_V_CellValueChanged(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvEsfuerzos_V.CellValueChanged
         If e.RowIndex <> -1 Then
-            ' Mono raises CellValueChanged again when an equal value is written: write only a changed text.
-            If e.ColumnIndex <> 0 AndAlso e.ColumnIndex <> 3 AndAlso dgvEsfuerzos_V.Rows(e.RowIndex).Cells(e.ColumnIndex).Value & "" <> Format(Val(dgvEsfuerzos_V.Rows(e.RowIndex).Cells(e.ColumnIndex).Value), "0.###") Then dgvEsfuerzos_V.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = Format(Val(dgvEsfuerzos_V.Rows(e.RowIndex).Cells(e.ColumnIndex).Value), "0.###")
+            If e.ColumnIndex <> 0 AndAlso e.ColumnIndex <> 3 Then FormatearCelda(dgvEsfuerzos_V.Rows(e.RowIndex).Cells(e.ColumnIndex), "0.###")
             If e.ColumnIndex <> 3 Then
                 If mbOcultarResultados_V Then OcultarTodo_V(False)
             End If
@@ -501,8 +499,7 @@ Partial Public Class frmPrincipal
         If e.RowIndex <> -1 Then
             ' Every column except the row number is reformatted here, and any change hides the
             ' results.
-            ' Mono raises CellValueChanged again when an equal value is written: write only a changed text.
-            If e.ColumnIndex <> 0 AndAlso dgvEsfuerzos_C.Rows(e.RowIndex).Cells(e.ColumnIndex).Value & "" <> Format(Val(dgvEsfuerzos_C.Rows(e.RowIndex).Cells(e.ColumnIndex).Value), "0.###") Then dgvEsfuerzos_C.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = Format(Val(dgvEsfuerzos_C.Rows(e.RowIndex).Cells(e.ColumnIndex).Value), "0.###")
+            If e.ColumnIndex <> 0 Then FormatearCelda(dgvEsfuerzos_C.Rows(e.RowIndex).Cells(e.ColumnIndex), "0.###")
             If mbOcultarResultados_C Then OcultarTodo_C()
         End If
     End Sub
@@ -528,8 +525,7 @@ Partial Public Class frmPrincipal
 
     Private Sub dgvEsfuerzosO_CellValueChanged(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvEsfuerzos_O.CellValueChanged
         If e.RowIndex <> -1 Then
-            ' Mono raises CellValueChanged again when an equal value is written: write only a changed text.
-            If e.ColumnIndex <> 0 AndAlso dgvEsfuerzos_O.Rows(e.RowIndex).Cells(e.ColumnIndex).Value & "" <> Format(Val(dgvEsfuerzos_O.Rows(e.RowIndex).Cells(e.ColumnIndex).Value), "0.###") Then dgvEsfuerzos_O.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = Format(Val(dgvEsfuerzos_O.Rows(e.RowIndex).Cells(e.ColumnIndex).Value), "0.###")
+            If e.ColumnIndex <> 0 Then FormatearCelda(dgvEsfuerzos_O.Rows(e.RowIndex).Cells(e.ColumnIndex), "0.###")
             If mbOcultarResultados_O Then OcultarTodo_O()
         End If
     End Sub
@@ -549,13 +545,12 @@ Partial Public Class frmPrincipal
         If e.RowIndex <> -1 Then
             ' Results are hidden before the value is reformatted, for any column of the row.
             If mbOcultarResultados_V Then OcultarTodo_V(False)
-            ' Mono raises CellValueChanged again when an equal value is written: write only a changed text.
             If e.ColumnIndex = 1 Then
-                If sender.Rows(e.RowIndex).Cells(1).Value & "" <> Format(Val(sender.Rows(e.RowIndex).Cells(1).Value), "0.####") Then sender.Rows(e.RowIndex).Cells(1).Value = Format(Val(sender.Rows(e.RowIndex).Cells(1).Value), "0.####") 'diametro
+                FormatearCelda(sender.Rows(e.RowIndex).Cells(1), "0.####") 'diametro
             ElseIf e.ColumnIndex = 2 Then
                 ' "0.#0##" shows at least two and at most four decimals, so a spacing of 0.2 is
                 ' shown with two decimals.
-                If sender.Rows(e.RowIndex).Cells(2).Value & "" <> Format(Val(sender.Rows(e.RowIndex).Cells(2).Value), "0.#0##") Then sender.Rows(e.RowIndex).Cells(2).Value = Format(Val(sender.Rows(e.RowIndex).Cells(2).Value), "0.#0##") 'separacion
+                FormatearCelda(sender.Rows(e.RowIndex).Cells(2), "0.#0##") 'separacion
             End If
         End If
     End Sub
@@ -570,6 +565,12 @@ Partial Public Class frmPrincipal
                 PasteData(dgvArmaduras_V, 3)
             End With
         End If
+    End Sub
+
+    ' Mono raises CellValueChanged again when an equal value is written: write only a changed text.
+    Friend Shared Sub FormatearCelda(ByVal oCelda As DataGridViewCell, ByVal sFormato As String)
+        Dim sTexto As String = Format(Val(oCelda.Value), sFormato)
+        If oCelda.Value & "" <> sTexto Then oCelda.Value = sTexto
     End Sub
 
     Friend Shared Sub PasteData(ByRef dgv As DataGridView, ByVal iLastColToPaste As Integer)
