@@ -10,17 +10,17 @@ Partial Public Class frmPrincipal
     ''' spacing (and, for a slab, the bars per metre) read by DibujaArmaduras_F.
     ''' </summary>
     Private Sub ArmaduraMostrar_F()
-        Dim lbLosa As Boolean = (miTipoSeccion_F = 0 AndAlso chkLosaEstructural_F.Checked)
-        ' Only sections 0 and 1 have a top column, and only with compression bars. Section 2 shows
-        ' one column, per face.
-        Dim lbSuperior As Boolean = ((miTipoSeccion_F = 0 OrElse miTipoSeccion_F = 1) AndAlso Val(txtAPrimaS.Text) > 0)
+        Dim lbLosa As Boolean = (miTipoSeccion_F = CON_F_RECTANGULAR_ASIMETRICA AndAlso chkLosaEstructural_F.Checked)
+        ' Only the asymmetric sections have a top column, and only with compression bars. The doubly
+        ' reinforced one shows one column, per face.
+        Dim lbSuperior As Boolean = ((miTipoSeccion_F = CON_F_RECTANGULAR_ASIMETRICA OrElse miTipoSeccion_F = CON_F_T_ASIMETRICA) AndAlso Val(txtAPrimaS.Text) > 0)
         Dim lfAreaInferior As Double, lfAreaSuperior As Double
         Dim lfDiametro As Double, lfEstribo As Double
         Dim liBarras As Integer
 
         ' Circular section: nothing is sized per face and pnlFlexionCircularMensaje takes the middle
         ' column, so only the drawing is shown.
-        If miTipoSeccion_F = 4 Then
+        If miTipoSeccion_F = CON_F_CIRCULAR Then
             DibujaArmaduras_F()
             Exit Sub
         End If
@@ -54,7 +54,7 @@ Partial Public Class frmPrincipal
         txtTotalBarrasInferior.Text = Format(miCantidadBarrasInferiores, "")
         txtRecubrimientoEfectivoInferior.Text = Format(Math.Round(mfRecubrimientoInferiorEfectivo, 3), "0.###")
         ' Ratios as btnCalcularF_Click computes them for the required areas.
-        If miTipoSeccion_F = 2 Then
+        If miTipoSeccion_F = CON_F_RECTANGULAR_DOBLE_ARMADURA Then
             If mbTratarComoColumna Then
                 txtCuantiaInferiorEfectiva.Text = Format(Math.Round((2 * lfAreaInferior / (mf_Bw * mf_H * 100)), 2), "0.#0")
             Else
