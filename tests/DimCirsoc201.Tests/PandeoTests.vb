@@ -10,13 +10,7 @@ Public Class PandeoTests
         Dim bAgregarHabilitado As Boolean = True
         gsHabilitaciones = "00000000"
         Using frm As New frmPrincipal
-            frm.Show()
-            frm.tabPrincipal.SelectedTab = frm.tabPandeo
-            Invocar(frm, "picMenu_P1_Click", frm.picMenu_P1, EventArgs.Empty)
-            ' Esbelteces como las deja un "Aceptar" correcto de frmPandeoEsbelteces.
-            gbPandeoEjeX = True : gbPandeoEjeY = True : gbPandeoSwayX = False : gbPandeoSwayY = False
-            gfPandeoLux = 5 : gfPandeoLuy = 3 : gfPandeoKxns = 1 : gfPandeoKyns = 1
-            gbPandeoEsbeltecesOK = True
+            SeccionRectangularConEsbelteces_P(frm, "0.20", "0.40", 5)
 
             ConDialogo(Of frmPandeoCargas)(Sub() frm.btnPandroCargas_P.PerformClick(),
                                            Sub(dlg)
@@ -65,22 +59,8 @@ Public Class PandeoTests
     <Fact>
     Public Sub PandeoConMasEstadosQueLaOblicuaAvisaElAreaEfectivaReducidaPorSuPu()
         Using frm As New frmPrincipal
-            frm.Show()
-            frm.tabPrincipal.SelectedTab = frm.tabPandeo
-            Invocar(frm, "picMenu_P1_Click", frm.picMenu_P1, EventArgs.Empty)
-            frm.txtDx_P.Text = "0.40"
-            frm.txtDy_P.Text = "0.60"
-            gbPandeoEjeX = True : gbPandeoEjeY = True : gbPandeoSwayX = False : gbPandeoSwayY = False
-            gfPandeoLux = 3 : gfPandeoLuy = 3 : gfPandeoKxns = 1 : gfPandeoKyns = 1
-            gbPandeoEsbeltecesOK = True
-            ConDialogo(Of frmPandeoCargas)(Sub() frm.btnPandroCargas_P.PerformClick(),
-                                           Sub(dlg)
-                                               dlg.btnBorrar.PerformClick()
-                                               dlg.dgvCargas.Rows.Add(1)
-                                               dlg.dgvCargas.Rows(0).SetValues("1", "100", "5", "5", "5", "5", "0.6")
-                                               dlg.dgvCargas.Rows(1).SetValues("2", "300", "20", "10", "20", "10", "0.6")
-                                               dlg.btnAceptar.PerformClick()
-                                           End Sub)
+            SeccionRectangularConEsbelteces_P(frm, "0.40", "0.60", 3)
+            CargasIngresar_P(frm, {"1", "100", "5", "5", "5", "5", "0.6"}, {"2", "300", "20", "10", "20", "10", "0.6"})
             Assert.Equal(1, frm.dgvEsfuerzos_O.RowCount)
 
             Assert.Single(Responder(Nothing, Sub() frm.btnCalcular_P.PerformClick()))
@@ -91,20 +71,8 @@ Public Class PandeoTests
     <Fact>
     Public Sub ElegirOtraCantidadDelLadoYTrasCalcularVerificaLaNuevaArmadura()
         Using frm As New frmPrincipal
-            frm.Show()
-            frm.tabPrincipal.SelectedTab = frm.tabPandeo
-            Invocar(frm, "picMenu_P1_Click", frm.picMenu_P1, EventArgs.Empty)
-            frm.txtDx_P.Text = "0.20"
-            frm.txtDy_P.Text = "0.40"
-            gbPandeoEjeX = True : gbPandeoEjeY = True : gbPandeoSwayX = False : gbPandeoSwayY = False
-            gfPandeoLux = 3 : gfPandeoLuy = 3 : gfPandeoKxns = 1 : gfPandeoKyns = 1
-            gbPandeoEsbeltecesOK = True
-            ConDialogo(Of frmPandeoCargas)(Sub() frm.btnPandroCargas_P.PerformClick(),
-                                           Sub(dlg)
-                                               dlg.btnBorrar.PerformClick()
-                                               dlg.dgvCargas.Rows(0).SetValues("1", "500", "25", "20", "12", "10", "0.6")
-                                               dlg.btnAceptar.PerformClick()
-                                           End Sub)
+            SeccionRectangularConEsbelteces_P(frm, "0.20", "0.40", 3)
+            CargasIngresar_P(frm, {"1", "500", "25", "20", "12", "10", "0.6"})
             Assert.Empty(Responder(Nothing, Sub() frm.btnCalcular_P.PerformClick()))
             Dim cCalcula As DimCirsoc201_2005 = Campo(frm, "mcCalcula_P")
             Dim iAntes As Integer = Campo(frm, "miArmaduraElegida_P")
@@ -134,6 +102,33 @@ Public Class PandeoTests
         End Using
         Assert.Equal(0, gfPandeoEI(2, 0))
         Assert.Equal(0.2, gfPandeoB(2, 0))
+    End Sub
+
+    ''' <summary>
+    ''' Sección rectangular Dx x Dy en la solapa Pandeo, con las esbelteces como las deja un "Aceptar"
+    ''' correcto de frmPandeoEsbelteces (k = 1, indesplazable, lu y = 3 m).
+    ''' </summary>
+    Private Sub SeccionRectangularConEsbelteces_P(ByVal frm As frmPrincipal, ByVal sDx As String, ByVal sDy As String, ByVal fLux As Double)
+        frm.Show()
+        frm.tabPrincipal.SelectedTab = frm.tabPandeo
+        Invocar(frm, "picMenu_P1_Click", frm.picMenu_P1, EventArgs.Empty)
+        frm.txtDx_P.Text = sDx
+        frm.txtDy_P.Text = sDy
+        gbPandeoEjeX = True : gbPandeoEjeY = True : gbPandeoSwayX = False : gbPandeoSwayY = False
+        gfPandeoLux = fLux : gfPandeoLuy = 3 : gfPandeoKxns = 1 : gfPandeoKyns = 1
+        gbPandeoEsbeltecesOK = True
+    End Sub
+
+    Private Sub CargasIngresar_P(ByVal frm As frmPrincipal, ParamArray aFilas()() As String)
+        ConDialogo(Of frmPandeoCargas)(Sub() frm.btnPandroCargas_P.PerformClick(),
+                                       Sub(dlg)
+                                           dlg.btnBorrar.PerformClick()
+                                           If aFilas.Length > 1 Then dlg.dgvCargas.Rows.Add(aFilas.Length - 1)
+                                           For i = 0 To aFilas.Length - 1
+                                               dlg.dgvCargas.Rows(i).SetValues(aFilas(i))
+                                           Next
+                                           dlg.btnAceptar.PerformClick()
+                                       End Sub)
     End Sub
 
 End Class
