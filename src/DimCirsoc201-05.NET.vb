@@ -681,9 +681,9 @@ Partial Public Class DimCirsoc201_2005
                 mf_CoeficienteSeguridad = Math.Round(mf_Fi * mf_Pn / f_Pu, 3)
             End If
 
-            ' The magnitude is used, so a negative ratio from a tension load is judged by its
-            ' size.
-            If Math.Abs(mf_CoeficienteSeguridad) >= 1 Then
+            ' The signed ratio is used, so a capacity acting against the demand gives a negative
+            ' ratio and is not verified.
+            If mf_CoeficienteSeguridad >= 1 Then
                 Seccion_Circular_Verificacion = True
             Else
                 Seccion_Circular_Verificacion = False
