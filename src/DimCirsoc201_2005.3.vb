@@ -416,7 +416,7 @@ Partial Public Class DimCirsoc201_2005
             If mf_Pu > 0 Then
                 mf_Pn = mf_Pn_max
             Else
-                mf_Pn = mf_fy * fFEstrella_a_Epsilon * mi_Barras_Cantidad
+                mf_Pn = -mf_fy * fFEstrella_a_Epsilon * mi_Barras_Cantidad
             End If
             mf_Mn = 0.0
         Else
