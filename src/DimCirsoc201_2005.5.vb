@@ -81,9 +81,9 @@ Partial Public Class DimCirsoc201_2005
             ' index, so a face bar is never larger than the corner. Example: corner index 4 with 3
             ' diameters gives faces 2–4.
             iBarraLongitudinal = iBarraColumna - Me.mi_Cantidad_Diametros + 1
-            ' A negative start becomes 0. Otherwise the start is raised to the smallest allowed
+            ' A start below the smallest allowed diameter is raised to the smallest allowed
             ' diameter.
-            If iBarraLongitudinal < 0 Then iBarraLongitudinal = 0 Else If iBarraLongitudinal < Me.mi_Columnas_Menor_Diametro Then iBarraLongitudinal = Me.mi_Columnas_Menor_Diametro
+            If iBarraLongitudinal < Me.mi_Columnas_Menor_Diametro Then iBarraLongitudinal = Me.mi_Columnas_Menor_Diametro
 
             'Obtengo las 4 esquinas.
             fTemp1 = -Me.mf_Dx / 2.0# + Me.mf_Recubrimiento + fEstriboDiametro + nDiametro(iDiametro) / 2.0#
