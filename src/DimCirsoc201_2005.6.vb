@@ -374,9 +374,14 @@ Partial Public Class DimCirsoc201_2005
                     If Pu > 0 Then
                         ' Secant step on Psi, using the previous point (Limite_Inferior, previous
                         ' residual) and the current one. The step is capped at
-                        ' m_Coeficiente_Incremento with its sign kept.
-                        Delta_Psi = ((Limite_Inferior - Psi_Ini) / (fCondicion_Iterativa_Tita_Anterior - fCondicion_Iterativa_Angulo)) * fCondicion_Iterativa_Angulo
-                        If Math.Abs(Delta_Psi) > m_Coeficiente_Incremento Then
+                        ' m_Coeficiente_Incremento with its sign kept. Equal residuals keep the
+                        ' previous direction.
+                        If fCondicion_Iterativa_Tita_Anterior <> fCondicion_Iterativa_Angulo Then
+                            Delta_Psi = ((Limite_Inferior - Psi_Ini) / (fCondicion_Iterativa_Tita_Anterior - fCondicion_Iterativa_Angulo)) * fCondicion_Iterativa_Angulo
+                            If Math.Abs(Delta_Psi) > m_Coeficiente_Incremento Then
+                                Delta_Psi = m_Coeficiente_Incremento * Math.Sign(Delta_Psi)
+                            End If
+                        Else
                             Delta_Psi = m_Coeficiente_Incremento * Math.Sign(Delta_Psi)
                         End If
                     Else
@@ -541,8 +546,12 @@ Partial Public Class DimCirsoc201_2005
 
                 ' Secant step on the angle residual, using the previous and current angles. The
                 ' step is capped at Tol_Newton.
-                Incremento_Angulo = ((fAngulo_Incremento_Anterior - fAngulo_Incremento) / (fCondicion_Iterativa_Angulo_Anterior - Angulo_Mux_Mn_Desplazado)) * Angulo_Mux_Mn_Desplazado
-                If Math.Abs(Incremento_Angulo) > Tol_Newton Then
+                If fCondicion_Iterativa_Angulo_Anterior <> Angulo_Mux_Mn_Desplazado Then
+                    Incremento_Angulo = ((fAngulo_Incremento_Anterior - fAngulo_Incremento) / (fCondicion_Iterativa_Angulo_Anterior - Angulo_Mux_Mn_Desplazado)) * Angulo_Mux_Mn_Desplazado
+                    If Math.Abs(Incremento_Angulo) > Tol_Newton Then
+                        Incremento_Angulo = Tol_Newton * Math.Sign(Incremento_Angulo)
+                    End If
+                Else
                     Incremento_Angulo = Tol_Newton * Math.Sign(Incremento_Angulo)
                 End If
 
@@ -603,7 +612,7 @@ Partial Public Class DimCirsoc201_2005
 
             End If
 
-            If Math.Abs(mf_CoeficienteSeguridad) >= 1 Then
+            If mf_CoeficienteSeguridad >= 1 Then
                 Seccion_Rectangular_Verificacion_Oblicua = True
             Else
                 Seccion_Rectangular_Verificacion_Oblicua = False
