@@ -32,6 +32,7 @@ Partial Public Class DimCirsoc201_2005
         Dim Cbas As Double 'Coeficiente de proporcionalidad del tetraedo a sumar o restar, de la poligonal original
         Dim i As Integer 'Puntero
         Dim vd As Double
+        Dim vdRef As Double 'Distancia al eje neutro de la barra de referencia usada para ubicarlo
 
         ' Coordenadas de los vértices del rectángulo de hormigón
         Dim X1 As Double
@@ -212,6 +213,9 @@ Partial Public Class DimCirsoc201_2005
                 ' -0.001 give yEN2 - 0.5·(yEN1 - yEN2).
                 mf_Eje_Neutro_Ordenada = yEN2 - Abs(f_Epsilon_s / (f_Epsilon_c - f_Epsilon_s)) * (yEN1 - yEN2)
             End If
+            ' Same distance as Vdist of the bar the axis was set through (the loops below pick the
+            ' next reference bar, and this one may lie beyond the bars of the current layout).
+            If Math.Abs(fGama + PI_Medios) > 1 * 10 ^ -6 Then vdRef = (yEN2 - mf_Eje_Neutro_Ordenada) * COSgama Else vdRef = yEN2 - mf_Eje_Neutro_Ordenada
 
             ' Calculo para el caso donde la fibra más comprimida no sea paralela al eje Y  
             If Math.Abs(fGama + PI_Medios) > 1 * 10 ^ -6 Then
@@ -456,7 +460,7 @@ Partial Public Class DimCirsoc201_2005
                     ' Strain is proportional to the signed distance from the neutral axis, scaled
                     ' so the reference bar gets f_Epsilon_s. Example: reference Vdist = -0.35 and
                     ' εs = 0.005, so a bar at Vdist = 0.05 gets -0.000714 (compression).
-                    epsilon = f_Epsilon_s * Vdist(i) / Vdist(mi_Barra_Mas_Traccionada)
+                    epsilon = f_Epsilon_s * Vdist(i) / vdRef
                 Else
                     ' When εs is about zero the axis runs through the reference bar and its Vdist
                     ' is about zero, so dividing by it would give 0/0. The concrete strain at
