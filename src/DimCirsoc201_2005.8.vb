@@ -100,6 +100,7 @@ Partial Public Class DimCirsoc201_2005
             ' f_Centro_Y_Real is still zero here, so in this branch the concrete adds axial force
             ' but no moment.
             mf_MnX = mf_Cc * f_Centro_Y_Real
+            mf_MnY = 0
             mf_Cs = 0
             mf_Ts = 0
             For i = 0 To mi_Barras_Cantidad_Total(mi_Armadura_Actual) - 1
