@@ -100,7 +100,7 @@ Partial Public Class frmPrincipal
                     For fila = 0 To n
                         ' The layer label in column 0 is required because every later message
                         ' names the layer by it.
-                        If dgvArmaduras_V.Rows(fila).Cells(0).Value.ToString = "" Then
+                        If Convert.ToString(dgvArmaduras_V.Rows(fila).Cells(0).Value) = "" Then
                             dgvArmaduras_V.CurrentCell = dgvArmaduras_V.Item(0, fila)
                             MsgBox("Debe ingresarse algún valor para la posición del nivel de armadura que se mostrará.", MsgBoxStyle.Critical, "Atención")
                             Return False
@@ -623,7 +623,7 @@ Partial Public Class frmPrincipal
         pnlEsfuerzos_V.Visible = True
         pnlArmaduras_V.Visible = True
         pnlColumnaViga_V.Visible = True
-        pnlColumnaViga_F.Top = 133
+        pnlColumnaViga_V.Top = 133
         ' The cover d' is hidden here, although ChequearDatos_V still requires it to be a positive
         ' number.
         lblDPrima_V.Visible = False
