@@ -70,8 +70,8 @@ Public Class Math3D
     ''' </summary>
     Public Shared Function RotateX(ByVal points3D(,) As Point3D, ByVal degrees As Double) As Point3D(,)
 
-        For i As Integer = 0 To UBound(points3D, 1) - 1
-            For j As Integer = 0 To UBound(points3D, 2) - 1
+        For i As Integer = 0 To UBound(points3D, 1)
+            For j As Integer = 0 To UBound(points3D, 2)
 
                 points3D(i, j) = RotateX(points3D(i, j), degrees)
 
@@ -84,8 +84,8 @@ Public Class Math3D
 
     Public Shared Function RotateY(ByVal points3D(,) As Point3D, ByVal degrees As Double) As Point3D(,)
 
-        For i As Integer = 0 To UBound(points3D, 1) - 1
-            For j As Integer = 0 To UBound(points3D, 2) - 1
+        For i As Integer = 0 To UBound(points3D, 1)
+            For j As Integer = 0 To UBound(points3D, 2)
 
                 points3D(i, j) = RotateY(points3D(i, j), degrees)
 
@@ -98,8 +98,8 @@ Public Class Math3D
 
     Public Shared Function RotateZ(ByVal points3D(,) As Point3D, ByVal degrees As Double) As Point3D(,)
 
-        For i As Integer = 0 To UBound(points3D, 1) - 1
-            For j As Integer = 0 To UBound(points3D, 2) - 1
+        For i As Integer = 0 To UBound(points3D, 1)
+            For j As Integer = 0 To UBound(points3D, 2)
 
                 points3D(i, j) = RotateZ(points3D(i, j), degrees)
 
@@ -112,8 +112,8 @@ Public Class Math3D
 
     Public Shared Function Translate(ByVal points3D(,) As Point3D, ByVal oldOrigin As Point3D, ByVal newOrigin As Point3D) As Point3D(,)
 
-        For i As Integer = 0 To UBound(points3D, 1) - 1
-            For j As Integer = 0 To UBound(points3D, 2) - 1
+        For i As Integer = 0 To UBound(points3D, 1)
+            For j As Integer = 0 To UBound(points3D, 2)
 
                 points3D(i, j) = Translate(points3D(i, j), oldOrigin, newOrigin)
 
