@@ -162,6 +162,12 @@ Friend Class Surface
         bounds.Height = bounds.Height + drawOrigin.Y
         baseImage = New Bitmap(bounds.Width, bounds.Height)
         Gr_base = Graphics.FromImage(baseImage)
+        Dim minX As Single = projectionPoints(0, 0).X, minY As Single = projectionPoints(0, 0).Y
+        For Each p As PointF In projectionPoints
+            minX = Math.Min(minX, p.X)
+            minY = Math.Min(minY, p.Y)
+        Next
+        Gr_base.TranslateTransform(drawOrigin.X - minX, drawOrigin.Y - minY)
 
 
         For index1 As Integer = 0 To UBound(projectionPoints, 1)
