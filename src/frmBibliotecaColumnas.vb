@@ -571,7 +571,9 @@ Public Class frmBibliotecaColumnas
     ''' </summary>
     Private Sub DibujaSeccionArmaduras()
         Dim bmp As New Bitmap(picArmados.Width, picArmados.Height)
+        Dim imagenAnterior As Image = picArmados.Image
         picArmados.Image = bmp
+        If imagenAnterior IsNot Nothing Then imagenAnterior.Dispose()
         Dim G As Graphics = Graphics.FromImage(bmp)
         G.Clear(Color.White)
         big_G = G
@@ -623,26 +625,38 @@ Public Class frmBibliotecaColumnas
             ' matches none keeps the diameter and colour of the previous bar.
             If fArea = 0.000113 Then
                 iDiametroBarra = 12
+                pen.Dispose()
+                If brush IsNot Nothing Then brush.Dispose()
                 pen = New Pen(Color.Brown, 0)
                 brush = New SolidBrush(Color.Brown)
             ElseIf fArea = 0.000201 Then
                 iDiametroBarra = 16
+                pen.Dispose()
+                If brush IsNot Nothing Then brush.Dispose()
                 pen = New Pen(Color.Green, 0)
                 brush = New SolidBrush(Color.Green)
             ElseIf fArea = 0.000314 Then
                 iDiametroBarra = 20
+                pen.Dispose()
+                If brush IsNot Nothing Then brush.Dispose()
                 pen = New Pen(Color.Blue, 0)
                 brush = New SolidBrush(Color.Blue)
             ElseIf fArea = 0.000491 Then
                 iDiametroBarra = 25
+                pen.Dispose()
+                If brush IsNot Nothing Then brush.Dispose()
                 pen = New Pen(Color.Red, 0)
                 brush = New SolidBrush(Color.Red)
             ElseIf fArea = 0.000804 Then
                 iDiametroBarra = 32
+                pen.Dispose()
+                If brush IsNot Nothing Then brush.Dispose()
                 pen = New Pen(Color.Purple, 0)
                 brush = New SolidBrush(Color.Purple)
             ElseIf fArea = 0.001257 Then
                 iDiametroBarra = 40
+                pen.Dispose()
+                If brush IsNot Nothing Then brush.Dispose()
                 pen = New Pen(Color.Yellow, 0)
                 brush = New SolidBrush(Color.Yellow)
             End If
@@ -653,6 +667,9 @@ Public Class frmBibliotecaColumnas
             big_G.DrawEllipse(pen, P.X, P.Y, iDiametroBarra, iDiametroBarra)
             big_G.FillEllipse(brush, P.X, P.Y, iDiametroBarra, iDiametroBarra)
         Next
+        pen.Dispose()
+        If brush IsNot Nothing Then brush.Dispose()
+        G.Dispose()
         picArmados.Visible = True
         picArmados.Refresh()
 
