@@ -1127,10 +1127,12 @@ Public Class frmCalculoKNS
 
     ''' <summary>
     ''' mbCalculado is set only by a finished calculation or by one of the three ideal cases.
+    ''' OK is set when that holds, or an ideal case is shown, and K is still in the label.
     ''' Otherwise the form closes without setting OK, and K is not read from the label.
     ''' </summary>
     Private Sub btnAceptar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAceptar.Click
-        If mbCalculado = True Then
+        If (mbCalculado = True Or miCaso = CON_BIARTICULADA Or miCaso = CON_EMPOTRADA_ARTICULADA Or miCaso = CON_EMPOTRADA_EMPOTRADA) _
+        And lblK.Text <> "" Then
             mfK = Val(lblK.Text)
             Me.DialogResult = Windows.Forms.DialogResult.OK
         End If
