@@ -183,7 +183,7 @@ Public Class frmDiagramaInteraccion
         If mbSolicitaciones Then
             Chart1.Series("Solicitaciones").LegendText = "Solicitaciones"
         End If
-        If Not mbVerificacion Then
+        If mbVerificacion Then
             Chart1.Series("ResistenciasVerificacion").LegendText = "Valor de verificación"
         End If
 
@@ -866,6 +866,11 @@ Public Class frmDiagramaInteraccion
     Private Sub chkResistenciasVerificacion_CheckedChanged(sender As Object, e As EventArgs) Handles chkResistenciasVerificacion.CheckedChanged
         If mbActualizar Then
             CargarResistenciasVerificacion(chkResistenciasVerificacion.Checked)
+            If chkResistenciasVerificacion.Checked Then
+                Chart1.Series("ResistenciasVerificacion").Points(1).MarkerStyle = DataVisualization.Charting.MarkerStyle.Square
+                Chart1.Series("ResistenciasVerificacion").Points(1).Label = Format(mfResistenciasVerificacion(0, 1), "") + "; " _
+                                                                            + Format(mfResistenciasVerificacion(1, 1), "")
+            End If
         End If
     End Sub
 
