@@ -6,6 +6,6 @@ Public Class frmHelp
 
     Private Sub frmHelp_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Starts with focus on the exit button rather than the help text.
-        btnCancelar.Focus()
+        btnCancelar.Select()
     End Sub
 End Class
