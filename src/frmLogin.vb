@@ -225,6 +225,7 @@ Public Class frmLogin
         'Muestro mensaje
         MensajeMuestra("Enviando información...")
 
+        Try
         'Primera llamada al webservice desde el programa cliente
         If Me.mCaltaNiaClient.Calcular(Me.mcDatosCliente, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing) Then
             'Oculto mensaje
@@ -238,6 +239,12 @@ Public Class frmLogin
                     MsgBox("Se ha interrumpido el proceso de recuperación de datos", MsgBoxStyle.Information, "Atención")
                     Exit Sub
                 End If
+                For Each sCaracter In sPassword.ToCharArray
+                    If Not ((Asc(sCaracter) >= 48 And Asc(sCaracter) <= 57) Or (Asc(sCaracter) >= 65 And Asc(sCaracter) <= 90) Or (Asc(sCaracter) >= 97 And Asc(sCaracter) <= 122)) Then
+                        MsgBox("Por favor revise los caracteres ingresados en la contraseña. Solo debe utilizar letras y números, sin espacios ni caracteres especiales.", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Error en el ingreso de datos")
+                        Exit Sub
+                    End If
+                Next
                 If Not ValidarPassword(sPassword) Then
                     MsgBox("La contraseña debe contener: " & vbCrLf &
                            "    - Entre 6 y 20 caracteres" & vbCrLf &
@@ -279,6 +286,11 @@ Public Class frmLogin
             'En el caso que los datos ingresados sean incorrectos el webservice me devuelve esta información
             MsgBox(mcDatosCliente.Mensaje, CInt(mcDatosCliente.EstiloMensaje), mcDatosCliente.TituloMensaje)
         End If
+        Catch ex As Exception
+            'Oculto mensaje
+            MensajeOculta()
+            MsgBox("Hubo un problema de conexión o procesamiento, por favor intente nuevamente o comuníquese con el Área de Soporte (soporte@software.example)." & vbCrLf & vbCrLf & "Mensaje de error: " & ex.Message, MsgBoxStyle.Critical, "Error de conexión")
+        End Try
     End Sub
 #End Region
 
@@ -294,7 +306,7 @@ Public Class frmLogin
     '   https://blogs.msdn.microsoft.com/jahorton/2006/01/21/password-strength-using-regularexpressionvalidators/
     Private Function ValidarPassword(sPass) As Boolean
         Dim oObjExp : oObjExp = CreateObject("vbscript.regexp")
-        oObjExp.Pattern = "^.*(?=.{6,20})(?=.*\d)(?=.*[a-z])(?=.*[A-Z]).*$"
+        oObjExp.Pattern = "^(?=.{6,20}$)(?=.*\d)(?=.*[a-z])(?=.*[A-Z]).*$"
         ValidarPassword = oObjExp.Test(sPass)
         oObjExp = Nothing
     End Function
