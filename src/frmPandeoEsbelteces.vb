@@ -58,13 +58,17 @@ Public Class frmPandeoEsbelteces
         'Si-No desplazable
         If Main.gbPandeoSwayX = True Then
             ' While mbEditing is False the radSwayX handler skips its visibility change, so k (s)
-            ' keeps its designer state (hidden).
+            ' is shown here.
             radSwayX.Checked = True
+            lblKxs.Visible = True
+            txtKxs.Visible = True
         Else
             radSwayX.Checked = False
         End If
         If Main.gbPandeoSwayY = True Then
             radSwayY.Checked = True
+            lblKys.Visible = True
+            txtKys.Visible = True
         Else
             radSwayY.Checked = False
         End If
