@@ -278,6 +278,7 @@ Partial Public Class frmPrincipal
                     While miDiametroBarrasInferiores <= 9
                         ' R o U/Z
                         miCantidadBarrasInferiores = Math.Ceiling(Val(txtAs.Text) / 10000 / mf_Barras_Comerciales_Areas(miDiametroBarrasInferiores))
+                        If miCantidadBarrasInferiores < 2 Then miCantidadBarrasInferiores = 2
                         mfSeparacionMinimaArmaduraInferior = mcCalcula_F.SeparacionLibreMinimaFlexionMismaCapa(mf_Barras_Comerciales_Diametros(miDiametroBarrasInferiores))
                         miCantidadMaximaCapaInferior = Math.Floor((mf_Bw - 2 * mfRecubrimientoF - 2 * mfDiametroEstriboF - mfDiametroMandrilDoblado + mfSeparacionMinimaArmaduraInferior) / (mfDeltaAletas * mf_Barras_Comerciales_Diametros(miDiametroBarrasInferiores) + mfSeparacionMinimaArmaduraInferior))
 
@@ -292,9 +293,11 @@ Partial Public Class frmPrincipal
                             End If
 
                             If miCantidadCapasInferior < liCapasMinimas OrElse mf_Barras_Comerciales_Areas(miDiametroBarrasInferiores) * miCantidadBarrasInferiores < lfAreaMinima Then
-                                liCapasMinimas = miCantidadCapasInferior
-                                liDiametroElegido = miDiametroBarrasInferiores
-                                lfAreaMinima = mf_Barras_Comerciales_Areas(liDiametroElegido) * miCantidadBarrasInferiores
+                                If lfSeparacionCalculada <= mfSeparacionMaxima Then
+                                    liCapasMinimas = miCantidadCapasInferior
+                                    liDiametroElegido = miDiametroBarrasInferiores
+                                    lfAreaMinima = mf_Barras_Comerciales_Areas(liDiametroElegido) * miCantidadBarrasInferiores
+                                End If
                             End If
                         End If
                         miDiametroBarrasInferiores += 1
