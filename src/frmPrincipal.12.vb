@@ -264,6 +264,7 @@ Partial Public Class frmPrincipal
                     Else
                         'Separación máxima (Art. 10.9.3.3)
                         mfSeparacionMaxima = mf_Barra_Sep_Max_Columnas
+                        mfSeparacionArmaduraInferior = Math.Round(PI * ((Val(txtH_F.Text) - Val(txtDPrima_F.Text)) - ((mfDeltaAletas * mf_Barras_Comerciales_Diametros(miDiametroBarrasInferiores)) / 2)) / miCantidadBarrasInferiores, 3)
                         If mfSeparacionArmaduraInferior > mfSeparacionMaxima Then
                             ' Bars are recounted so that no gap exceeds the maximum, rounded up
                             ' and then made even.
