@@ -1711,6 +1711,7 @@ segundociclo:
         ' ShowDialog blocks until the diagram window closes; all arrays are handed over by
         ' reference beforehand.
         oDiagrama.ShowDialog() ' Muestra el Diagrama.
+        oDiagrama.Dispose()
         oDiagrama = Nothing
 
     End Sub
