@@ -1574,7 +1574,7 @@ Partial Public Class frmPrincipal
 
                 If dEdeformacionArmadura_Acero = 99999999 Then Exit Do
                 If dEdeformacionHormigonExtremoComprimido < 0.005 Then
-                    dEdeformacionHormigonExtremoComprimido += dDeltaDEpsilonCu
+                    dEdeformacionHormigonExtremoComprimido = Math.Round(dEdeformacionHormigonExtremoComprimido + dDeltaDEpsilonCu, 5)
                 Else
                     If Math.Abs(dEdeformacionHormigonExtremoComprimido - oMecanica_Calculo_Auxiliar.Epsilon_s_Max) < 0.000001 Then
                         dEdeformacionHormigonExtremoComprimido += 0.1
@@ -1704,6 +1704,7 @@ Partial Public Class frmPrincipal
 
         ' ShowDialog blocks until the diagram window is closed.
         frmDiagInteraccion.ShowDialog()
+        frmDiagInteraccion.Dispose()
         frmDiagInteraccion = Nothing
 
     End Sub
