@@ -104,7 +104,7 @@ Partial Public Class frmPrincipal
             ' A larger moment at d puts the maximum between b and c, so a is dropped. The moment
             ' already known at d moves to A, so only one section evaluation is needed per pass.
             If (fMomenD > fMomenA) Then
-                Dim fEpsilon_se As Double = 0.61803399 * fEpsilon_sb + 0.38196600999999997 * fEpsilon_sc
+                Dim fEpsilon_se As Double = 0.61803399 * fEpsilon_sd + 0.38196600999999997 * fEpsilon_sc
                 fEpsilon_sa = fEpsilon_sb
                 fEpsilon_sb = fEpsilon_sd
                 fEpsilon_sd = fEpsilon_se
@@ -131,7 +131,7 @@ Partial Public Class frmPrincipal
             Else
                 ' The maximum lies between a and d, so c is dropped and the moment known at b
                 ' moves to D.
-                Dim fEpsilon_se As Double = 0.61803399 * fEpsilon_sd + 0.38196600999999997 * fEpsilon_sa
+                Dim fEpsilon_se As Double = 0.61803399 * fEpsilon_sb + 0.38196600999999997 * fEpsilon_sa
                 fEpsilon_sc = fEpsilon_sd
                 fEpsilon_sd = fEpsilon_sb
                 fEpsilon_sb = fEpsilon_se
@@ -745,8 +745,8 @@ Partial Public Class frmPrincipal
         Next k
 
         ' Shorter meridians are padded by repeating their last point so the chart gets rows of
-        ' equal length. Meridian 0 is not padded.
-        For k = 1 To CInt(90 / fDifAngular)
+        ' equal length.
+        For k = 0 To CInt(90 / fDifAngular)
             For i = 0 To iIdxFin
                 If IsNothing(Punto_3D(k, i)) Then
                     Punto_3D(k, i) = Punto_3D(k, i - 1)
@@ -839,6 +839,7 @@ Partial Public Class frmPrincipal
 
         frmSuperficie.ShowDialog()
 
+        frmSuperficie.Dispose()
         frmSuperficie = Nothing
 
     End Sub
