@@ -122,8 +122,8 @@ Partial Public Class frmPrincipal
         lblEsquina_O.Text = "Esquina"
         ToolTip1.SetToolTip(lblEsquina_O, "Armadura de esquina (cantidad total y diámetro)")
 
-        dgvEsfuerzos_F.Columns(2).ToolTipText = "Momento flexor en X mayorado (se toma siempre positivo: compresión en el borde de Y positivo)"
-        dgvEsfuerzos_F.Columns(3).ToolTipText = "Momento flexor en Y mayorado (se toma siempre positivo: compresión en el borde de X positivo)"
+        dgvEsfuerzos_O.Columns(2).ToolTipText = "Momento flexor en X mayorado (se toma siempre positivo: compresión en el borde de Y positivo)"
+        dgvEsfuerzos_O.Columns(3).ToolTipText = "Momento flexor en Y mayorado (se toma siempre positivo: compresión en el borde de X positivo)"
 
     End Sub
 
@@ -283,8 +283,8 @@ Partial Public Class frmPrincipal
         lblEsquina_O.Text = "Barras"
         ToolTip1.SetToolTip(lblEsquina_O, "Barras (cantidad total y diámetro)")
 
-        dgvEsfuerzos_F.Columns(2).ToolTipText = "Momento flexor en X mayorado (se toma siempre positivo: compresión en el borde de Y positivo)"
-        dgvEsfuerzos_F.Columns(3).ToolTipText = "Momento flexor en Y mayorado (se toma siempre positivo: compresión en el borde de X positivo)"
+        dgvEsfuerzos_O.Columns(2).ToolTipText = "Momento flexor en X mayorado (se toma siempre positivo: compresión en el borde de Y positivo)"
+        dgvEsfuerzos_O.Columns(3).ToolTipText = "Momento flexor en Y mayorado (se toma siempre positivo: compresión en el borde de X positivo)"
 
     End Sub
 
