@@ -196,7 +196,7 @@ Partial Public Class frmPrincipal
     ''' <summary>
     ''' Checks each load row of dgvEsfuerzos_V with armadura 0 and finds the row with the smallest
     ''' safety coefficient magnitude. That row is then re-run so the calculator's result fields
-    ''' describe it. Always returns True.
+    ''' describe it. Returns False when no row was chosen, True otherwise.
     ''' </summary>
     Private Function Verificacion_V() As Boolean
         Dim Pu As Double
@@ -280,6 +280,7 @@ Partial Public Class frmPrincipal
         'Cuando se termina todo el ciclo anterior, se conoce cuál fue el renglón de esfuerzos más desfavorable y se lo
         'verifica nuevamente, porque las variables de resultados fueron sobreescritas. Al final quedan con los datos
         'del más desfavorable.
+        If miEstadoMasDesfavorable_V = -1 Then Return False
         Pu = Val(dgvEsfuerzos_V.Rows(miEstadoMasDesfavorable_V).Cells(1).Value) / 1000
         Mux = Val(dgvEsfuerzos_V.Rows(miEstadoMasDesfavorable_V).Cells(2).Value) / 1000
 
