@@ -61,9 +61,8 @@ Partial Public Class frmPrincipal
         End If
         cboLadoXCantidad_O.Text = Format(2 * iBarrasIniciales, "")
 
-        ' mbActualizar_O becomes True again only when the verification passes. After a ratio
-        ' failure it stays False.
-        If Oblicua_Verificacion_O() Then mbActualizar_O = True
+        Oblicua_Verificacion_O()
+        mbActualizar_O = True
 
     End Sub
 
@@ -92,7 +91,7 @@ Partial Public Class frmPrincipal
         cboLadoXCantidad_P.Text = Format(2 * iBarrasIniciales, "")
 
         Pandeo_Verificacion_P()
-        ' Unlike the _O variant, this flag is restored whatever the verification returns.
+        ' As in the _O variant, this flag is restored whatever the verification returns.
         mbActualizar_P = True
     End Sub
 
@@ -118,7 +117,8 @@ Partial Public Class frmPrincipal
         End If
         cboLadoYCantidad_O.Text = Format(2 * iBarrasIniciales, "")
 
-        If Oblicua_Verificacion_O() Then mbActualizar_O = True
+        Oblicua_Verificacion_O()
+        mbActualizar_O = True
 
     End Sub
 
@@ -211,8 +211,8 @@ Partial Public Class frmPrincipal
 
         txtCuantia_O.Text = Format(Round(fEsfuerzoNormal * 100, 2), "0.#0")
         ' Ratio limits, first match wins: the user minimum applies only when mbArmaduraMinima is
-        ' False, and mbAreaEfectivaReducida lowers the floor to 0.005. The 1% minimum and the user
-        ' maximum are tested only when neither of those applies.
+        ' False, and mbAreaEfectivaReducida lowers the floor to 0.005. The 1% minimum is tested only
+        ' when neither of those applies; the user maximum also with mbAreaEfectivaReducida.
         If (Not mbArmaduraMinima) AndAlso fEsfuerzoNormal < mcCalcula_O.Columnas_Cuantia_Minima_Usuario Then
             bSeguir = True
             lblArmadurasMensaje_O.Text = "No cumple cuantía mínima de diseño"
@@ -222,6 +222,10 @@ Partial Public Class frmPrincipal
                 bSeguir = True
                 lblArmadurasMensaje_O.Text = "No cumple cuantía mínima según Art. 10.8.4."
                 sMsg = "Las armaduras elegidas no cumplen la cuantía mínima según Art. 10.8.4."
+            ElseIf fEsfuerzoNormal > mf_Columnas_Cuantia_Maxima_Usuario Then
+                bSeguir = True
+                lblArmadurasMensaje_O.Text = "No cumple cuantía máxima de diseño"
+                sMsg = "Las armaduras elegidas no cumplen la cuantía máxima de diseño definida en " & Format(mcCalcula_O.Columnas_Cuantia_Maxima_Usuario * 100, "0.#0") & "%." & vbCrLf & "Si quiere modificar este valor haga click en el botón 'Armaduras' y genere una nueva biblioteca de armado de columnas."
             End If
         Else
             If mbArmaduraMinima AndAlso fEsfuerzoNormal < CON_COLUMNAS_CUANTIA_MINIMA Then
@@ -277,7 +281,11 @@ Partial Public Class frmPrincipal
         Next
         #End Region
 
-        If miArmaduraElegida_O = -1 Then MsgBox("Error")
+        If miArmaduraElegida_O = -1 Then
+            MsgBox("Error")
+            lblCalculando_O.Visible = False
+            Return False
+        End If
 
         ' Inicializar extremos ------------------------------------- SET
         mcCalcula_O.Armadura_Actual = miArmaduraElegida_O
@@ -363,6 +371,10 @@ Partial Public Class frmPrincipal
         Dim sMsg As String
 
         ' Seleccionar el estado más perjudicial para el elemento
+        If miEstadoMasDesfavorable_O = -1 Then
+            lblCalculando_O.Visible = False
+            Exit Sub
+        End If
         dgvEsfuerzos_O.Rows(miEstadoMasDesfavorable_O).Selected = True
         dgvEsfuerzos_O.CurrentCell = dgvEsfuerzos_O.Rows(miEstadoMasDesfavorable_O).Cells(0)
         dgvEsfuerzos_O.FirstDisplayedScrollingRowIndex = miEstadoMasDesfavorable_O
@@ -429,8 +441,8 @@ Partial Public Class frmPrincipal
                     lblCoef_O.Text = "ΦPn/Pu = ΦMn/Mu ="
                 End If
             End If
-            txtPn_O.Text = Format(System.Math.Round(mfFi * mcCalcula_O.Pn * 1000, 2), "0.#0")
-            txtMn_O.Text = Format(System.Math.Abs(System.Math.Round(mfFi * mcCalcula_O.Mn * 1000, 2)), "0.#0")
+            txtPn_O.Text = Format(System.Math.Round(mfFi * mf_Pn * 1000, 2), "0.#0")
+            txtMn_O.Text = Format(System.Math.Abs(System.Math.Round(mfFi * mf_Mn * 1000, 2)), "0.#0")
             txtCoef_O.Text = Format(System.Math.Round(System.Math.Abs(mfCoefSeguridadMasDesfavorable_O), 2), "0.#0")
             ' The test uses the rounded text, so a coefficient of 0.996 shows "1.00" and passes.
             If Val(txtCoef_O.Text) < 1 Then
