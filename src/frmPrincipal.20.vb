@@ -7,7 +7,8 @@ Partial Public Class frmPrincipal
 #Region "Pandeo"
     ''' <summary>
     ''' Checks the chosen bars against the ratio limits. It then runs every load state and keeps the
-    ''' one with the smallest safety coefficient. It returns False only when a ratio limit fails. A
+    ''' one with the smallest safety coefficient. It returns False only when a ratio limit fails or
+    ''' the chosen bars match no library entry. A
     ''' state that fails the strength or slenderness check still ends in True, and the governing
     ''' section is shown.
     ''' </summary>
@@ -68,8 +69,8 @@ Partial Public Class frmPrincipal
         txtCuantia_P.Text = Format(Round(dAreaTotal * 100, 2), "0.#0")
 
         ' Select Case True runs only the first case that is true, so the order of the cases
-        ' matters. When mbAreaEfectivaReducida is set, only the 0.005 limit is tested, and the
-        ' maximum-ratio case is reached only if no earlier case matched.
+        ' matters. When mbAreaEfectivaReducida is set, the 0.005 limit and the user maximum are
+        ' tested inside that case, and the maximum-ratio case is reached only if no earlier case matched.
         Select Case True
             Case Not mbArmaduraMinima AndAlso dAreaTotal < mf_Columnas_Cuantia_Minima_Usuario
                 bProblemas = True
@@ -80,6 +81,10 @@ Partial Public Class frmPrincipal
                     bProblemas = True
                     lblArmadurasMensaje_P.Text = "No cumple cuantía mínima según Art. 10.8.4."
                     sMensaje = "Las armaduras elegidas no cumplen la cuantía mínima según Art. 10.8.4."
+                ElseIf dAreaTotal > mf_Columnas_Cuantia_Maxima_Usuario Then
+                    bProblemas = True
+                    lblArmadurasMensaje_P.Text = "No cumple cuantía máxima de diseño"
+                    sMensaje = "Las armaduras elegidas no cumplen la cuantía máxima de diseño definida en " & Format(mf_Columnas_Cuantia_Maxima_Usuario * 100, "0.#0") & "%." & vbCrLf & "Si quiere modificar este valor haga click en el botón 'Armaduras' y genere una nueva biblioteca de armado de columnas."
                 End If
             Case mbArmaduraMinima AndAlso dAreaTotal < CON_COLUMNAS_CUANTIA_MINIMA       'Si esta activa la opcion 10.9.1 en opciones
                 bProblemas = True
@@ -128,6 +133,7 @@ Partial Public Class frmPrincipal
 
         If miArmaduraElegida_P = -1 Then
             MsgBox("Error")
+            Return False
 
         End If
         mcCalcula_P.Armadura_Actual = miArmaduraElegida_P
@@ -158,6 +164,7 @@ Partial Public Class frmPrincipal
                 If Not bOK Then
                     miEstadoMasDesfavorable_P = i
                     iTop1_Bottom0 = 0
+                    iTop1_Bottom0_Elegido = iTop1_Bottom0
                     Exit For
                 Else
                     fCoefSeguridadAux = mcCalcula_P.CoeficienteSeguridad
@@ -173,6 +180,7 @@ Partial Public Class frmPrincipal
                 If Not bOK Then
                     miEstadoMasDesfavorable_P = i
                     iTop1_Bottom0 = 1
+                    iTop1_Bottom0_Elegido = iTop1_Bottom0
                     Exit For
                 Else
                     ' Of the two passing ends, the one with the smaller coefficient is kept as the
@@ -327,6 +335,7 @@ Partial Public Class frmPrincipal
                     mbActualizar_O = True
                     Exit Sub
                 End If
+                mbActualizar_O = True
             Else
                 Oblicua_Verificacion_O()
             End If
@@ -347,6 +356,7 @@ Partial Public Class frmPrincipal
                     mbActualizar_O = True
                     Exit Sub
                 End If
+                mbActualizar_O = True
             Else
                 Oblicua_Verificacion_O()
             End If
@@ -364,6 +374,7 @@ Partial Public Class frmPrincipal
                 mbActualizar_O = False
                 cboLadoYDiametro_O.Text = cboLadoXDiametro_O.Text
                 DiametroLadoXCambia_O(CType(Val(cboEsquinaDiametro_O.Text), Integer), CType(Val(cboLadoXDiametro_O.Text), Integer))
+                mbActualizar_O = True
             Else
                 DiametroLadoXCambia_O(CType(Val(cboEsquinaDiametro_O.Text), Integer), CType(Val(cboLadoXDiametro_O.Text), Integer))
             End If
@@ -381,6 +392,7 @@ Partial Public Class frmPrincipal
                 mbActualizar_O = False
                 cboLadoXDiametro_O.Text = cboLadoYDiametro_O.Text
                 DiametroLadoYCambia_O(CType(Val(cboEsquinaDiametro_O.Text), Integer), CType(Val(cboLadoYDiametro_O.Text), Integer))
+                mbActualizar_O = True
             Else
                 DiametroLadoYCambia_O(CType(Val(cboEsquinaDiametro_O.Text), Integer), CType(Val(cboLadoYDiametro_O.Text), Integer))
             End If
@@ -547,11 +559,13 @@ Partial Public Class frmPrincipal
                             ' The tie is raised to the minimum for the new bar diameter instead of
                             ' the bar change being refused.
                             cboEstriboDiametro_F.Text = Format(1000 * mcCalcula_F.Columnas_EstribosCerrados_Diametro(Val(cboDiamInferiorF.Text) / 1000), "")
+                            mfDiametroEstriboF = CType(cboEstriboDiametro_F.Text, Double) / 1000
                         End If
                     Else
                         If CType(cboEstriboDiametro_F.Text, Double) < 10 Then
                             MsgBox("Se ajustará el diámetro del zuncho según el Art. 10.8.", MsgBoxStyle.Information, "Atención")
                             cboEstriboDiametro_F.Text = "10"
+                            mfDiametroEstriboF = 0.01
                         End If
                     End If
                 End If
