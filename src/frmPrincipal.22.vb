@@ -112,8 +112,10 @@ Partial Public Class frmPrincipal
 
         'Crea un nuevo Bitmap (Dibujograf) con el tamaño del Picture de debug
         Dibujograf = New Bitmap(picDeformaciones_F.Width, picDeformaciones_F.Height)
+        Dim ImagenAnterior As Image = picDeformaciones_F.Image
         'Asigna el Bitmap para que sea mostrado en el Picture de debug
         picDeformaciones_F.Image = Dibujograf
+        If ImagenAnterior IsNot Nothing Then ImagenAnterior.Dispose()
 
         'Crea un objeto Graphic, que luego es asignado a Gé de la página!!
         g1 = Graphics.FromImage(Dibujograf)
@@ -493,6 +495,14 @@ Partial Public Class frmPrincipal
 
         'Escribe cursiva superior DATO DE FI Y Es
         g1.DrawString(DescripciónImagen2 & "= " & Format(Round(mfFi, 2), "0.#0"), FuenteS, Brushes.Green, 0, picDeformaciones_F.Height - (1.6 * FuenteS.Size))
+        g1.Dispose()
+        FuenteT.Dispose()
+        FuenteS.Dispose()
+        FuenteSubScript.Dispose()
+        blackPen2.Dispose()
+        PenAzul.Dispose()
+        PenCyan.Dispose()
+        If myPen IsNot Nothing Then myPen.Dispose()
 
         ' The tooltip lists lengths in m, areas in cm2 (m² x 10000) and forces in kN (values x
         ' 1000). It is rebuilt from scratch on every call.
