@@ -88,7 +88,9 @@ Partial Public Class frmPrincipal
 
         ' A new bitmap sized to the picture box on every call, so a resized box is redrawn at its
         ' current size.
+        If big_G IsNot Nothing Then big_G.Dispose()
         bM = New Bitmap(picArmaduras_F.Width, picArmaduras_F.Height)
+        If picArmaduras_F.Image IsNot Nothing Then picArmaduras_F.Image.Dispose()
         picArmaduras_F.Image = bM
         gImagen = Graphics.FromImage(bM)
         gImagen.Clear(Color.White)
@@ -183,6 +185,7 @@ Partial Public Class frmPrincipal
                         ' Zigzag break marks at x = 2·Bw and x = −Bw show the flange continuing
                         ' past the drawn width. Each runs from 0.08·H above the top face to 0.08·H
                         ' below the flange underside.
+                        RedPen.Dispose()
                         RedPen = New Pen(Color.Green, 2)
                         'Estratos
                         mipPunto1.X = (mfBw * 2) * 1000
@@ -285,6 +288,7 @@ Partial Public Class frmPrincipal
         End Select
 
         ' A zero-width GDI+ pen always draws one pixel wide, whatever scale SetScale applies.
+        RedPen.Dispose()
         RedPen = New Pen(Color.Red, 0)
         If miTipoSeccion_F = CON_F_CIRCULAR Then
             If Val(txtAs.Text) > 0 Then
@@ -295,8 +299,8 @@ Partial Public Class frmPrincipal
                 ' for radius H/2.
                 mcCalcula_F.Seccion_Circular_Armaduras(mfH / 2, miBarrasCantidad, 0, Val(txtDPrima_F.Text), miCircularEsquemaArmado_F, False)
                 For i = 0 To miBarrasCantidad - 1
-                    mipPunto1.X = mcCalcula_F.Barra_X(i, 0) * 1000 - mfAPrimaS / 2
-                    mipPunto1.Y = mcCalcula_F.Barra_Y(i, 0) * 1000 - mfAPrimaS / 2
+                    mipPunto1.X = mcCalcula_F.Barra_X(i, 0) * 1000 - mfDeltaAletas * mfAPrimaS / 2
+                    mipPunto1.Y = mcCalcula_F.Barra_Y(i, 0) * 1000 - mfDeltaAletas * mfAPrimaS / 2
                     big_G.DrawEllipse(RedPen, mipPunto1.X, mipPunto1.Y, CInt(mfDeltaAletas * mfAPrimaS), CInt(mfDeltaAletas * mfAPrimaS))
                     big_G.FillEllipse(Brushes.Red, mipPunto1.X, mipPunto1.Y, CInt(mfDeltaAletas * mfAPrimaS), CInt(mfDeltaAletas * mfAPrimaS))
                 Next
@@ -357,6 +361,7 @@ Partial Public Class frmPrincipal
                 ' green only when A's is positive. Unlike the bottom, the last top layer keeps the
                 ' regular spacing and is not spread.
                 If Val(txtAPrimaS.Text) > 0 Then
+                    RedPen.Dispose()
                     RedPen = New Pen(Color.Green, 0)
                     For j = 1 To miCantidadCapasSuperior - 1
                         mipPunto1.Y = (mfH - mfRecubrimientoF - mfDiametroEstriboF - mfDeltaAletas * Val(cboDiamSuperiorF.Text) / 1000 / 2 - (j - 1) * (mfSeparacionMinimaBarrasDistintaCapa + mfDeltaAletas * Val(cboDiamSuperiorF.Text) / 1000) - mfDeltaAletas * Val(cboDiamSuperiorF.Text) / 1000 / 2) * 1000
@@ -445,6 +450,7 @@ Partial Public Class frmPrincipal
             End Select
         End If
         ' The tooltip is replaced on every redraw. Refresh shows the new bitmap at once.
+        RedPen.Dispose()
         ToolTip1.SetToolTip(picArmaduras_F, sToolTip)
         picArmaduras_F.Visible = True
         picArmaduras_F.Refresh()
