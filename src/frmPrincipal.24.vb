@@ -74,7 +74,9 @@ Partial Public Class frmPrincipal
         mfEscalaX = picSeccion5_F.Width / mfDeltaX
         mfEscalaY = picSeccion5_F.Height / mfDeltaY
         mbmMapa = New Bitmap(picSeccion5_F.Width, picSeccion5_F.Height)
+        Dim imgAnterior As Image = picSeccion5_F.Image
         picSeccion5_F.Image = mbmMapa
+        If imgAnterior IsNot Nothing Then imgAnterior.Dispose()
         mGrMapa = Graphics.FromImage(mbmMapa)
         mGrMapa.Clear(System.Drawing.Color.White)
 
@@ -96,6 +98,7 @@ Partial Public Class frmPrincipal
 
         'Sección de la armadura
 
+        mlapicero.Dispose()
         mlapicero = New Pen(Color.Red, 0)
         mfRadioPosBarras = mfDiametro / 2 * 1000 - Val(txtDPrima_F.Text) * 1000
         mfDiametroAlma = 16
@@ -130,6 +133,7 @@ Partial Public Class frmPrincipal
             big_G.FillEllipse(Brushes.Red, mpPuntoPic1.X, mpPuntoPic1.Y, CType(mfDeltaAletas * mfDiametroAlma, Integer), CType(mfDeltaAletas * mfDiametroAlma, Integer))
         Next
 
+        mlapicero.Dispose()
         mlapicero = New Pen(Color.Black, 0)
 
         ' Extension lines run from x = −0.15D to −0.6D at both faces, and the dimension line sits
@@ -179,13 +183,17 @@ Partial Public Class frmPrincipal
 
         mpPuntoPic1.X = CInt(-1.15 * mfDiametro / 2 * 1000)
         mpPuntoPic1.Y = CInt(-0.1 * mfDiametro / 2 * 1000)
-        ' The transform is left rotated after this, so anything drawn later on big_G is rotated
-        ' too.
+        ' The transform is left rotated after this, until big_G is released below.
         big_G.TranslateTransform(mpPuntoPic1.X, mpPuntoPic1.Y)
         big_G.RotateTransform(90)
         ' The 12 is divided by pixels per drawing unit so the label size does not follow the
         ' diameter.
-        big_G.DrawString("D", New System.Drawing.Font("Arial", CSng(12 / mfEscalaY), FontStyle.Regular, System.Drawing.GraphicsUnit.Point), New SolidBrush(Color.Black), 0, 0)
+        Using fuente As New System.Drawing.Font("Arial", CSng(12 / mfEscalaY), FontStyle.Regular, System.Drawing.GraphicsUnit.Point), pincel As New SolidBrush(Color.Black)
+            big_G.DrawString("D", fuente, pincel, 0, 0)
+        End Using
+
+        mlapicero.Dispose()
+        mGrMapa.Dispose()
 
         picSeccion5_F.Visible = True
 
