@@ -515,11 +515,15 @@ Partial Public Class frmPrincipal
 
         Select Case iTipoPicture
             Case 3
+                Dim imgAnterior_O As Image = picDeformaciones_O.Image
                 bm = New Bitmap(picDeformaciones_O.Width, picDeformaciones_O.Height) 'Con estas medidas se crea la imagen y se adapta automáticamente al pictureBox.
                 picDeformaciones_O.Image = bm 'Aquí se asigna la imagen al pictureBox.
+                If imgAnterior_O IsNot Nothing Then imgAnterior_O.Dispose()
             Case 4
+                Dim imgAnterior_P As Image = picDeformaciones_P.Image
                 bm = New Bitmap(picDeformaciones_P.Width, picDeformaciones_P.Height) 'Con estas medidas se crea la imagen y se adapta automáticamente al pictureBox.
                 picDeformaciones_P.Image = bm 'Aquí se asigna la imagen al pictureBox.
+                If imgAnterior_P IsNot Nothing Then imgAnterior_P.Dispose()
         End Select
 
         Dim gr As Graphics = Graphics.FromImage(bm)
@@ -901,6 +905,8 @@ Partial Public Class frmPrincipal
         If mfEpsilon_s > 0 Then
             XInicio = XP
             YInicio = YP
+            XFin = X0
+            YFin = Y0
             If Math.Abs(miAngulo + Math.PI / 2) < CON_COLUMNAS_CUANTIA_MINIMA Then
                 XLimite = XInicio
                 YLimite = 0.98 * mfYMin / 1000
@@ -1113,6 +1119,22 @@ Partial Public Class frmPrincipal
         ' factor de reducción de la resistencia
         layoutRectangle = New RectangleF(New Point(0, 0), mgr.MeasureString(sPHI & "= " & Format(Math.Round(mfFi, 2), "0.#0"), Fnt, Integer.MaxValue, StringFormat.GenericTypographic))
         mgr.DrawString(sPHI & "= " & Format(Math.Round(mfFi, 2), "0.#0"), Fnt, Brushes.Blue, CSng(mfXMax - 1.05 * layoutRectangle.Width), CSng(mfYMax - 1.1 * layoutRectangle.Height))
+
+        gr.Dispose()
+        penEjeNeutro.Dispose()
+        penMomento.Dispose()
+        thin_red_pen.Dispose()
+        dashed_blue_pen.Dispose()
+        dashed_black_pen.Dispose()
+        RojaPen.Dispose()
+        montypeEstados.Dispose()
+        Fnt.Dispose()
+        Fnt_Sub.Dispose()
+        RedBrush.Dispose()
+        BlueBrush.Dispose()
+        m.Dispose()
+        tMatriz.Dispose()
+        tMatAjustes.Dispose()
 
         ' descripción del estado de deformación
         sMsg = "d = " & Format(Math.Round(mf_Altura_Util, 6), "0.########") & " m (altura útil de la sección medida desde el borde comprimido o menos traccionado hasta la armadura más distante del mismo)"
