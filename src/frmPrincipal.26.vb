@@ -505,7 +505,9 @@ Partial Public Class frmPrincipal
         '----------------------------------------------------------------------------------------
 
         ImagenPict = New Bitmap(Me.picDeformaciones_V.Width, Me.picDeformaciones_V.Height)
+        Dim ImagenAnterior As Image = Me.picDeformaciones_V.Image
         Me.picDeformaciones_V.Image = ImagenPict
+        If ImagenAnterior IsNot Nothing Then ImagenAnterior.Dispose()
 
         oGraf = Graphics.FromImage(ImagenPict)
 
@@ -802,6 +804,7 @@ Partial Public Class frmPrincipal
                         Puntoa.Y = mcCalcula_V.BordeMasComprimidoY * 1000
                         Puntob.X = Punto_Xo * 1000
                         Puntob.Y = Punto_Yo * 1000
+                        oGraf.DrawLine(CA1_pen_Perimetro_Ds, Puntoa, Puntob)
 
                         Puntoa.X = mcCalcula_V.Barra_X(mcCalcula_V.Barra_Mas_Traccionada_Real, 0) * 1000
                         Puntoa.Y = mcCalcula_V.Barra_Y(mcCalcula_V.Barra_Mas_Traccionada_Real, 0) * 1000
@@ -1139,6 +1142,8 @@ Partial Public Class frmPrincipal
             Else
                 L_i = Punto_j_y
             End If
+
+            Punto_Ref_y = Punto_i_y
 
             ' An axis within 0.0001 rad of −π/2 is vertical, where Tan cannot give the slope. The
             ' run then goes straight down to 98% of the lower limit.
@@ -1566,6 +1571,20 @@ Partial Public Class frmPrincipal
 
         AuxStr = AuxStr & vbNewLine & FI_STRING & "Pn = " & Format(Math.Round(mcCalcula_V.CoeficienteFi * mcCalcula_V.Pn * 1000, 2), "0.##") & " kN (resistencia axil nominal de la sección)"
         AuxStr = AuxStr & vbNewLine & FI_STRING & "Mn = " & Format(Math.Round(mcCalcula_V.CoeficienteFi * mcCalcula_V.Mn * 1000, 2), "0.##") & " kN (resistencia a momento nominal de la sección)"
+
+        oGraf.Dispose()
+        Nombre_Font_Chico.Dispose()
+        Nombre_Font_Swiss.Dispose()
+        Nombre_Font_Swiss_Chica.Dispose()
+        SolidBrush2.Dispose()
+        SolidBrush3.Dispose()
+        CA1_pen_Eje.Dispose()
+        CA1_pen_DiagramaBloqueRectangular.Dispose()
+        CA1_pen_DiagramaDeformaciones.Dispose()
+        CA1_pen_LadosSeccion.Dispose()
+        CA1_pen_SeccionBruta.Dispose()
+        CA1_pen_Perimetro_D1.Dispose()
+        CA1_pen_Perimetro_Ds.Dispose()
 
         ' The full text report lives only in this tooltip.
         Me.ToolTip1.SetToolTip(Me.picDeformaciones_V, AuxStr)
