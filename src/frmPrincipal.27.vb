@@ -27,6 +27,7 @@ Partial Public Class frmPrincipal
    Private Sub DibujaArmaduras_O_P(ByVal iTipoSeccion As Integer)
 
       Dim bmp As Bitmap
+      Dim imgAnterior As Image
 
       Dim G As Graphics
       Dim pen_G As Pen
@@ -142,11 +143,15 @@ Partial Public Class frmPrincipal
 
             Case 8, 9
                bmp = New Bitmap(CType(picArmaduras_O.Width, Int32), CType(picArmaduras_O.Height, Int32))
+               imgAnterior = picArmaduras_O.Image
                picArmaduras_O.Image = bmp
+               If imgAnterior IsNot Nothing Then imgAnterior.Dispose()
 
             Case CON_P_RECTANGULAR, 13
                bmp = New Bitmap(CType(picArmaduras_P.Width, Int32), CType(picArmaduras_P.Height, Int32))
+               imgAnterior = picArmaduras_P.Image
                picArmaduras_P.Image = bmp
+               If imgAnterior IsNot Nothing Then imgAnterior.Dispose()
       End Select
 
       G = System.Drawing.Graphics.FromImage(bmp)
@@ -216,6 +221,8 @@ Partial Public Class frmPrincipal
          ' Bar areas in m² are matched exactly against these values to pick the nominal diameter
          ' in mm. For example, 0.000201 m² (2.01 cm²) gives 16 mm. Because drawing units are
          ' millimetres, the bars are drawn to scale.
+         Dim penAnterior As Pen = pen_G
+         Dim brushAnterior As SolidBrush = BrushBarras_p
          Select Case mf_Barra_Area(iNumVueltas, iArmaduraElegida_P)
 
             Case 0.000113
@@ -249,6 +256,8 @@ Partial Public Class frmPrincipal
                BrushBarras_p = New SolidBrush(Color.Yellow)
 
          End Select
+         If penAnterior IsNot Nothing AndAlso pen_G IsNot penAnterior Then penAnterior.Dispose()
+         If brushAnterior IsNot Nothing AndAlso BrushBarras_p IsNot brushAnterior Then brushAnterior.Dispose()
 
          With ptStartVertex_p
             ' Bar coordinates are in metres from the section centre, so the half width and height
@@ -261,6 +270,8 @@ Partial Public Class frmPrincipal
          big_G.DrawEllipse(pen_G, ptStartVertex_p.X, ptStartVertex_p.Y, iDiametroBarra, iDiametroBarra)
          big_G.FillEllipse(BrushBarras_p, ptStartVertex_p.X, ptStartVertex_p.Y, iDiametroBarra, iDiametroBarra)
       Next
+      pen_G.Dispose()
+      If BrushBarras_p IsNot Nothing Then BrushBarras_p.Dispose()
 
       ' From here on, coordinates are pixels of the picture, not millimetres.
       big_G.Restore(GS)
@@ -279,6 +290,7 @@ Partial Public Class frmPrincipal
                big_G.DrawString(strText, defaultfont, Brushes.Blue, 0, CType(picArmaduras_P.Height - 2 * defaultfont.Size, Single))
 
       End Select
+      G.Dispose()
 
 
       ' The values are stored in SI units and shown as cm² (×10⁴), cm⁴ (×100⁴), cm (×100) and mm
