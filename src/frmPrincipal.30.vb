@@ -306,6 +306,16 @@ Partial Public Class frmPrincipal
         ' Euler critical load about X, then about Y. Only the first exceeded axis is reported.
         If bEncontrada = False Then
 
+            ' When no state was retained by the search, the state with the largest compression is used.
+            If miEstadoMasDesfavorable_P < 0 Then
+                For lEstado = 0 To UBound(gsEstado_P)
+                    If gfPu_P(lEstado) = fPguUpwardComp Then
+                        miEstadoMasDesfavorable_P = lEstado
+                        Exit For
+                    End If
+                Next
+            End If
+
             If gfPu_P(miEstadoMasDesfavorable_P) > 0 _
                 AndAlso gfPu_P(miEstadoMasDesfavorable_P) / 1000 >= 0.75 * mcCalcula_P.Pcx Then
                 mbHayCargaCriticaXSuperada = True
