@@ -450,7 +450,7 @@ Pandeo_Y_P:
                             rtfPandeoY.SelectedText = "2,min"
                             rtfPandeoY.SelectionCharOffset = 0
                         End If
-                        rtfPandeoY.SelectedText = "= " & VB.Format(Round(mcCalcula_P.Mcy * 1000, 1), "### ###.#") & " kNm"
+                        rtfPandeoY.SelectedText = "= " & VB.Format(Round(mcCalcula_P.Mcy * 1000, 2), "### ###.##") & " kNm"
                         If mcCalcula_P.Delta_nsy > 1.4 Then
                             rtfPandeoY.SelectionColor = Color.Red
                             rtfPandeoY.SelectedText = vbCrLf & "δns > 1.4, se aconseja redimensionar la sección."
