@@ -255,6 +255,7 @@ Partial Public Class frmPrincipal
                 txtDy_O.Text = Format(dlgBibliotecaColumnas.Dy, "0.#0#")
                 txtD_O.Text = Format(dlgBibliotecaColumnas.D, "0.#0#")
             End If
+            dlgBibliotecaColumnas.Dispose()
             dlgBibliotecaColumnas = Nothing
         End If
     End Sub
@@ -377,6 +378,7 @@ Partial Public Class frmPrincipal
                 txtDy_P.Text = Format(dlgBibliotecaColumnas.Dy, "0.#0#")
                 txtD_P.Text = Format(dlgBibliotecaColumnas.D, "0.#0#")
             End If
+            dlgBibliotecaColumnas.Dispose()
             dlgBibliotecaColumnas = Nothing
         End If
     End Sub
@@ -517,6 +519,7 @@ Partial Public Class frmPrincipal
             mfAnguloLambda = dlgDiagramaPM.AnguloLambda
             DiagramaInteraccion(miTipoSeccion_O, dlgDiagramaPM.AnguloLambda)
         End If
+        dlgDiagramaPM.Dispose()
     End Sub
 
     ''' <summary>
