@@ -566,6 +566,7 @@ Partial Public Class frmPrincipal
             mfPuDiagramaMxMy = objFrm.Pu
             DiagramaInteraccionPuConstante(miTipoSeccion_O, mfPuDiagramaMxMy)
         End If
+        objFrm.Dispose()
 
     End Sub
 
