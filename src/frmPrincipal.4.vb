@@ -327,8 +327,8 @@ Partial Public Class frmPrincipal
                 'no era espaciamiento máximo sino mínimo
                 i = i - 1
 
-            ElseIf fEstriboSeparac > Math.Abs(mfEstribos_Separacion_Maxima) * 100.0# Then
-                If i > 0 Then
+            ElseIf fEstriboSeparac > Math.Abs(mfEstribos_Separacion_Maxima) Then
+                If i > 0 AndAlso Estribos_Corte_Separacion(mf_EstribosAreaNecesaria, i - 1, iEstribosRamas) >= mfSeparacionMinimaEstribos Then
                     'no cumple entonces toma la apertura por el que sí cumple
                     i = i - 1
                 End If
