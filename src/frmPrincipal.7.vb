@@ -139,7 +139,7 @@ Partial Public Class frmPrincipal
                     ' Pu is non-zero.
                     If Val(dgvEsfuerzos_F.Rows(liIndice_F).Cells(2).Value) = 0 Then
                         dgvEsfuerzos_F.CurrentCell = dgvEsfuerzos_F.Item(2, liIndice_F)
-                        MsgBox("Valor incorrecto de Mu para el estado " & dgvEsfuerzos_F.Rows(liIndice_F).Cells(0).Value.ToString & ", ingrese un valor mayor que  cero.", MsgBoxStyle.Critical, "Atención")
+                        MsgBox("Valor incorrecto de Mu para el estado " & Convert.ToString(dgvEsfuerzos_F.Rows(liIndice_F).Cells(0).Value) & ", ingrese un valor mayor que  cero.", MsgBoxStyle.Critical, "Atención")
                         Exit Function
                     End If
                     ' Positive Pu is compression and is capped. The other branch runs only for
@@ -148,14 +148,14 @@ Partial Public Class frmPrincipal
                     ' give 0.20 m, so Mu = 10 with Pu = -60 gives 10 - 12 = -2, which is rejected.
                     If Val(dgvEsfuerzos_F.Rows(liIndice_F).Cells(1).Value) > 0 Then
                         lfResistenciaAxialMinima_F = 0.1 * Val(txtFc.Text) * 1000 * bAreaTraccionada
-                        If Val(dgvEsfuerzos_F.Rows(liIndice_F).Cells(1).Value) > lfResistenciaAxialMinima_F Then
+                        If bAreaTraccionada > 0 AndAlso Val(dgvEsfuerzos_F.Rows(liIndice_F).Cells(1).Value) > lfResistenciaAxialMinima_F Then
                             dgvEsfuerzos_F.CurrentCell = dgvEsfuerzos_F.Item(1, liIndice_F)
-                            MsgBox("El valor del esfuerzo de compresión mayorado para el estado/combinación " & dgvEsfuerzos_F.Rows(liIndice_F).Cells(0).Value.ToString & " no cumple con el artículo 10.3.5." & vbNewLine & "Dicho valor no debe ser superior a " & Format(lfResistenciaAxialMinima_F, "#.#") & " kN." & vbNewLine & "Si la sección es rectangular dimensione la sección con armadura simétrica.", MsgBoxStyle.Critical, "Atención")
+                            MsgBox("El valor del esfuerzo de compresión mayorado para el estado/combinación " & Convert.ToString(dgvEsfuerzos_F.Rows(liIndice_F).Cells(0).Value) & " no cumple con el artículo 10.3.5." & vbNewLine & "Dicho valor no debe ser superior a " & Format(lfResistenciaAxialMinima_F, "#.#") & " kN." & vbNewLine & "Si la sección es rectangular dimensione la sección con armadura simétrica.", MsgBoxStyle.Critical, "Atención")
                             Exit Function
                         End If
                     ElseIf Abs(Val(dgvEsfuerzos_F.Rows(liIndice_F).Cells(2).Value)) + Val(dgvEsfuerzos_F.Rows(liIndice_F).Cells(1).Value) * ldRecubrimiento < 0 Then
                         dgvEsfuerzos_F.CurrentCell = dgvEsfuerzos_F.Item(1, liIndice_F)
-                        MsgBox("El borde superior está traccionado para el estado/combinación " & dgvEsfuerzos_F.Rows(liIndice_F).Cells(0).Value.ToString & ", utilice armadura simétrica", MsgBoxStyle.Critical, "Atención")
+                        MsgBox("El borde superior está traccionado para el estado/combinación " & Convert.ToString(dgvEsfuerzos_F.Rows(liIndice_F).Cells(0).Value) & ", utilice armadura simétrica", MsgBoxStyle.Critical, "Atención")
                         Exit Function
                     End If
                 Next
