@@ -469,6 +469,7 @@ Partial Public Class frmPrincipal
     End Sub
 
     Private Sub dgvEsfuerzos_F_EditingControlShowing(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewEditingControlShowingEventArgs) Handles dgvEsfuerzos_F.EditingControlShowing
+        RemoveHandler e.Control.KeyDown, AddressOf dgvEsfuerzos_F_KeyDown
         AddHandler e.Control.KeyDown, AddressOf dgvEsfuerzos_F_KeyDown
     End Sub
 
