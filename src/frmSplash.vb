@@ -22,7 +22,7 @@ Public NotInheritable Class frmSplash
     End Property
 
     Private Sub SplashScreen1_Load(sender As Object, e As EventArgs) Handles Me.Load
-        Me.Version.Text = "Versión " & String.Format(My.Application.Info.Version.Major) & "." & String.Format(My.Application.Info.Version.Minor) & "." & IIf(String.Format(My.Application.Info.Version.Build) = "0", "", String.Format(My.Application.Info.Version.Build) & ".") & IIf(String.Format(My.Application.Info.Version.Revision) = "0", "", String.Format(My.Application.Info.Version.Revision) & ".") & vbCrLf & My.Application.Info.Copyright
+        Me.Version.Text = "Versión " & String.Format(My.Application.Info.Version.Major) & "." & String.Format(My.Application.Info.Version.Minor) & IIf(My.Application.Info.Version.Build = 0 AndAlso My.Application.Info.Version.Revision = 0, "", "." & String.Format(My.Application.Info.Version.Build)) & IIf(My.Application.Info.Version.Revision = 0, "", "." & String.Format(My.Application.Info.Version.Revision)) & vbCrLf & My.Application.Info.Copyright
         '
         'Borra los archivos que estan marcados para borrar
         '
@@ -106,10 +106,12 @@ Public NotInheritable Class frmSplash
                         Timer1.Enabled = True
                     ElseIf nResult = 3 Then
                         Updating.Text = "No hay actualizaciones disponibles"
+                        Call WriteCurrentUserRegistryKey("DimCirsoc201-05", "FechaChequeo", Format(Today, "yyyyMMdd"))
                         Call Updating.Refresh()
                         Timer1.Enabled = True
                     ElseIf nResult = 4 Then
                         Updating.Text = "Error al intentar actualizar la versión"
+                        Call WriteCurrentUserRegistryKey("DimCirsoc201-05", "FechaChequeo", Format(Today, "yyyyMMdd"))
                         Call Updating.Refresh()
                         Timer1.Enabled = True
                     End If
@@ -165,7 +167,7 @@ Public NotInheritable Class frmSplash
                         FileInfo = Split(FileLine, ";")
                         Dim MoveExisting As Boolean = False
                         Dim DownloadNew As Boolean = False
-                        Dim TempFileName As String = Application.StartupPath & "\" & CStr(Now.TimeOfDay.TotalMilliseconds)
+                        Dim TempFileName As String = Application.StartupPath & "\" & Guid.NewGuid().ToString("N")
                         Dim DestFileName As String = Application.StartupPath & "\" & FileInfo(0).Trim()
                         Dim FileExists As Boolean = System.IO.File.Exists(DestFileName)
                         If FileInfo.Length = 1 Then
@@ -208,6 +210,8 @@ Public NotInheritable Class frmSplash
             End If
         Catch ex As Exception
             nRetValue = 4
+        Finally
+            MyWebClient.Dispose()
         End Try
         Return nRetValue
     End Function
