@@ -179,7 +179,7 @@ Public Class frmSuperficieInteraccion
         transform_matrix = surface_matrix.Clone()
         transform_matrix.Translate( _
                (xmax - xmin) * (min_frac_z + cx), _
-               (ymin - ymax) * (min_frac_y))
+               (ymin - ymax) * (min_frac_y + cy))
         g_surface.Transform = transform_matrix
 
         pen_surface = New Pen(Color.Green, 0.0)
@@ -189,6 +189,10 @@ Public Class frmSuperficieInteraccion
             Next
         Next
 
+        pen_surface.Dispose()
+        transform_matrix.Dispose()
+        surface_matrix.Dispose()
+        axis_matrix.Dispose()
         g.Dispose()
     End Sub
 
