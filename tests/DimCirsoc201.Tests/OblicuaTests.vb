@@ -61,4 +61,25 @@ Public Class OblicuaTests
         End Using
     End Sub
 
+    Private Function CalcularRectangular_O(ByVal frm As frmPrincipal, ByVal sDx As String, ByVal sDy As String, ParamArray sCarga() As String) As List(Of String)
+        Invocar(frm, "picMenuO1_Click", frm.picMenu_O1, EventArgs.Empty)
+        frm.txtDx_O.Text = sDx
+        frm.txtDy_O.Text = sDy
+        frm.txtRec_O.Text = "0.02"
+        frm.dgvEsfuerzos_O.Rows(0).SetValues({"1"}.Concat(sCarga).ToArray())
+        Return Responder(Nothing, Sub() Invocar(frm, "btnCalcular_O_Click", frm.btnCalcular_O, EventArgs.Empty))
+    End Function
+
+    <Fact>
+    Public Sub BibliotecaRectangularNoUsaEnLasCarasDiametrosMenoresAlMinimo()
+        Using frm As New frmPrincipal
+            frm.Show()
+            Asignar(frm, "mi_Columna_Menor_Diametro", 1)
+            Asignar(frm, "mi_BarraCantidadDiametros", 3)
+            CalcularRectangular_O(frm, "0.30", "0.40", "800", "60", "40")
+            Dim cCalcula As DimCirsoc201_2005 = Campo(frm, "mcCalcula_O")
+            Assert.All(Enumerable.Range(0, cCalcula.Cantidad_Armaduras), Sub(i) Assert.True(cCalcula.Barras_Diametro_X(i) >= 16 AndAlso cCalcula.Barras_Diametro_Y(i) >= 16))
+        End Using
+    End Sub
+
 End Class
