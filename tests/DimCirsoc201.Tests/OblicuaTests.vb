@@ -82,4 +82,13 @@ Public Class OblicuaTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub ColumnaRectangularConMuyCalculaAlPasarAUnaArmaduraDeMenosBarras()
+        Using frm As New frmPrincipal
+            frm.Show()
+            CalcularRectangular_O(frm, "0.25", "0.35", "800", "0", "100")
+            Assert.NotEqual("", frm.txtCoef_O.Text)
+        End Using
+    End Sub
+
 End Class
