@@ -299,6 +299,7 @@ Partial Public Class frmPrincipal
 		frm.Titulo = "Diagrama de Interaccion Mx-My para Pu = " + Format(fPu, "0.##") + " kN"
 
 		frm.ShowDialog()
+		frm.Dispose()
 		frm = Nothing
 	End Sub
 
