@@ -43,4 +43,25 @@ Public Class CorteTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub EstriboMenorSoloSiSuSeparacionNoExcedeLaMaximaNiBajaDeLaMinima()
+        Using frm As New frmPrincipal
+            frm.Show()
+            frm.tabPrincipal.SelectedTab = frm.tabCorte
+            Invocar(frm, "picMenuC1_Click", frm.picMenuC1, EventArgs.Empty)
+            frm.chkProcedimientoDetallado_C.Checked = False
+            frm.txtB_C.Text = "0.20"
+            frm.txtH_C.Text = "0.50"
+            frm.txtDPrimaS_C.Text = "0.04"
+            ' Armadura mínima: Φ6 excede la separación máxima de 0.23 m y Φ4.2 cabe a 0.17 m.
+            frm.dgvEsfuerzos_C.Rows(0).SetValues("1", "20")
+            Invocar(frm, "btnCalcularC_Click", frm.btnCalcular_C, EventArgs.Empty)
+            Assert.Equal("4.2 @ 17", frm.cboEstriboDiametroC.Text & " @ " & frm.cboEstribosSeparacion.Text)
+            ' Φ8 excede la máxima de 0.12 m, pero Φ6 quedaría a 0.07 m, bajo la mínima de 0.10 m.
+            frm.dgvEsfuerzos_C.Rows(0).SetValues("1", "160")
+            Invocar(frm, "btnCalcularC_Click", frm.btnCalcular_C, EventArgs.Empty)
+            Assert.Equal("8 @ 12", frm.cboEstriboDiametroC.Text & " @ " & frm.cboEstribosSeparacion.Text)
+        End Using
+    End Sub
+
 End Class
