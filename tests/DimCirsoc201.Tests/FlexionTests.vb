@@ -62,4 +62,32 @@ Public Class FlexionTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub DobleArmaduraDeVigaCuentaAlMenosDosBarrasAlElegirElDiametro()
+        gsHabilitaciones = "00000000"
+        Using frm As New frmPrincipal
+            frm.Show()
+            frm.tabPrincipal.SelectedTab = frm.tabFCRectaDimensionamiento
+            Invocar(frm, "picMenu3_F_Click", frm.picMenu_F3, EventArgs.Empty)
+            frm.radViga_F.Checked = True
+            frm.dgvEsfuerzos_F.Rows(0).SetValues("1", "0", "200")
+            Responder(Nothing, Sub() frm.btnCalcular_F.PerformClick())
+            ' As = 12.49 cm2: 3 Φ25 (14.73), no 2 Φ40 (25.13) por contar una sola barra de 40.
+            Assert.Equal("25", frm.cboDiamInferiorF.Text)
+            Assert.Equal("3", frm.txtTotalBarrasInferior.Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub EstadoSinNumeroConMuNuloMuestraElMensaje()
+        Using frm As New frmPrincipal
+            frm.Show()
+            frm.tabPrincipal.SelectedTab = frm.tabFCRectaDimensionamiento
+            Invocar(frm, "picMenu1_F_Click", frm.picMenu_F1, EventArgs.Empty)
+            frm.dgvEsfuerzos_F.Rows(0).SetValues(Nothing, "100", "0")
+            Dim lTextos = Responder(Nothing, Sub() Invocar(frm, "btnCalcularF_Click", frm.btnCalcular_F, EventArgs.Empty))
+            Assert.Contains(lTextos, Function(s) s.Contains("Valor incorrecto de Mu"))
+        End Using
+    End Sub
+
 End Class
