@@ -20,4 +20,16 @@ Public Class VerificacionTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub NivelDeArmaduraSinPosicionMuestraElMensaje()
+        Using frm As New frmPrincipal
+            frm.Show()
+            Invocar(frm, "picMenu1_V_Click", frm.picMenu_V1, EventArgs.Empty)
+            frm.dgvArmaduras_V.Rows(0).SetValues(Nothing, "0.05", "8")
+            frm.dgvEsfuerzos_V.Rows(0).SetValues("1", "300", "200")
+            Dim lTextos = Responder(Nothing, Sub() Invocar(frm, "btnCalcular_V_Click", frm.btnCalcular_V, EventArgs.Empty))
+            Assert.Contains(lTextos, Function(s) s.Contains("posición del nivel de armadura"))
+        End Using
+    End Sub
+
 End Class
