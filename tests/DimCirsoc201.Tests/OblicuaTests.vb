@@ -91,4 +91,18 @@ Public Class OblicuaTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub ColumnaCuadradaSigueRecalculandoTrasUnaCantidadQueNoCumpleLaCuantia()
+        Using frm As New frmPrincipal
+            frm.Show()
+            CalcularRectangular_O(frm, "0.60", "0.60", "800", "60", "40")
+            ' Dos barras por lado (el lado Y se iguala al X) no llegan a la cuantía mínima.
+            Assert.Contains(Responder(Nothing, Sub() frm.cboLadoXCantidad_O.SelectedIndex = 0), Function(s) s.Contains("cuantía mínima"))
+            Dim sAsAntes = frm.txtAsTot_O.Text
+            Responder(Nothing, Sub() frm.cboLadoXCantidad_O.SelectedIndex = frm.cboLadoXCantidad_O.Items.Count - 1)
+            Assert.Equal(frm.cboLadoXCantidad_O.Text, frm.cboLadoYCantidad_O.Text)
+            Assert.NotEqual(sAsAntes, frm.txtAsTot_O.Text)
+        End Using
+    End Sub
+
 End Class
