@@ -105,4 +105,19 @@ Public Class OblicuaTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub VolverALaArmaduraCalculadaMuestraPnYMnDelEstadoDeterminante()
+        Using frm As New frmPrincipal
+            frm.Show()
+            frm.dgvEsfuerzos_O.Rows.Add("2", "100", "5", "5")
+            CalcularCircular_O(frm)
+            Dim sPn = frm.txtPn_O.Text, sMn = frm.txtMn_O.Text
+            Dim iAntes = frm.cboEsquinaCantidad_O.SelectedIndex
+            Responder(Nothing, Sub() frm.cboEsquinaCantidad_O.SelectedIndex = iAntes + 1)
+            Responder(Nothing, Sub() frm.cboEsquinaCantidad_O.SelectedIndex = iAntes)
+            Assert.Equal(sPn, frm.txtPn_O.Text)
+            Assert.Equal(sMn, frm.txtMn_O.Text)
+        End Using
+    End Sub
+
 End Class
