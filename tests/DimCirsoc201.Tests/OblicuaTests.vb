@@ -31,6 +31,21 @@ Public Class OblicuaTests
     End Sub
 
     <Fact>
+    Public Sub LaSuperficieDeInteraccionDeLaColumnaCircularNoSeCortaAbajo()
+        Dim bm As Drawing.Bitmap = Nothing
+        Using frm As New frmPrincipal
+            frm.Show()
+            CalcularCircular_O(frm)
+            ConDialogo(Sub() Invocar(frm, "btnSuperficieInteraccion_Click", frm.btnSuperficieInteraccion, EventArgs.Empty),
+                       Sub(oSuperficie As frmSuperficieInteraccion) bm = New Drawing.Bitmap(oSuperficie.picDibujo.Image))
+        End Using
+        ' Rows holding the (green) surface: the tension tip keeps a margin above the picture's bottom edge.
+        Dim aFilas = Enumerable.Range(0, bm.Height).Where(Function(y) Enumerable.Range(0, bm.Width).Any(Function(x) bm.GetPixel(x, y).ToArgb() = Drawing.Color.Green.ToArgb())).ToArray()
+        Assert.NotEmpty(aFilas)
+        Assert.True(aFilas.Max() < bm.Height - 10, aFilas.Max() & " of " & bm.Height)
+    End Sub
+
+    <Fact>
     Public Sub ElegirOtraCantidadDeBarrasTrasCalcularVerificaLaNuevaArmadura()
         Using frm As New frmPrincipal
             frm.Show()
