@@ -22,8 +22,8 @@ Partial Public Class frmPrincipal
         ' culture's ANSI code page.
         Application.CurrentCulture = New System.Globalization.CultureInfo("EN-US")
         Me.Text = "DIMENSIONADO Y VERIFICACION DE SECCIONES DE HORMIGÓN ARMADO NO PRETENSADO SEGÚN CIRSOC 201-2005" & _
-                  " - Versión " & String.Format("{0}", My.Application.Info.Version.Major) & "." & String.Format("{0}", My.Application.Info.Version.Minor) & "." & IIf(String.Format("{0}", My.Application.Info.Version.Build) = "0", "", String.Format("{0}", My.Application.Info.Version.Build) & ".") & _
-                  IIf(String.Format("{0}", My.Application.Info.Version.Revision) = "0", "", String.Format("{0}", My.Application.Info.Version.Revision) & ".")
+                  " - Versión " & String.Format("{0}", My.Application.Info.Version.Major) & "." & String.Format("{0}", My.Application.Info.Version.Minor) & IIf(My.Application.Info.Version.Build = 0 AndAlso My.Application.Info.Version.Revision = 0, "", "." & String.Format("{0}", My.Application.Info.Version.Build)) & _
+                  IIf(My.Application.Info.Version.Revision = 0, "", "." & String.Format("{0}", My.Application.Info.Version.Revision))
         '
         'Textos en pestaña principal
         lblPropaganda.Text = "No deje de ingresar en nuestro sitio web para poder conocer el programa Armaduras que " & _
