@@ -225,7 +225,7 @@ Module Main
                     g.CopyFromScreen(StartPosX, StartPosY, 0, 25, New Size(bm.Width, bm.Height - 25)) ' Mono's CopyFromScreen fails on a region past the screen's edge
 
                     g.FillRectangle(Brushes.White, 0, 0, Math.Abs(StartPosX - EndPosX), 25)
-                    g.DrawString(sTitle & "  -  Programa DimCIRSOC201-05 v" & String.Format("{0}", My.Application.Info.Version.Major) & "." & String.Format("{0}", My.Application.Info.Version.Minor) & "." & IIf(String.Format("{0}", My.Application.Info.Version.Build) = "0", "", String.Format("{0}", My.Application.Info.Version.Build) & ".") & IIf(String.Format("{0}", My.Application.Info.Version.Revision) = "0", "", String.Format("{0}", My.Application.Info.Version.Revision) & "."), New Font("Arial", 14), Brushes.Black, 10, 3)
+                    g.DrawString(sTitle & "  -  Programa DimCIRSOC201-05 v" & String.Format("{0}", My.Application.Info.Version.Major) & "." & String.Format("{0}", My.Application.Info.Version.Minor) & IIf(My.Application.Info.Version.Build = 0 AndAlso My.Application.Info.Version.Revision = 0, "", "." & String.Format("{0}", My.Application.Info.Version.Build)) & IIf(My.Application.Info.Version.Revision = 0, "", "." & String.Format("{0}", My.Application.Info.Version.Revision)), New Font("Arial", 14), Brushes.Black, 10, 3)
                     flag = True
                     Exit For
                 End If
