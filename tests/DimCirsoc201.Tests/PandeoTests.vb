@@ -104,6 +104,17 @@ Public Class PandeoTests
         Assert.Equal(0.2, gfPandeoB(2, 0))
     End Sub
 
+    <Fact>
+    Public Sub CalculoKConUnCasoIdealYaElegidoDevuelveSuK()
+        giPandeoXCaso = 2 'empotrada-articulada: k = 0.70 sin calcular
+        gbPandeoEjeX = True : gbPandeoCalcularKx = True : gfPandeoLux = 3 : gfPandeoKxns = 1
+        Using dlg As New frmPandeoEsbelteces
+            dlg.Show()
+            ConDialogo(Of frmCalculoKNS)(Sub() dlg.btnCalcularKx.PerformClick(), Sub(oK) oK.btnAceptar.PerformClick())
+            Assert.Equal("0.70", dlg.txtKxns.Text)
+        End Using
+    End Sub
+
     ''' <summary>
     ''' Sección rectangular Dx x Dy en la solapa Pandeo, con las esbelteces como las deja un "Aceptar"
     ''' correcto de frmPandeoEsbelteces (k = 1, indesplazable, lu y = 3 m).
