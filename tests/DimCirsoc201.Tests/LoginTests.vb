@@ -73,6 +73,40 @@ Public Class LoginTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub RecuperarRechazaUnaClaveQueElLoginNoAceptaYConservaLaAnterior()
+        Using frm As New frmLogin
+            frm.Show()
+            CrearUsuario(frm, "usuario3")
+            ' Cada InputBox recibe lo que pide: correo, código o la nueva clave (con un carácter que el login rechaza).
+            Dim lTextos = ResponderLeyendo(Function()
+                                               Dim sPedido = String.Join(" ", Controles(Application.OpenForms.Cast(Of Form).Last()).Select(Function(c) c.Text))
+                                               If sPedido.Contains("correo") Then Return "usuario3@correo.com"
+                                               If sPedido.Contains("código") Then Return IO.File.ReadAllText(mServicio.ArchivoCodigo)
+                                               Return "Clave12!"
+                                           End Function, Sub() Invocar(frm, "lblRecuperarDatos_LinkClicked", frm.lblRecuperarDatos, Nothing))
+            Assert.Contains(lTextos, Function(s) s.StartsWith("Error en el ingreso de datos"))
+            Loguearse(frm, "usuario3", "Clave123")
+            Assert.True(gbLoginOK)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub RecuperarSinServicioAvisaElErrorDeConexion()
+        Dim oDireccion = gEndpointAdress
+        gEndpointAdress = New ServiceModel.EndpointAddress("http://localhost:1/servicio.svc")
+        Try
+            Using frm As New frmLogin
+                frm.Show()
+                Dim lTextos = Responder("usuario@correo.com", Sub() Invocar(frm, "lblRecuperarDatos_LinkClicked", frm.lblRecuperarDatos, Nothing))
+                Assert.StartsWith("Error de conexión", lTextos.Last())
+                Assert.False(frm.pnlMensaje.Visible)
+            End Using
+        Finally
+            gEndpointAdress = oDireccion
+        End Try
+    End Sub
+
 End Class
 
 'Inicia stubs/ServicioLogin (copiado junto a los tests) en un puerto libre y apunta Main.gEndpointAdress a él
