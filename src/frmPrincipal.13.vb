@@ -115,7 +115,7 @@ Partial Public Class frmPrincipal
                 For iCont = 0 To dgvEsfuerzos_F.RowCount - 1
                     dSolicitaciones(0, iCont) = Format(Round(Val(dgvEsfuerzos_F.Rows(iCont).Cells(2).Value), 4), "0.####")
                     dSolicitaciones(1, iCont) = Format(Val(dgvEsfuerzos_F.Rows(iCont).Cells(1).Value), "0.##")
-                    ySolicitaciones(iCont) = dgvEsfuerzos_F.Rows(iCont).Cells(0).Value.ToString
+                    ySolicitaciones(iCont) = Convert.ToString(dgvEsfuerzos_F.Rows(iCont).Cells(0).Value)
                 Next
 
                 ' Rectangular reinforcement is modelled as two bars in column 0: index 0 is
@@ -167,7 +167,7 @@ Partial Public Class frmPrincipal
                 For iCont = 0 To dgvEsfuerzos_F.RowCount - 1
                     dSolicitaciones(0, iCont) = Format(Round(Val(dgvEsfuerzos_F.Rows(iCont).Cells(2).Value), 4), "0.####")
                     dSolicitaciones(1, iCont) = Format(Val(dgvEsfuerzos_F.Rows(iCont).Cells(1).Value), "0.##")
-                    ySolicitaciones(iCont) = dgvEsfuerzos_F.Rows(iCont).Cells(0).Value.ToString
+                    ySolicitaciones(iCont) = Convert.ToString(dgvEsfuerzos_F.Rows(iCont).Cells(0).Value)
                 Next
 
                 dDiametro(0) = mcCalcula_F.H
@@ -193,7 +193,7 @@ Partial Public Class frmPrincipal
                 For iCont = 0 To dgvEsfuerzos_V.RowCount - 1
                     dSolicitaciones(0, iCont) = Format(Round(Val(dgvEsfuerzos_V.Rows(iCont).Cells(2).Value), 4), "0.####")
                     dSolicitaciones(1, iCont) = Format(Val(dgvEsfuerzos_V.Rows(iCont).Cells(1).Value), "0.##")
-                    ySolicitaciones(iCont) = dgvEsfuerzos_V.Rows(iCont).Cells(0).Value.ToString
+                    ySolicitaciones(iCont) = Convert.ToString(dgvEsfuerzos_V.Rows(iCont).Cells(0).Value)
                 Next
 
                 fLado_X(0) = mcCalcula_V.Lado_X(0)
@@ -229,7 +229,7 @@ Partial Public Class frmPrincipal
                 For iCont = 0 To dgvEsfuerzos_V.RowCount - 1
                     dSolicitaciones(0, iCont) = Format(Round(Val(dgvEsfuerzos_V.Rows(iCont).Cells(2).Value), 4), "0.####")
                     dSolicitaciones(1, iCont) = Format(Val(dgvEsfuerzos_V.Rows(iCont).Cells(1).Value), "0.##")
-                    ySolicitaciones(iCont) = dgvEsfuerzos_V.Rows(iCont).Cells(0).Value.ToString
+                    ySolicitaciones(iCont) = Convert.ToString(dgvEsfuerzos_V.Rows(iCont).Cells(0).Value)
                 Next
 
                 fBarra_X = CType(mcCalcula_V.Barra_X.Clone, Double(,))
@@ -278,7 +278,7 @@ Partial Public Class frmPrincipal
                         ' keeps two decimals.
                         dSolicitaciones(0, iCantidadEst - 1) = Format(Round(Math.Sqrt((Val(dgvEsfuerzos_O.Rows(iCont).Cells(2).Value) ^ 2 + Val(dgvEsfuerzos_O.Rows(iCont).Cells(3).Value) ^ 2)), 4), "0.##")
                         dSolicitaciones(1, iCantidadEst - 1) = Format(Val(dgvEsfuerzos_O.Rows(iCont).Cells(1).Value), "0.##")
-                        ySolicitaciones(iCantidadEst - 1) = dgvEsfuerzos_O.Rows(iCont).Cells(0).Value.ToString
+                        ySolicitaciones(iCantidadEst - 1) = Convert.ToString(dgvEsfuerzos_O.Rows(iCont).Cells(0).Value)
 
                         ' iCont is the grid row, so the governing case is found only if its
                         ' row passed the filter.

@@ -67,7 +67,7 @@ Partial Public Class frmPrincipal
 				' becomes 12.35.
 				sPuntos_Valor(0, J_esfuerzos - 1) = Format(Val(dgvEsfuerzos_O.Rows(i).Cells(2).Value), "0.##")
 				sPuntos_Valor(1, J_esfuerzos - 1) = Format(Val(dgvEsfuerzos_O.Rows(i).Cells(3).Value), "0.##")
-				sPuntos_Label(J_esfuerzos - 1) = dgvEsfuerzos_O.Rows(i).Cells(0).Value.ToString
+				sPuntos_Label(J_esfuerzos - 1) = Convert.ToString(dgvEsfuerzos_O.Rows(i).Cells(0).Value)
 			End If
 		Next
 

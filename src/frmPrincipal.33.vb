@@ -502,7 +502,7 @@ Partial Public Class frmPrincipal
         Dim afEstadosAngulos(dgvEsfuerzos_O.RowCount - 1) As Double
 
         For i = 0 To dgvEsfuerzos_O.RowCount - 1
-            astrEstados(i) = dgvEsfuerzos_O.Rows(i).Cells(0).Value.ToString & " - Mx=" & Format(Round(Val(dgvEsfuerzos_O.Rows(i).Cells(2).Value), 2), "0.##") & " - My=" & Format(Round(Val(dgvEsfuerzos_O.Rows(i).Cells(3).Value), 2), "0.##")
+            astrEstados(i) = Convert.ToString(dgvEsfuerzos_O.Rows(i).Cells(0).Value) & " - Mx=" & Format(Round(Val(dgvEsfuerzos_O.Rows(i).Cells(2).Value), 2), "0.##") & " - My=" & Format(Round(Val(dgvEsfuerzos_O.Rows(i).Cells(3).Value), 2), "0.##")
             ' IIf evaluates both of its arguments, so the Atan division runs even when Mx is 0.
             ' With Doubles this gives Infinity, or NaN when My is also 0, rather than an error,
             ' and CON_TOP1 is what gets stored. Otherwise the angle is atan(|My|/|Mx|) in degrees,

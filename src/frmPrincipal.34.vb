@@ -546,7 +546,7 @@ Partial Public Class frmPrincipal
             ' Each label is the row's first cell plus its Pu rounded to two decimals, for example
             ' "1 - Pu=125.5". afEstadosPu holds the same rounded number so labels and values
             ' match.
-            asEstados(k) = dgvEsfuerzos_O.Rows(k).Cells(0).Value.ToString & " - Pu=" & Format(Math.Round(Val(dgvEsfuerzos_O.Rows(k).Cells(1).Value), 2), "0.##")
+            asEstados(k) = Convert.ToString(dgvEsfuerzos_O.Rows(k).Cells(0).Value) & " - Pu=" & Format(Math.Round(Val(dgvEsfuerzos_O.Rows(k).Cells(1).Value), 2), "0.##")
             afEstadosPu(k) = Math.Round(Val(dgvEsfuerzos_O.Rows(k).Cells(1).Value), 2)
         Next
 

@@ -201,11 +201,11 @@ Partial Public Class frmPrincipal
         For iFilas = 0 To Me.dgvEsfuerzos_C.RowCount - 1
             If Val(Me.dgvEsfuerzos_C.Rows(iFilas).Cells(1).Value) = 0 Then
                 Me.dgvEsfuerzos_C.CurrentCell = Me.dgvEsfuerzos_C(1, iFilas)
-                MsgBox("El valor de Vu no puede ser nulo para el estado " & Me.dgvEsfuerzos_C.Rows(iFilas).Cells(0).Value.ToString & ", ingrese un valor mayor que  cero.", MsgBoxStyle.Critical, "Atención")
+                MsgBox("El valor de Vu no puede ser nulo para el estado " & Convert.ToString(Me.dgvEsfuerzos_C.Rows(iFilas).Cells(0).Value) & ", ingrese un valor mayor que  cero.", MsgBoxStyle.Critical, "Atención")
                 Return False
             ElseIf Me.chkProcedimientoDetallado_C.Checked = True AndAlso Val(Me.dgvEsfuerzos_C.Rows(iFilas).Cells(2).Value) >= 0 AndAlso Val(Me.dgvEsfuerzos_C.Rows(iFilas).Cells(3).Value) = 0 Then
                 Me.dgvEsfuerzos_C.CurrentCell = Me.dgvEsfuerzos_C(3, iFilas)
-                MsgBox("El valor de Mu no puede ser nulo para el estado " & Me.dgvEsfuerzos_C.Rows(iFilas).Cells(0).Value.ToString & ", ingrese un valor distinto de  cero.", MsgBoxStyle.Critical, "Atención")
+                MsgBox("El valor de Mu no puede ser nulo para el estado " & Convert.ToString(Me.dgvEsfuerzos_C.Rows(iFilas).Cells(0).Value) & ", ingrese un valor distinto de  cero.", MsgBoxStyle.Critical, "Atención")
                 Return False
             End If
         Next
@@ -235,19 +235,19 @@ Partial Public Class frmPrincipal
         For iFilas = 0 To Me.dgvEsfuerzos_O.RowCount - 1
             If Not IsNothing(Me.dgvEsfuerzos_O.Rows(iFilas).Cells(1).Value) AndAlso Not IsNumeric(Me.dgvEsfuerzos_O.Rows(iFilas).Cells(1).Value) Then
                 Me.dgvEsfuerzos_O.CurrentCell = Me.dgvEsfuerzos_O(1, iFilas)
-                MsgBox("Valor incorrecto de Pu para el estado " & Me.dgvEsfuerzos_O.Rows(iFilas).Cells(0).Value.ToString & ", ingrese un valor válido.", MsgBoxStyle.Critical, "Atención")
+                MsgBox("Valor incorrecto de Pu para el estado " & Convert.ToString(Me.dgvEsfuerzos_O.Rows(iFilas).Cells(0).Value) & ", ingrese un valor válido.", MsgBoxStyle.Critical, "Atención")
                 Return False
             ElseIf Not IsNothing(Me.dgvEsfuerzos_O.Rows(iFilas).Cells(2).Value) AndAlso Not IsNumeric(Me.dgvEsfuerzos_O.Rows(iFilas).Cells(2).Value) Then
                 Me.dgvEsfuerzos_O.CurrentCell = Me.dgvEsfuerzos_O(2, iFilas)
-                MsgBox("Valor incorrecto de Mux para el estado " & Me.dgvEsfuerzos_O.Rows(iFilas).Cells(0).Value.ToString & ", ingrese un valor válido.", MsgBoxStyle.Critical, "Atención")
+                MsgBox("Valor incorrecto de Mux para el estado " & Convert.ToString(Me.dgvEsfuerzos_O.Rows(iFilas).Cells(0).Value) & ", ingrese un valor válido.", MsgBoxStyle.Critical, "Atención")
                 Return False
             ElseIf Not IsNothing(Me.dgvEsfuerzos_O.Rows(iFilas).Cells(3).Value) AndAlso Not IsNumeric(Me.dgvEsfuerzos_O.Rows(iFilas).Cells(3).Value) Then
                 Me.dgvEsfuerzos_O.CurrentCell = Me.dgvEsfuerzos_O(3, iFilas)
-                MsgBox("Valor incorrecto de Muy para el estado " & Me.dgvEsfuerzos_O.Rows(iFilas).Cells(0).Value.ToString & ", ingrese un valor válido.", MsgBoxStyle.Critical, "Atención")
+                MsgBox("Valor incorrecto de Muy para el estado " & Convert.ToString(Me.dgvEsfuerzos_O.Rows(iFilas).Cells(0).Value) & ", ingrese un valor válido.", MsgBoxStyle.Critical, "Atención")
                 Return False
             ElseIf Val(Me.dgvEsfuerzos_O.Rows(iFilas).Cells(1).Value) = 0 AndAlso Val(Me.dgvEsfuerzos_O.Rows(iFilas).Cells(2).Value) = 0 AndAlso Val(Me.dgvEsfuerzos_O.Rows(iFilas).Cells(3).Value) = 0 Then
                 Me.dgvEsfuerzos_O.CurrentCell = Me.dgvEsfuerzos_O(1, iFilas)
-                MsgBox("Valor incorrecto de Pu o de Mux o de Muy para el estado " & Me.dgvEsfuerzos_O.Rows(iFilas).Cells(0).Value.ToString & ", ingrese un valor válido.", MsgBoxStyle.Critical, "Atención")
+                MsgBox("Valor incorrecto de Pu o de Mux o de Muy para el estado " & Convert.ToString(Me.dgvEsfuerzos_O.Rows(iFilas).Cells(0).Value) & ", ingrese un valor válido.", MsgBoxStyle.Critical, "Atención")
                 Return False
             End If
         Next
