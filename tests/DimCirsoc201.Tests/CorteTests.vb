@@ -64,4 +64,16 @@ Public Class CorteTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub EstadoSinNumeroConVuNuloMuestraElMensaje()
+        Using frm As New frmPrincipal
+            frm.Show()
+            frm.tabPrincipal.SelectedTab = frm.tabCorte
+            Invocar(frm, "picMenuC1_Click", frm.picMenuC1, EventArgs.Empty)
+            frm.dgvEsfuerzos_C.Rows(0).SetValues(Nothing, "0", "10")
+            Dim lTextos = Responder(Nothing, Sub() Invocar(frm, "btnCalcularC_Click", frm.btnCalcular_C, EventArgs.Empty))
+            Assert.Contains(lTextos, Function(s) s.Contains("Vu no puede ser nulo"))
+        End Using
+    End Sub
+
 End Class
