@@ -255,6 +255,7 @@ Partial Public Class frmPrincipal
                 txtDy_O.Text = Format(dlgBibliotecaColumnas.Dy, "0.#0#")
                 txtD_O.Text = Format(dlgBibliotecaColumnas.D, "0.#0#")
             End If
+            dlgBibliotecaColumnas.Dispose()
             dlgBibliotecaColumnas = Nothing
         End If
     End Sub
@@ -377,6 +378,7 @@ Partial Public Class frmPrincipal
                 txtDy_P.Text = Format(dlgBibliotecaColumnas.Dy, "0.#0#")
                 txtD_P.Text = Format(dlgBibliotecaColumnas.D, "0.#0#")
             End If
+            dlgBibliotecaColumnas.Dispose()
             dlgBibliotecaColumnas = Nothing
         End If
     End Sub
@@ -500,7 +502,7 @@ Partial Public Class frmPrincipal
         Dim afEstadosAngulos(dgvEsfuerzos_O.RowCount - 1) As Double
 
         For i = 0 To dgvEsfuerzos_O.RowCount - 1
-            astrEstados(i) = dgvEsfuerzos_O.Rows(i).Cells(0).Value.ToString & " - Mx=" & Format(Round(Val(dgvEsfuerzos_O.Rows(i).Cells(2).Value), 2), "0.##") & " - My=" & Format(Round(Val(dgvEsfuerzos_O.Rows(i).Cells(3).Value), 2), "0.##")
+            astrEstados(i) = Convert.ToString(dgvEsfuerzos_O.Rows(i).Cells(0).Value) & " - Mx=" & Format(Round(Val(dgvEsfuerzos_O.Rows(i).Cells(2).Value), 2), "0.##") & " - My=" & Format(Round(Val(dgvEsfuerzos_O.Rows(i).Cells(3).Value), 2), "0.##")
             ' IIf evaluates both of its arguments, so the Atan division runs even when Mx is 0.
             ' With Doubles this gives Infinity, or NaN when My is also 0, rather than an error,
             ' and CON_TOP1 is what gets stored. Otherwise the angle is atan(|My|/|Mx|) in degrees,
@@ -517,6 +519,7 @@ Partial Public Class frmPrincipal
             mfAnguloLambda = dlgDiagramaPM.AnguloLambda
             DiagramaInteraccion(miTipoSeccion_O, dlgDiagramaPM.AnguloLambda)
         End If
+        dlgDiagramaPM.Dispose()
     End Sub
 
     ''' <summary>
