@@ -297,7 +297,7 @@ Partial Public Class frmPrincipal
 #End Region
 
 #Region "Oblicua"
-    ' The bar combos here and on the Pandeo tab (frmPrincipal.33.vb) are DropDownList combos, on
+    ' The bar combos here and on the Pandeo tab (frmPrincipal.ChequeosBotones.vb) are DropDownList combos, on
     ' which Mono raises no TextChanged when the selection changes (Windows does), so their handlers
     ' listen for SelectedIndexChanged.
     Private Sub cboEsquinaDiametro_O_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboEsquinaDiametro_O.SelectedIndexChanged
