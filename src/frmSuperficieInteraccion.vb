@@ -128,8 +128,8 @@ Public Class frmSuperficieInteraccion
 
                 If iPunto_view(i, j).X < xmin Then xmin = iPunto_view(i, j).X
                 If iPunto_view(i, j).X > xmax Then xmax = iPunto_view(i, j).X
-                If iPunto_view(i, j).Y > ymin Then ymin = iPunto_view(i, j).Y
-                If iPunto_view(i, j).Y < ymax Then ymax = iPunto_view(i, j).Y
+                If iPunto_view(i, j).Y > ymax Then ymax = iPunto_view(i, j).Y
+                If iPunto_view(i, j).Y < ymin Then ymin = iPunto_view(i, j).Y
             Next
         Next
 
@@ -147,12 +147,12 @@ Public Class frmSuperficieInteraccion
 
         'Determinacion de la posicion del centro
         cx = Math.Abs(xmin) / (Math.Abs(xmin) + Math.Abs(xmax))
-        cy = Math.Abs(ymax) / (Math.Abs(ymax) + Math.Abs(ymin))
+        cy = Math.Abs(ymin) / (Math.Abs(ymin) + Math.Abs(ymax))
 
         'Determinacion del Factor de Zoom de la Figura para abarcar todo el grafico
         Dim sx As Double, sy As Double, scale As Double
         sx = (picDibujo.Width) / ((xmax - xmin) * (1 + min_frac_z + max_frac_y))
-        sy = (picDibujo.Height) / ((ymin - ymax) * (1 + min_frac_y + min_frac_x))
+        sy = (picDibujo.Height) / ((ymax - ymin) * (1 + min_frac_y + min_frac_x))
 
         If sx < sy Then
             scale = sx
@@ -179,7 +179,7 @@ Public Class frmSuperficieInteraccion
         transform_matrix = surface_matrix.Clone()
         transform_matrix.Translate( _
                (xmax - xmin) * (min_frac_z + cx), _
-               (ymin - ymax) * (min_frac_y + cy))
+               (ymax - ymin) * (min_frac_y + cy))
         g_surface.Transform = transform_matrix
 
         pen_surface = New Pen(Color.Green, 0.0)
