@@ -105,10 +105,10 @@ Public Class frmSuperficieInteraccion
         Dim g_surface As Graphics
         Dim pen_surface As Pen
 
-        Dim min_frac_x As Double = 0.25
-        Dim min_frac_y As Double = 0.25
-        Dim min_frac_z As Double = 0.25
         Dim max_frac_y As Double = 0.25
+        Dim min_frac_y As Double = 0.25
+        Dim min_frac_x As Double = 0.25
+        Dim max_frac_x As Double = 0.25
 
         Dim xmin As Double, xmax As Double, ymin As Double, ymax As Double, _
                cx As Double, cy As Double
@@ -151,17 +151,17 @@ Public Class frmSuperficieInteraccion
 
         'Determinacion del Factor de Zoom de la Figura para abarcar todo el grafico
         Dim sx As Double, sy As Double, scale As Double
-        sx = (picDibujo.Width) / ((xmax - xmin) * (1 + min_frac_z + max_frac_y))
-        sy = (picDibujo.Height) / ((ymax - ymin) * (1 + min_frac_y + min_frac_x))
+        sx = (picDibujo.Width) / ((xmax - xmin) * (1 + min_frac_x + max_frac_x))
+        sy = (picDibujo.Height) / ((ymax - ymin) * (1 + min_frac_y + max_frac_y))
 
         If sx < sy Then
             scale = sx
             min_frac_y = min_frac_y * sy / sx
-            min_frac_x = min_frac_x * sy / sx
+            max_frac_y = max_frac_y * sy / sx
         Else
             scale = sy
-            min_frac_z = min_frac_z * sx / sy
-            max_frac_y = max_frac_y * sx / sy
+            min_frac_x = min_frac_x * sx / sy
+            max_frac_x = max_frac_x * sx / sy
         End If
 
         'Definicion del Sistema de Coordenadas
@@ -178,7 +178,7 @@ Public Class frmSuperficieInteraccion
         Dim transform_matrix As New Matrix()
         transform_matrix = surface_matrix.Clone()
         transform_matrix.Translate( _
-               (xmax - xmin) * (min_frac_z + cx), _
+               (xmax - xmin) * (min_frac_x + cx), _
                (ymax - ymin) * (min_frac_y + cy))
         g_surface.Transform = transform_matrix
 
