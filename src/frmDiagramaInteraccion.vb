@@ -731,10 +731,10 @@ Public Class frmDiagramaInteraccion
         End If
     End Sub
 
-    Private Sub btnGuardar_D_Dlick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGuardar_D.Click
+    Private Sub btnGuardar_D_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGuardar_D.Click
         CapturarSalvar_D(True)
     End Sub
-    Private Sub btnCapturar_D_Dlick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCapturar_D.Click
+    Private Sub btnCapturar_D_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCapturar_D.Click
         CapturarSalvar_D(False)
     End Sub
     ''' <summary>
