@@ -4,7 +4,7 @@ Public Class frmAvisoLegal
     ''' btnAcepto has no DialogResult set in the designer, so this handler is the only path that
     ''' returns OK. Enter also reaches it through the form's AcceptButton.
     ''' </summary>
-    Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAcepto.Click
+    Private Sub btnAcepto_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAcepto.Click
         Me.DialogResult = Windows.Forms.DialogResult.OK
         Me.Close()
     End Sub
@@ -19,7 +19,7 @@ Public Class frmAvisoLegal
     End Sub
 
 
-    Private Sub Dialog1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmAvisoLegal_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' The label has a fixed 800x344 size with AutoSize off, so text past that area is cut off
         ' rather than enlarging the dialog. Each paragraph ends with vbCrLf.
         lblWarning.Text = "Este programa tiene por finalidad facilitar y difundir la aplicación del Reglamento CIRSOC 201-2005 – Reglamento Argentino de Estructuras de Hormigón." & vbCrLf

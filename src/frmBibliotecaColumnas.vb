@@ -248,7 +248,7 @@ Public Class frmBibliotecaColumnas
     ''' Loads the stored criteria into the controls, then shows only the inputs that apply to a
     ''' rectangular or circular section.
     ''' </summary>
-    Private Sub frmArmaduras_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub frmBibliotecaColumnas_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         If mi_TipoSeccion = CON_O_RECTANGULAR OrElse mi_TipoSeccion = CON_P_RECTANGULAR Then
             Me.Text = "Biblioteca de armaduras de columnas rectangulares"
         Else

@@ -151,7 +151,7 @@ Public Class frmDiagramaInteraccion
     ''' Order matters here. The series must hold their points before the Mostrar* calls, because
     ''' those address Points(I) by column index.
     ''' </summary>
-    Private Sub Form1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmDiagramaInteraccion_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         If IsNothing(mfResistenciasVerificacion) Then
             mbVerificacion = False
@@ -829,7 +829,7 @@ Public Class frmDiagramaInteraccion
     ''' The listing assumes the nominal, design, coefficient and tooltip arrays all share the same
     ''' column count. Row 1 (P) is printed before row 0 (M).
     ''' </summary>
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnListar.Click
+    Private Sub btnListar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnListar.Click
         ' listar diagrama en archivo entendible
         Dim sListado As String
         Dim oHelp As frmHelp

@@ -21,7 +21,7 @@ Public NotInheritable Class frmSplash
         End Get
     End Property
 
-    Private Sub SplashScreen1_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub frmSplash_Load(sender As Object, e As EventArgs) Handles Me.Load
         Me.Version.Text = "Versión " & String.Format(My.Application.Info.Version.Major) & "." & String.Format(My.Application.Info.Version.Minor) & IIf(My.Application.Info.Version.Build = 0 AndAlso My.Application.Info.Version.Revision = 0, "", "." & String.Format(My.Application.Info.Version.Build)) & IIf(My.Application.Info.Version.Revision = 0, "", "." & String.Format(My.Application.Info.Version.Revision)) & vbCrLf & My.Application.Info.Copyright
         '
         'Borra los archivos que estan marcados para borrar
