@@ -9,7 +9,7 @@ Public NotInheritable Class frmSplash
     Private msActualizacionChequeada As String
     Private mbNuevaVersion As Boolean
     Private msFechaChequeo As String
-    Private mbFistTime As Boolean = True
+    Private mbFirstTime As Boolean = True
     '- - - - -
     Private m_RemotePath As String = ""
     Private m_UpdateFileName As String = "Update.txt"
@@ -83,8 +83,8 @@ Public NotInheritable Class frmSplash
         '
         '   Solo lo hace una vez, de esta manera no hace el refresh cada ciclo que da el timer
         '
-        If mbFistTime Then
-            mbFistTime = False
+        If mbFirstTime Then
+            mbFirstTime = False
             Call Me.Refresh()
             '   Si ya corrio la rutina de Actualización hoy, no vuelve a correr
             '
