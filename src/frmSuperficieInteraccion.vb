@@ -118,18 +118,18 @@ Public Class frmSuperficieInteraccion
 
         Const SIZ As Double = 2.0
 
-        Dim iPunto_view(,) As PointF
-        ReDim iPunto_view(UBound(mpResistenciasDiseño, 1), UBound(mpResistenciasDiseño, 2))
+        Dim pPunto_view(,) As PointF
+        ReDim pPunto_view(UBound(mpResistenciasDiseño, 1), UBound(mpResistenciasDiseño, 2))
 
-        For i As Integer = 0 To UBound(iPunto_view, 1)
-            For j As Integer = 0 To UBound(iPunto_view, 2)
-                iPunto_view(i, j).X = (sqrt_3 * SIZ * mpResistenciasDiseño(i, j).X - sqrt_3 * SIZ * mpResistenciasDiseño(i, j).Z) / sqrt_6
-                iPunto_view(i, j).Y = (SIZ * mpResistenciasDiseño(i, j).X + 2 * mpResistenciasDiseño(i, j).Y + SIZ * mpResistenciasDiseño(i, j).Z) / sqrt_6
+        For i As Integer = 0 To UBound(pPunto_view, 1)
+            For j As Integer = 0 To UBound(pPunto_view, 2)
+                pPunto_view(i, j).X = (sqrt_3 * SIZ * mpResistenciasDiseño(i, j).X - sqrt_3 * SIZ * mpResistenciasDiseño(i, j).Z) / sqrt_6
+                pPunto_view(i, j).Y = (SIZ * mpResistenciasDiseño(i, j).X + 2 * mpResistenciasDiseño(i, j).Y + SIZ * mpResistenciasDiseño(i, j).Z) / sqrt_6
 
-                If iPunto_view(i, j).X < xmin Then xmin = iPunto_view(i, j).X
-                If iPunto_view(i, j).X > xmax Then xmax = iPunto_view(i, j).X
-                If iPunto_view(i, j).Y > ymax Then ymax = iPunto_view(i, j).Y
-                If iPunto_view(i, j).Y < ymin Then ymin = iPunto_view(i, j).Y
+                If pPunto_view(i, j).X < xmin Then xmin = pPunto_view(i, j).X
+                If pPunto_view(i, j).X > xmax Then xmax = pPunto_view(i, j).X
+                If pPunto_view(i, j).Y > ymax Then ymax = pPunto_view(i, j).Y
+                If pPunto_view(i, j).Y < ymin Then ymin = pPunto_view(i, j).Y
             Next
         Next
 
@@ -183,9 +183,9 @@ Public Class frmSuperficieInteraccion
         g_surface.Transform = transform_matrix
 
         pen_surface = New Pen(Color.Green, 0.0)
-        For i As Integer = 0 To UBound(iPunto_view, 1)
-            For j As Integer = 1 To UBound(iPunto_view, 2)
-                g_surface.DrawLine(pen_surface, iPunto_view(i, j - 1), iPunto_view(i, j))
+        For i As Integer = 0 To UBound(pPunto_view, 1)
+            For j As Integer = 1 To UBound(pPunto_view, 2)
+                g_surface.DrawLine(pen_surface, pPunto_view(i, j - 1), pPunto_view(i, j))
             Next
         Next
 
