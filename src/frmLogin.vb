@@ -486,7 +486,7 @@ Public Class frmLogin
         Dim iDifAltoForm As Integer
 
         iDifAltoAncho = CInt((Me.Width - Me.ClientSize.Width) / 2)
-        iDifAltoForm = CInt(Me.Height - Me.ClientSize.Height - 2 * iDifAltoAncho)
+        iDifAltoForm = Me.Height - Me.ClientSize.Height - 2 * iDifAltoAncho
 
         If sMostrar = "Login" Then
 
