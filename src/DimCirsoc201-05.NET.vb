@@ -60,7 +60,7 @@ Partial Public Class DimCirsoc201_2005
 
                 ' When mf_Epsilon_s_Max holds 99999999, the concrete strain falls back to -0.003
                 ' instead of taking that value. The steel strains still take it.
-                If mf_Epsilon_s_Max = 99999999 Then
+                If mf_Epsilon_s_Max = CON_EPSILON_S_INFINITO Then
                     mf_Epsilon_c = -0.003
                 Else
                     mf_Epsilon_c = mf_Epsilon_s_Max
@@ -744,7 +744,7 @@ Partial Public Class DimCirsoc201_2005
 
             Else
 
-                If mf_Epsilon_s_Max = 99999999 Then
+                If mf_Epsilon_s_Max = CON_EPSILON_S_INFINITO Then
                     mf_Epsilon_c = -0.003
                 Else
                     mf_Epsilon_c = mf_Epsilon_s_Max
@@ -1115,7 +1115,7 @@ Partial Public Class DimCirsoc201_2005
         Dim fMinAreaPermisible As Double
         ' Evaluated once before the loop, which never changes them.
         Dim fMaxCoefReduccionFEstrella As Double = Me.FiCalculoEstribosCerrados(-0.003)
-        Dim fMinCoefReduccionFEstrella As Double = Me.FiCalculoEstribosCerrados(99999999)
+        Dim fMinCoefReduccionFEstrella As Double = Me.FiCalculoEstribosCerrados(CON_EPSILON_S_INFINITO)
 
         For fiActual = 0 To mi_Cantidad_Armaduras - 1
 

@@ -105,10 +105,10 @@ Partial Public Class DimCirsoc201_2005
          ' -0.003 is the pure compression strain and 99999999 the pure tension marker, giving Fi
          ' at both ends of the interaction curve.
          FiMaxPu = FiCalculoEstribosCerrados(-0.003)
-         FiMinPu = FiCalculoEstribosCerrados(99999999)
+         FiMinPu = FiCalculoEstribosCerrados(CON_EPSILON_S_INFINITO)
       Else
          FiMaxPu = FiCalculoZunchos(-0.003)
-         FiMinPu = FiCalculoZunchos(99999999)
+         FiMinPu = FiCalculoZunchos(CON_EPSILON_S_INFINITO)
       End If
 
       For I = 0 To mi_Cantidad_Armaduras - 1
@@ -165,8 +165,8 @@ Partial Public Class DimCirsoc201_2005
 
       ' Equal strains, or εs = 99999999 (pure tension), mean there is no inclined neutral axis.
       ' The huge strain works because each bar stress is clamped to -fy below.
-      If f_Epsilon_c = f_Epsilon_s OrElse f_Epsilon_s = 99999999 Then
-         If f_Epsilon_c < 0.0 AndAlso f_Epsilon_s <> 99999999 Then 'Hay deformación por compresión pura
+      If f_Epsilon_c = f_Epsilon_s OrElse f_Epsilon_s = CON_EPSILON_S_INFINITO Then
+         If f_Epsilon_c < 0.0 AndAlso f_Epsilon_s <> CON_EPSILON_S_INFINITO Then 'Hay deformación por compresión pura
             ' radio holds the diameter, so this is the full circle area.
             Area_Compresion = PI * radio ^ 2 / 4
             mf_a = radio
@@ -175,7 +175,7 @@ Partial Public Class DimCirsoc201_2005
          Else
             Area_Compresion = 0.0
             mf_a = 0.0
-            If f_Epsilon_s = 99999999 Then
+            If f_Epsilon_s = CON_EPSILON_S_INFINITO Then
                mf_c = 0
                mf_Eje_Neutro_Ordenada = radio / 2
             Else

@@ -46,7 +46,7 @@ Partial Public Class DimCirsoc201_2005
                     ' This Epsilon_s_Max value selects c = 0 with the usual -0.003 concrete
                     ' strain. Any other value gives a fully tensioned section strained at
                     ' Epsilon_s_Max.
-                    If mf_Epsilon_s_Max = 99999999 Then    ' Caso limite entre traccion o flexion 
+                    If mf_Epsilon_s_Max = CON_EPSILON_S_INFINITO Then    ' Caso limite entre traccion o flexion 
                         mf_c = 0.0
                         mf_Epsilon_c = -0.003
                     Else                                    ' Estado de traccion 
@@ -369,7 +369,7 @@ Partial Public Class DimCirsoc201_2005
 
         ' Pure tension with this Epsilon_s_Max value is not handled by the shortcut, even with
         ' zero moment; it goes through the iteration.
-        If mf_Mu = 0 AndAlso Not ((mf_Pu < 0) AndAlso (mf_Epsilon_s_Max = 99999999)) Then
+        If mf_Mu = 0 AndAlso Not ((mf_Pu < 0) AndAlso (mf_Epsilon_s_Max = CON_EPSILON_S_INFINITO)) Then
             If mf_Pu > 0 Then      ' Estado de compresion pura
                 mf_c = 99999999
                 mf_a = mf_H

@@ -226,7 +226,7 @@ Partial Public Class DimCirsoc201_2005
 
         ' With this value the steel strain cap never binds in the iteration, so the concrete
         ' strain branch there is not reached in practice.
-        mf_Epsilon_s_Max = 99999999
+        mf_Epsilon_s_Max = CON_EPSILON_S_INFINITO
 
         ' The cap is reached at f'c = 8.3² = 68.89 MPa.
         mf_RaizFc = Math.Min(Math.Sqrt(mf_fpc), 8.3)

@@ -71,11 +71,11 @@ Partial Public Class DimCirsoc201_2005
 
         ' Uniform strain over the whole section, either equal strains or the 99999999 sentinel for
         ' εs. There is no strain gradient, so no neutral axis angle is used.
-        If f_Epsilon_c = f_Epsilon_s OrElse f_Epsilon_s = 99999999.0 Then
+        If f_Epsilon_c = f_Epsilon_s OrElse f_Epsilon_s = CON_EPSILON_S_INFINITO Then
 
             ' Uniform compression means the whole rectangle is compressed and c is set to the
             ' 99999999 sentinel.
-            If f_Epsilon_c < 0 AndAlso f_Epsilon_s <> 99999999.0 Then
+            If f_Epsilon_c < 0 AndAlso f_Epsilon_s <> CON_EPSILON_S_INFINITO Then
                 Areaparc = mf_Lado_X(mi_Armadura_Actual) * mf_Lado_Y(mi_Armadura_Actual)
                 mf_a = mf_Lado_Y(mi_Armadura_Actual)
                 mf_c = 99999999.0
@@ -83,7 +83,7 @@ Partial Public Class DimCirsoc201_2005
             Else
                 Areaparc = 0
                 mf_a = 0
-                If f_Epsilon_s = 99999999.0 Then
+                If f_Epsilon_s = CON_EPSILON_S_INFINITO Then
                     mf_c = 0
                     mf_Eje_Neutro_Ordenada = mf_Lado_Y(mi_Armadura_Actual) / 2
                 Else

@@ -77,8 +77,8 @@ Partial Public Class DimCirsoc201_2005
         ' Equal strains, or 99999999 in f_Epsilon_s, mean uniform strain with no curvature. With
         ' that value the neutral axis goes to the top edge and every bar is clamped to -mf_fy,
         ' which is full tension yield.
-        If f_Epsilon_c = f_Epsilon_s OrElse f_Epsilon_s = 99999999.0# Then ' Sin flexión compuesta
-            If f_Epsilon_c < 0 AndAlso f_Epsilon_s <> 99999999.0# Then ' Compresión pura
+        If f_Epsilon_c = f_Epsilon_s OrElse f_Epsilon_s = CON_EPSILON_S_INFINITO Then ' Sin flexión compuesta
+            If f_Epsilon_c < 0 AndAlso f_Epsilon_s <> CON_EPSILON_S_INFINITO Then ' Compresión pura
                 f_Area_Real = mf_Area_Seccion
                 mf_a = mf_H
                 mf_c = 99999999.0#
@@ -86,7 +86,7 @@ Partial Public Class DimCirsoc201_2005
             Else ' Tracción pura
                 f_Area_Real = 0
                 mf_a = 0
-                If f_Epsilon_s = 99999999.0# Then
+                If f_Epsilon_s = CON_EPSILON_S_INFINITO Then
                     mf_c = 0
                     mf_Eje_Neutro_Ordenada = mf_H - mf_Yg
                 Else

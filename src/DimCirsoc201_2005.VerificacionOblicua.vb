@@ -77,7 +77,7 @@ Partial Public Class DimCirsoc201_2005
             Else 'hay que determinar si es la barra más traccionada o mas comprimida
                 ' With mf_Epsilon_s_Max equal to 99999999 the concrete strain stays -0.003.
                 ' Otherwise the whole section takes mf_Epsilon_s_Max.
-                If mf_Epsilon_s_Max = 99999999.0# Then
+                If mf_Epsilon_s_Max = CON_EPSILON_S_INFINITO Then
                     mf_Epsilon_c = -0.003
                 Else
                     mf_Epsilon_c = mf_Epsilon_s_Max
@@ -650,7 +650,7 @@ Partial Public Class DimCirsoc201_2005
         Dim Angulo_Mux_Mn As Double
         Dim Angulo_Momento As Double
 
-        If f_Epsilon_c = f_Epsilon_s Or f_Epsilon_s = 99999999.0# Then
+        If f_Epsilon_c = f_Epsilon_s Or f_Epsilon_s = CON_EPSILON_S_INFINITO Then
             Select Case iTipoSeccion
                 Case CON_O_RECTANGULAR
                     Seccion_Rectangular_Resistencia_Oblicua(0, f_Epsilon_c, f_Epsilon_s)
