@@ -170,8 +170,8 @@ Partial Public Class DimCirsoc201_2005
             ' radio holds the diameter, so this is the full circle area.
             Area_Compresion = PI * radio ^ 2 / 4
             mf_a = radio
-            mf_c = 99999999
-            mf_Eje_Neutro_Ordenada = -99999999 'Está fuera de la sección
+            mf_c = CON_EJE_NEUTRO_INFINITO
+            mf_Eje_Neutro_Ordenada = -CON_EJE_NEUTRO_INFINITO 'Está fuera de la sección
          Else
             Area_Compresion = 0.0
             mf_a = 0.0
@@ -179,8 +179,8 @@ Partial Public Class DimCirsoc201_2005
                mf_c = 0
                mf_Eje_Neutro_Ordenada = radio / 2
             Else
-               mf_c = -99999999
-               mf_Eje_Neutro_Ordenada = -99999999 'Está fuera de la sección
+               mf_c = -CON_EJE_NEUTRO_INFINITO
+               mf_Eje_Neutro_Ordenada = -CON_EJE_NEUTRO_INFINITO 'Está fuera de la sección
             End If
          End If
          mf_Eje_Neutro_Angulo = 0.0

@@ -24,7 +24,7 @@ Partial Public Class DimCirsoc201_2005
                 If mf_Pu > 0 Then 'Estado de compresion 
                     ' A very large c together with a = H places the neutral axis outside the
                     ' section: the whole section is compressed.
-                    mf_c = 99999999
+                    mf_c = CON_EJE_NEUTRO_INFINITO
                     mf_a = mf_H
                     mf_Epsilon_c = -0.003
                     mf_Epsilon_s = -0.003
@@ -50,7 +50,7 @@ Partial Public Class DimCirsoc201_2005
                         mf_c = 0.0
                         mf_Epsilon_c = -0.003
                     Else                                    ' Estado de traccion 
-                        mf_c = -99999999
+                        mf_c = -CON_EJE_NEUTRO_INFINITO
                         mf_Epsilon_c = mf_Epsilon_s_Max
                     End If
                     mf_a = 0
@@ -371,7 +371,7 @@ Partial Public Class DimCirsoc201_2005
         ' zero moment; it goes through the iteration.
         If mf_Mu = 0 AndAlso Not ((mf_Pu < 0) AndAlso (mf_Epsilon_s_Max = CON_EPSILON_S_INFINITO)) Then
             If mf_Pu > 0 Then      ' Estado de compresion pura
-                mf_c = 99999999
+                mf_c = CON_EJE_NEUTRO_INFINITO
                 mf_a = mf_H
                 mf_k2 = 0.5
                 mf_Epsilon_c = -0.003
@@ -393,7 +393,7 @@ Partial Public Class DimCirsoc201_2005
                 If fFEstrella_a_Epsilon < 0.0 Then fFEstrella_a_Epsilon = 0.0   ' Las barras en compresion tenerlas en cuenta
                 mf_Cc = mf_Area_Seccion * mf_FEstrellaC ' La seccion no resiste traccion 
             Else
-                mf_c = -99999999
+                mf_c = -CON_EJE_NEUTRO_INFINITO
                 mf_a = 0
                 mf_Epsilon_c = mf_Epsilon_s_Max
                 mf_Epsilon_s = mf_Epsilon_s_Max

@@ -78,8 +78,8 @@ Partial Public Class DimCirsoc201_2005
             If f_Epsilon_c < 0 AndAlso f_Epsilon_s <> CON_EPSILON_S_INFINITO Then
                 Areaparc = mf_Lado_X(mi_Armadura_Actual) * mf_Lado_Y(mi_Armadura_Actual)
                 mf_a = mf_Lado_Y(mi_Armadura_Actual)
-                mf_c = 99999999.0
-                mf_Eje_Neutro_Ordenada = -99999999.0
+                mf_c = CON_EJE_NEUTRO_INFINITO
+                mf_Eje_Neutro_Ordenada = -CON_EJE_NEUTRO_INFINITO
             Else
                 Areaparc = 0
                 mf_a = 0
@@ -87,8 +87,8 @@ Partial Public Class DimCirsoc201_2005
                     mf_c = 0
                     mf_Eje_Neutro_Ordenada = mf_Lado_Y(mi_Armadura_Actual) / 2
                 Else
-                    mf_c = -99999999.0
-                    mf_Eje_Neutro_Ordenada = -99999999.0
+                    mf_c = -CON_EJE_NEUTRO_INFINITO
+                    mf_Eje_Neutro_Ordenada = -CON_EJE_NEUTRO_INFINITO
                 End If
             End If
 

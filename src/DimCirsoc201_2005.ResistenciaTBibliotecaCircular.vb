@@ -81,8 +81,8 @@ Partial Public Class DimCirsoc201_2005
             If f_Epsilon_c < 0 AndAlso f_Epsilon_s <> CON_EPSILON_S_INFINITO Then ' Compresión pura
                 f_Area_Real = mf_Area_Seccion
                 mf_a = mf_H
-                mf_c = 99999999.0#
-                mf_Eje_Neutro_Ordenada = -99999999.0#
+                mf_c = CON_EJE_NEUTRO_INFINITO
+                mf_Eje_Neutro_Ordenada = -CON_EJE_NEUTRO_INFINITO
             Else ' Tracción pura
                 f_Area_Real = 0
                 mf_a = 0
@@ -90,8 +90,8 @@ Partial Public Class DimCirsoc201_2005
                     mf_c = 0
                     mf_Eje_Neutro_Ordenada = mf_H - mf_Yg
                 Else
-                    mf_c = -99999999.0#
-                    mf_Eje_Neutro_Ordenada = -99999999.0#
+                    mf_c = -CON_EJE_NEUTRO_INFINITO
+                    mf_Eje_Neutro_Ordenada = -CON_EJE_NEUTRO_INFINITO
                 End If
             End If
             mf_Eje_Neutro_Angulo = 0
