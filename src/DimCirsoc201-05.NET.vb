@@ -766,7 +766,7 @@ Partial Public Class DimCirsoc201_2005
                 ' When the section is not treated as a column, a most tensioned bar strain below
                 ' 0.004 marks the result with -9999999 instead of a factor.
                 If Not bTratarComoColumna AndAlso mf_Barras_Epsilon(mi_Barra_Mas_Traccionada_Real) < 0.004 Then
-                    mf_CoeficienteSeguridad = -9999999
+                    mf_CoeficienteSeguridad = CON_VIGA_NO_DUCTIL
                 Else
                     mf_CoeficienteSeguridad = Math.Round(mf_Fi * mf_Pn / f_Pu, 3)
                 End If
@@ -1070,7 +1070,7 @@ Partial Public Class DimCirsoc201_2005
 
             ' Same 0.004 limit with 0.00001 of slack, so 0.00399995 still passes.
             If Not bTratarComoColumna AndAlso 0.004 - mf_Barras_Epsilon(mi_Barra_Mas_Traccionada_Real) > 1 / 100000 Then
-                mf_CoeficienteSeguridad = -9999999
+                mf_CoeficienteSeguridad = CON_VIGA_NO_DUCTIL
             Else
 
                 If bGranExcentricidad Then
