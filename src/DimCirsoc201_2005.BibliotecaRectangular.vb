@@ -53,7 +53,7 @@ Partial Public Class DimCirsoc201_2005
       ReDim Preserve Me.mi_Barras_Cantidad_Lado_Y_Maximo(5, 5)
 
       'Redimensiono las barras totales.
-      ReDim mf_Barras_Epsilon(160) : ReDim mf_Barras_Sigma(160) : ReDim mf_Barras_Pn(160) : ReDim mf_Barras_MnX(160) : ReDim mf_Barras_MnY(160)
+      ReDim mf_Barras_Epsilon(CON_CANTIDAD_MAXIMA_BARRAS) : ReDim mf_Barras_Sigma(CON_CANTIDAD_MAXIMA_BARRAS) : ReDim mf_Barras_Pn(CON_CANTIDAD_MAXIMA_BARRAS) : ReDim mf_Barras_MnX(CON_CANTIDAD_MAXIMA_BARRAS) : ReDim mf_Barras_MnY(CON_CANTIDAD_MAXIMA_BARRAS)
 
       'Reservo el área.
       AreaHormigon = Me.mf_Dx * Me.mf_Dy
@@ -162,7 +162,7 @@ Partial Public Class DimCirsoc201_2005
                               ' stay first at a fixed 0–160 and layouts are the second index. Each
                               ' accepted layout grows every parallel array by one.
                               ReDim Preserve Me.mf_Lado_X(Contador_Central), Me.mf_Lado_Y(Contador_Central), Me.mf_Lado_X_Real(Contador_Central), Me.mf_Lado_Y_Real(Contador_Central), Me.mf_Diametro(Contador_Central), Me.mf_Diametro_Real(Contador_Central)
-                              ReDim Preserve Me.mf_Barra_X(160, Contador_Central), Me.mf_Barra_Y(160, Contador_Central), Me.mf_Barra_X_Real(160, Contador_Central), Me.mf_Barra_Y_Real(160, Contador_Central), Me.mf_Barra_Area(160, Contador_Central)
+                              ReDim Preserve Me.mf_Barra_X(CON_CANTIDAD_MAXIMA_BARRAS, Contador_Central), Me.mf_Barra_Y(CON_CANTIDAD_MAXIMA_BARRAS, Contador_Central), Me.mf_Barra_X_Real(CON_CANTIDAD_MAXIMA_BARRAS, Contador_Central), Me.mf_Barra_Y_Real(CON_CANTIDAD_MAXIMA_BARRAS, Contador_Central), Me.mf_Barra_Area(CON_CANTIDAD_MAXIMA_BARRAS, Contador_Central)
                               ReDim Preserve Me.mf_Seccion_Area_Barras(Contador_Central), Me.mf_Seccion_Cuantia(Contador_Central)
                               ReDim Preserve Me.mi_Barras_Cantidad_Total(Contador_Central), Me.mi_Barras_Cantidad_X(Contador_Central), Me.mi_Barras_Cantidad_Y(Contador_Central), Me.mi_Barras_Diametro_Esquina(Contador_Central), Me.mi_Barras_Diametro_X(Contador_Central), Me.mi_Barras_Diametro_Y(Contador_Central)
                               ReDim Preserve Me.mf_Barras_IX(Contador_Central), Me.mf_Barras_IY(Contador_Central), Me.mf_Estribos_Diametro(Contador_Central), Me.mf_Estribos_Separacion(Contador_Central), Me.mf_Recubrimiento_Mecanico(Contador_Central)
@@ -465,7 +465,7 @@ Partial Public Class DimCirsoc201_2005
 
       'Redimensiono por si se eliminó alguna.
       ReDim Preserve Me.mf_Lado_X(Contador_Central), Me.mf_Lado_Y(Contador_Central), Me.mf_Lado_X_Real(Contador_Central), Me.mf_Lado_Y_Real(Contador_Central), Me.mf_Diametro(Contador_Central), Me.mf_Diametro_Real(Contador_Central)
-      ReDim Preserve Me.mf_Barra_X(160, Contador_Central), Me.mf_Barra_Y(160, Contador_Central), Me.mf_Barra_X_Real(160, Contador_Central), Me.mf_Barra_Y_Real(160, Contador_Central), Me.mf_Barra_Area(160, Contador_Central)
+      ReDim Preserve Me.mf_Barra_X(CON_CANTIDAD_MAXIMA_BARRAS, Contador_Central), Me.mf_Barra_Y(CON_CANTIDAD_MAXIMA_BARRAS, Contador_Central), Me.mf_Barra_X_Real(CON_CANTIDAD_MAXIMA_BARRAS, Contador_Central), Me.mf_Barra_Y_Real(CON_CANTIDAD_MAXIMA_BARRAS, Contador_Central), Me.mf_Barra_Area(CON_CANTIDAD_MAXIMA_BARRAS, Contador_Central)
       ReDim Preserve Me.mf_Seccion_Area_Barras(Contador_Central), Me.mf_Seccion_Cuantia(Contador_Central)
       ReDim Preserve Me.mi_Barras_Cantidad_Total(Contador_Central), Me.mi_Barras_Cantidad_X(Contador_Central), Me.mi_Barras_Cantidad_Y(Contador_Central), Me.mi_Barras_Diametro_Esquina(Contador_Central), Me.mi_Barras_Diametro_X(Contador_Central), Me.mi_Barras_Diametro_Y(Contador_Central)
       ReDim Preserve Me.mf_Barras_IX(Contador_Central), Me.mf_Barras_IY(Contador_Central), Me.mf_Estribos_Diametro(Contador_Central), Me.mf_Estribos_Separacion(Contador_Central), Me.mf_Recubrimiento_Mecanico(Contador_Central)

@@ -383,11 +383,11 @@ Partial Public Class DimCirsoc201_2005
         ' Se redimensionan las Matrices.
         ReDim Preserve mi_Barras_Diametro_Esquina_Rango(0 To 5)
         ' The per-bar result arrays hold up to 161 bars and are shared by every layout.
-        ReDim mf_Barras_Epsilon(0 To 160)
-        ReDim mf_Barras_Sigma(0 To 160)
-        ReDim mf_Barras_Pn(0 To 160)
-        ReDim mf_Barras_MnX(0 To 160)
-        ReDim mf_Barras_MnY(0 To 160)
+        ReDim mf_Barras_Epsilon(0 To CON_CANTIDAD_MAXIMA_BARRAS)
+        ReDim mf_Barras_Sigma(0 To CON_CANTIDAD_MAXIMA_BARRAS)
+        ReDim mf_Barras_Pn(0 To CON_CANTIDAD_MAXIMA_BARRAS)
+        ReDim mf_Barras_MnX(0 To CON_CANTIDAD_MAXIMA_BARRAS)
+        ReDim mf_Barras_MnY(0 To CON_CANTIDAD_MAXIMA_BARRAS)
         f_Area_Seccion_Completa = (Math.PI * mf_H ^ 2) / 4
         For j = mi_Columnas_Menor_Diametro To mi_Columnas_Mayor_Diametro
             ' Sections under 0.30 m try only the two smallest diameters.
@@ -458,11 +458,11 @@ Partial Public Class DimCirsoc201_2005
                         ReDim Preserve mf_Diametro_Real(i_Contador_Columnas)
                         ' ReDim Preserve can only resize the last dimension. That is why the
                         ' layout index comes last and the bar index is fixed at 0 to 160.
-                        ReDim Preserve mf_Barra_X(0 To 160, i_Contador_Columnas)
-                        ReDim Preserve mf_Barra_Y(0 To 160, i_Contador_Columnas)
-                        ReDim Preserve mf_Barra_X_Real(0 To 160, i_Contador_Columnas)
-                        ReDim Preserve mf_Barra_Y_Real(0 To 160, i_Contador_Columnas)
-                        ReDim Preserve mf_Barra_Area(0 To 160, i_Contador_Columnas)
+                        ReDim Preserve mf_Barra_X(0 To CON_CANTIDAD_MAXIMA_BARRAS, i_Contador_Columnas)
+                        ReDim Preserve mf_Barra_Y(0 To CON_CANTIDAD_MAXIMA_BARRAS, i_Contador_Columnas)
+                        ReDim Preserve mf_Barra_X_Real(0 To CON_CANTIDAD_MAXIMA_BARRAS, i_Contador_Columnas)
+                        ReDim Preserve mf_Barra_Y_Real(0 To CON_CANTIDAD_MAXIMA_BARRAS, i_Contador_Columnas)
+                        ReDim Preserve mf_Barra_Area(0 To CON_CANTIDAD_MAXIMA_BARRAS, i_Contador_Columnas)
                         ReDim Preserve mf_Seccion_Area_Barras(i_Contador_Columnas)
                         ReDim Preserve mf_Seccion_Cuantia(i_Contador_Columnas)
                         ReDim Preserve mi_Barras_Cantidad_Total(i_Contador_Columnas)
