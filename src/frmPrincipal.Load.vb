@@ -16,7 +16,7 @@ Partial Public Class frmPrincipal
     ''' preferences are read before the controls that depend on them, and mbProcesar is set True
     ''' only as the very last step.
     ''' </summary>
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmPrincipal_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' With en-US, CDbl and CStr use "." as the decimal separator, so stored texts like "0.30"
         ' and list items like "4.2" read as intended. Chr(178) below also gives "²" under this
         ' culture's ANSI code page.
