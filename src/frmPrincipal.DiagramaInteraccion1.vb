@@ -497,19 +497,19 @@ Partial Public Class frmPrincipal
                 ' five decimals stops residues such as 0.0049999999 from failing the test.
                 dEdeformacionArmadura_Acero = dEdeformacionArmadura_Acero_Limite
                 sLabel_Frm = ""
-                sToolTip_Frm = IIf(oMecanica_Calculo_Auxiliar.Seccion_Area_Barras(0) > 0, "εcu=" & CStr(Format(Math.Round(dEdeformacionHormigonExtremoComprimido, 5), "0.#####")) & "  εt=" & CStr(Format(Math.Round(dEdeformacionArmadura_Acero_Limite, 6), "0.######")), "")
+                sToolTip_Frm = IIf(oMecanica_Calculo_Auxiliar.Seccion_Area_Barras(0) > 0, "εcu=" & Format(Math.Round(dEdeformacionHormigonExtremoComprimido, 5), "0.#####") & "  εt=" & Format(Math.Round(dEdeformacionArmadura_Acero_Limite, 6), "0.######"), "")
                 bFlagLimite = True
 
             ElseIf oMecanica_Calculo_Auxiliar.Seccion_Area_Barras(0) > 0 AndAlso Math.Round(dEdeformacionArmadura_Acero, 5) >= 0 AndAlso Math.Round(dEdeformacionArmadura_Acero_Anterior, 5) < 0 Then
                 dEdeformacionArmadura_Acero = 0
-                sLabel_Frm = "εcu=" & CStr(Format(Math.Round(dEdeformacionHormigonExtremoComprimido, 5), "0.#####")) & "  εt=0"
+                sLabel_Frm = "εcu=" & Format(Math.Round(dEdeformacionHormigonExtremoComprimido, 5), "0.#####") & "  εt=0"
                 sToolTip_Frm = sLabel_Frm
 
                 'Criterio de inicio de fluencia
             ElseIf oMecanica_Calculo_Auxiliar.Seccion_Area_Barras(0) > 0 AndAlso Not bFlagFluencia AndAlso Math.Round(dEdeformacionArmadura_Acero, 5) >= oMecanica_Calculo_Auxiliar.fy / 200000 AndAlso Math.Round(dEdeformacionArmadura_Acero_Anterior, 5) < oMecanica_Calculo_Auxiliar.fy / 200000 Then
                 ' bFlagFluencia keeps the yield point from being snapped and labelled twice.
                 dEdeformacionArmadura_Acero = oMecanica_Calculo_Auxiliar.fy / 200000
-                sLabel_Frm = "εcu=-0.003  εt=εy=" & CStr(Format(Math.Round(oMecanica_Calculo_Auxiliar.fy / 200000, 5), "0.#####"))
+                sLabel_Frm = "εcu=-0.003  εt=εy=" & Format(Math.Round(oMecanica_Calculo_Auxiliar.fy / 200000, 5), "0.#####")
                 sToolTip_Frm = sLabel_Frm
                 bFlagFluencia = True
 
@@ -527,14 +527,14 @@ Partial Public Class frmPrincipal
             ElseIf oMecanica_Calculo_Auxiliar.Seccion_Area_Barras(0) > 0 AndAlso dEdeformacionArmadura_Acero = oMecanica_Calculo_Auxiliar.Epsilon_s_Max AndAlso Math.Abs(dEdeformacionHormigonExtremoComprimido - oMecanica_Calculo_Auxiliar.Epsilon_s_Max) < 0.00001 Then
                 ' εcu has also reached Epsilon_s_Max here, so the whole section carries the same
                 ' tensile strain.
-                sLabel_Frm = "εc=" & CStr(Format(Math.Round(oMecanica_Calculo_Auxiliar.Epsilon_s_Max, 4), "0.####")) & "  εt=" & CStr(Format(Math.Round(oMecanica_Calculo_Auxiliar.Epsilon_s_Max, 5), "0.#####"))
+                sLabel_Frm = "εc=" & Format(Math.Round(oMecanica_Calculo_Auxiliar.Epsilon_s_Max, 4), "0.####") & "  εt=" & Format(Math.Round(oMecanica_Calculo_Auxiliar.Epsilon_s_Max, 5), "0.#####")
                 sToolTip_Frm = sLabel_Frm
 
             Else
                 ' Ordinary points carry no label, only a tooltip with the strain pair; a section
                 ' with no bar area gets neither.
                 sLabel_Frm = ""
-                sToolTip_Frm = IIf(oMecanica_Calculo_Auxiliar.Seccion_Area_Barras(0) > 0, "εcu=" & CStr(Format(Math.Round(dEdeformacionHormigonExtremoComprimido, 5), "0.#####")) & "  εt=" & CStr(Format(Math.Round(dEdeformacionArmadura_Acero, 6), "0.######")), "")
+                sToolTip_Frm = IIf(oMecanica_Calculo_Auxiliar.Seccion_Area_Barras(0) > 0, "εcu=" & Format(Math.Round(dEdeformacionHormigonExtremoComprimido, 5), "0.#####") & "  εt=" & Format(Math.Round(dEdeformacionArmadura_Acero, 6), "0.######"), "")
             End If
 
             Select Case iTipoSeccion
@@ -604,11 +604,11 @@ Partial Public Class frmPrincipal
                     dCDR(iPuntosAgregados) = Coeficiente_Fi_Anterior
                     dMatrizD1(0, iPuntosAgregados) = CDbl(Format(Math.Round(Coeficiente_Fi_Anterior * oMecanica_Calculo_Auxiliar.Mn * 1000, 4), ""))
                     dMatrizD1(1, iPuntosAgregados) = 0
-                    sLabelDiseño(iPuntosAgregados) = IIf(oMecanica_Calculo_Auxiliar.Seccion_Area_Barras(0) > 0, "εcu=" & CStr(Format(Math.Round(dEdeformacionHormigonExtremoComprimido, 5), "0.#####")) & "  εt=" & CStr(Format(Math.Round(dEdeformacionArmadura_Acero, 6), "0.######")), "")
+                    sLabelDiseño(iPuntosAgregados) = IIf(oMecanica_Calculo_Auxiliar.Seccion_Area_Barras(0) > 0, "εcu=" & Format(Math.Round(dEdeformacionHormigonExtremoComprimido, 5), "0.#####") & "  εt=" & Format(Math.Round(dEdeformacionArmadura_Acero, 6), "0.######"), "")
                     sToolTipDiseño(iPuntosAgregados) = sLabelDiseño(iPuntosAgregados)
                     dMatrizN(0, iPuntosAgregados) = CDbl(Format(Math.Round(oMecanica_Calculo_Auxiliar.Mn * 1000, 4), ""))
                     dMatrizN(1, iPuntosAgregados) = 0
-                    sLabelNominal(iPuntosAgregados) = IIf(oMecanica_Calculo_Auxiliar.Seccion_Area_Barras(0) > 0, "εcu=" & CStr(Format(Math.Round(dEdeformacionHormigonExtremoComprimido, 5), "0.#####")) & "  εt=" & CStr(Format(Math.Round(dEdeformacionArmadura_Acero, 6), "0.######")), "")
+                    sLabelNominal(iPuntosAgregados) = IIf(oMecanica_Calculo_Auxiliar.Seccion_Area_Barras(0) > 0, "εcu=" & Format(Math.Round(dEdeformacionHormigonExtremoComprimido, 5), "0.#####") & "  εt=" & Format(Math.Round(dEdeformacionArmadura_Acero, 6), "0.######"), "")
                     sToolTipNominal(iPuntosAgregados) = sLabelNominal(iPuntosAgregados)
                     bFlag2 = False 'Para que no ingrese más con esta condición
 
@@ -695,13 +695,13 @@ Partial Public Class frmPrincipal
                         dCDR(iPuntosAgregados) = Coeficiente_Fi_Anterior
                         dMatrizD1(0, iPuntosAgregados) = 0
                         dMatrizD1(1, iPuntosAgregados) = CDbl(Format(Math.Round(Coeficiente_Fi_Anterior * oMecanica_Calculo_Auxiliar.Pn * 1000, 4), ""))
-                        sLabelDiseño(iPuntosAgregados) = IIf(oMecanica_Calculo_Auxiliar.Seccion_Area_Barras(0) > 0, "εcu=" & CStr(Format(Math.Round(dEdeformacionHormigonExtremoComprimido, 5), "0.#####")) & "  εt=" & CStr(Format(Math.Round(dEdeformacionArmadura_Acero, 6), "0.######")), "")
+                        sLabelDiseño(iPuntosAgregados) = IIf(oMecanica_Calculo_Auxiliar.Seccion_Area_Barras(0) > 0, "εcu=" & Format(Math.Round(dEdeformacionHormigonExtremoComprimido, 5), "0.#####") & "  εt=" & Format(Math.Round(dEdeformacionArmadura_Acero, 6), "0.######"), "")
                         sToolTipDiseño(iPuntosAgregados) = sLabelDiseño(iPuntosAgregados)
                         ' At this point the nominal curve takes Po as its axial value, while the
                         ' design curve takes φ·Pn.
                         dMatrizN(0, iPuntosAgregados) = 0
                         dMatrizN(1, iPuntosAgregados) = CDbl(Format(Math.Round(oMecanica_Calculo_Auxiliar.Po * 1000, 4), ""))
-                        sLabelNominal(iPuntosAgregados) = IIf(oMecanica_Calculo_Auxiliar.Seccion_Area_Barras(0) > 0, "εcu=" & CStr(Format(Math.Round(dEdeformacionHormigonExtremoComprimido, 5), "0.#####")) & "  εt=" & CStr(Format(Math.Round(dEdeformacionArmadura_Acero, 6), "0.######")), "")
+                        sLabelNominal(iPuntosAgregados) = IIf(oMecanica_Calculo_Auxiliar.Seccion_Area_Barras(0) > 0, "εcu=" & Format(Math.Round(dEdeformacionHormigonExtremoComprimido, 5), "0.#####") & "  εt=" & Format(Math.Round(dEdeformacionArmadura_Acero, 6), "0.######"), "")
                         sToolTipNominal(iPuntosAgregados) = sLabelNominal(iPuntosAgregados)
                         bFlag3 = False
 
@@ -822,7 +822,7 @@ Partial Public Class frmPrincipal
                             bCortesGrafico_apoyo = True
                         Else
                             sLabelDiseño(iPuntosAgregados) = ""
-                            sToolTipDiseño(iPuntosAgregados) = "εcu=" & CStr(Format(Math.Round(dEdeformacionHormigonExtremoComprimido, 5), "0.#####")) & "  εt=" & CStr(Format(Math.Round(dDeltaYG, 6), "0.######"))
+                            sToolTipDiseño(iPuntosAgregados) = "εcu=" & Format(Math.Round(dEdeformacionHormigonExtremoComprimido, 5), "0.#####") & "  εt=" & Format(Math.Round(dDeltaYG, 6), "0.######")
                         End If
 
                         dMatrizN(0, iPuntosAgregados) = CDbl(Format(Math.Round(oMecanica_Calculo_Auxiliar.Mn * 1000, 4), ""))
@@ -910,7 +910,7 @@ Partial Public Class frmPrincipal
                         dMatrizD1(0, iPuntosAgregados) = CDbl(Format(Math.Round(oMecanica_Calculo_Auxiliar.CoeficienteFi * oMecanica_Calculo_Auxiliar.Mn * 1000, 4), ""))
                         dMatrizD1(1, iPuntosAgregados) = CDbl(Format(Math.Round(oMecanica_Calculo_Auxiliar.CoeficienteFi * oMecanica_Calculo_Auxiliar.Pn * 1000, 4), ""))
                         sLabelDiseño(iPuntosAgregados) = "ΦMn máximo"
-                        sToolTipDiseño(iPuntosAgregados) = "εcu=" & CStr(Format(Math.Round(dEdeformacionHormigonExtremoComprimido, 5), "0.#####")) & "  εt=" & CStr(Format(Math.Round(dDeltaYG, 6), "0.######")) & "  ΦMn máximo"
+                        sToolTipDiseño(iPuntosAgregados) = "εcu=" & Format(Math.Round(dEdeformacionHormigonExtremoComprimido, 5), "0.#####") & "  εt=" & Format(Math.Round(dDeltaYG, 6), "0.######") & "  ΦMn máximo"
                         dMatrizN(0, iPuntosAgregados) = CDbl(Format(Math.Round(oMecanica_Calculo_Auxiliar.Mn * 1000, 4), ""))
                         dMatrizN(1, iPuntosAgregados) = CDbl(Format(Math.Round(oMecanica_Calculo_Auxiliar.Pn * 1000, 4), ""))
                         sLabelNominal(iPuntosAgregados) = ""
@@ -957,7 +957,7 @@ Partial Public Class frmPrincipal
                     iPuntos_GraficarMn_1 = iPuntos_GraficarMn_1 + 1
                     dMatrizAuxiliar(0, iPuntos_GraficarMn_1) = CDbl(Format(Math.Round(Coeficiente_Fi_Anterior * oMecanica_Calculo_Auxiliar.Mn * 1000, 4), ""))
                     dMatrizAuxiliar(1, iPuntos_GraficarMn_1) = CDbl(Format(Math.Round(Coeficiente_Fi_Anterior * oMecanica_Calculo_Auxiliar.Po * 1000, 4), ""))
-                    sLabelAuxiliar(iPuntos_GraficarMn_1) = IIf(oMecanica_Calculo_Auxiliar.Seccion_Area_Barras(0) > 0, "εcu=-0.003  εt=" & CStr(Format(Math.Round(dEdeformacionArmadura_Acero, 6), "0.######")), "")
+                    sLabelAuxiliar(iPuntos_GraficarMn_1) = IIf(oMecanica_Calculo_Auxiliar.Seccion_Area_Barras(0) > 0, "εcu=-0.003  εt=" & Format(Math.Round(dEdeformacionArmadura_Acero, 6), "0.######"), "")
                 End If
 
                 ' The current point becomes the reference. The two previous steel strains are what
@@ -1151,15 +1151,15 @@ Partial Public Class frmPrincipal
             If Math.Round(dEdeformacionArmadura_Acero, 5) >= dEdeformacionArmadura_Acero_Limite_Espejo And Not bFlagLimite Then
                 dEdeformacionArmadura_Acero = dEdeformacionArmadura_Acero_Limite_Espejo
                 sLabel_Frm = ""
-                sToolTip_Frm = IIf(oMecanica_Calculo_Auxiliar.Seccion_Area_Barras(0) > 0, "εcu=" & CStr(Format(Math.Round(dEdeformacionHormigonExtremoComprimido, 5), "0.#####")) & "  εt=" & CStr(Format(Math.Round(dEdeformacionArmadura_Acero_Limite_Espejo, 6), "0.######")), "")
+                sToolTip_Frm = IIf(oMecanica_Calculo_Auxiliar.Seccion_Area_Barras(0) > 0, "εcu=" & Format(Math.Round(dEdeformacionHormigonExtremoComprimido, 5), "0.#####") & "  εt=" & Format(Math.Round(dEdeformacionArmadura_Acero_Limite_Espejo, 6), "0.######"), "")
                 bFlagLimite = True
             ElseIf oMecanica_Calculo_Auxiliar.Seccion_Area_Barras(0) > 0 AndAlso Math.Round(dEdeformacionArmadura_Acero, 5) >= 0 AndAlso Math.Round(dEdeformacionArmadura_Acero_Anterior, 5) < 0 Then
                 dEdeformacionArmadura_Acero = 0
-                sLabel_Frm = "εcu=" & CStr(Format(Math.Round(dEdeformacionHormigonExtremoComprimido, 5), "0.#####")) & "  εt=0"
+                sLabel_Frm = "εcu=" & Format(Math.Round(dEdeformacionHormigonExtremoComprimido, 5), "0.#####") & "  εt=0"
                 sToolTip_Frm = sLabel_Frm
             ElseIf oMecanica_Calculo_Auxiliar.Seccion_Area_Barras(0) > 0 AndAlso Not bFlagFluencia AndAlso Math.Round(dEdeformacionArmadura_Acero, 5) >= oMecanica_Calculo_Auxiliar.fy / 200000 AndAlso Math.Round(dEdeformacionArmadura_Acero_Anterior, 5) < oMecanica_Calculo_Auxiliar.fy / 200000 Then
                 dEdeformacionArmadura_Acero = oMecanica_Calculo_Auxiliar.fy / 200000
-                sLabel_Frm = "εcu=-0.003  εt=εy=" & CStr(Format(Math.Round(oMecanica_Calculo_Auxiliar.fy / 200000, 5), "0.#####")) 'Fluencia
+                sLabel_Frm = "εcu=-0.003  εt=εy=" & Format(Math.Round(oMecanica_Calculo_Auxiliar.fy / 200000, 5), "0.#####") 'Fluencia
                 sToolTip_Frm = sLabel_Frm
                 bFlagFluencia = True
             ElseIf oMecanica_Calculo_Auxiliar.Seccion_Area_Barras(0) > 0 AndAlso Math.Round(dEdeformacionArmadura_Acero, 5) >= 0.005 AndAlso Math.Round(dEdeformacionArmadura_Acero_Anterior, 5) < 0.005 Then
@@ -1168,7 +1168,7 @@ Partial Public Class frmPrincipal
                 sToolTip_Frm = sLabel_Frm
             Else
                 sLabel_Frm = ""
-                sToolTip_Frm = IIf(oMecanica_Calculo_Auxiliar.Seccion_Area_Barras(0) > 0, "εcu=" & CStr(Format(Math.Round(dEdeformacionHormigonExtremoComprimido, 5), "0.#####")) & "  εt=" & CStr(Format(Math.Round(dEdeformacionArmadura_Acero, 6), "0.######")), "")
+                sToolTip_Frm = IIf(oMecanica_Calculo_Auxiliar.Seccion_Area_Barras(0) > 0, "εcu=" & Format(Math.Round(dEdeformacionHormigonExtremoComprimido, 5), "0.#####") & "  εt=" & Format(Math.Round(dEdeformacionArmadura_Acero, 6), "0.######"), "")
             End If
 
             Select Case iTipoSeccion
@@ -1228,11 +1228,11 @@ Partial Public Class frmPrincipal
                     dCDR2(iPuntosAgregados_2) = Coeficiente_Fi_Anterior
                     dMatrizD3(0, iPuntosAgregados_2) = CDbl(Format(Math.Round(Coeficiente_Fi_Anterior * oMecanica_Calculo_Auxiliar.Mn * 1000, 4), ""))
                     dMatrizD3(1, iPuntosAgregados_2) = 0
-                    sLabelDiseño3(iPuntosAgregados_2) = IIf(oMecanica_Calculo_Auxiliar.Seccion_Area_Barras(0) > 0, "εcu=" & CStr(Format(Math.Round(dEdeformacionHormigonExtremoComprimido, 5), "0.#####")) & "  εt=" & CStr(Format(Math.Round(dEdeformacionArmadura_Acero, 6), "0.######")), "")
+                    sLabelDiseño3(iPuntosAgregados_2) = IIf(oMecanica_Calculo_Auxiliar.Seccion_Area_Barras(0) > 0, "εcu=" & Format(Math.Round(dEdeformacionHormigonExtremoComprimido, 5), "0.#####") & "  εt=" & Format(Math.Round(dEdeformacionArmadura_Acero, 6), "0.######"), "")
                     sToolTipDiseño3(iPuntosAgregados_2) = sLabelDiseño3(iPuntosAgregados_2)
                     dMatrizN2(0, iPuntosAgregados_2) = CDbl(Format(Math.Round(oMecanica_Calculo_Auxiliar.Mn * 1000, 4), ""))
                     dMatrizN2(1, iPuntosAgregados_2) = 0
-                    sLabelNominal2(iPuntosAgregados_2) = IIf(oMecanica_Calculo_Auxiliar.Seccion_Area_Barras(0) > 0, "εcu=" & CStr(Format(Math.Round(dEdeformacionHormigonExtremoComprimido, 5), "0.#####")) & "  εt=" & CStr(Format(Math.Round(dEdeformacionArmadura_Acero, 6), "0.######")), "")
+                    sLabelNominal2(iPuntosAgregados_2) = IIf(oMecanica_Calculo_Auxiliar.Seccion_Area_Barras(0) > 0, "εcu=" & Format(Math.Round(dEdeformacionHormigonExtremoComprimido, 5), "0.#####") & "  εt=" & Format(Math.Round(dEdeformacionArmadura_Acero, 6), "0.######"), "")
                     sToolTipNominal2(iPuntosAgregados_2) = sLabelNominal2(iPuntosAgregados_2)
                     bFlag2 = False 'Para que no ingrese más con esta condición
 
@@ -1310,11 +1310,11 @@ Partial Public Class frmPrincipal
                         dCDR2(iPuntosAgregados_2) = Coeficiente_Fi_Anterior
                         dMatrizD3(0, iPuntosAgregados_2) = 0
                         dMatrizD3(1, iPuntosAgregados_2) = CDbl(Format(Math.Round(Coeficiente_Fi_Anterior * oMecanica_Calculo_Auxiliar.Pn * 1000, 4), ""))
-                        sLabelDiseño3(iPuntosAgregados_2) = IIf(oMecanica_Calculo_Auxiliar.Seccion_Area_Barras(0) > 0, "εcu=" & CStr(Format(Math.Round(dEdeformacionHormigonExtremoComprimido, 5), "0.#####")) & "  εt=" & CStr(Format(Math.Round(dEdeformacionArmadura_Acero, 6), "0.######")), "")
+                        sLabelDiseño3(iPuntosAgregados_2) = IIf(oMecanica_Calculo_Auxiliar.Seccion_Area_Barras(0) > 0, "εcu=" & Format(Math.Round(dEdeformacionHormigonExtremoComprimido, 5), "0.#####") & "  εt=" & Format(Math.Round(dEdeformacionArmadura_Acero, 6), "0.######"), "")
                         sToolTipDiseño3(iPuntosAgregados_2) = sLabelDiseño3(iPuntosAgregados_2)
                         dMatrizN2(0, iPuntosAgregados_2) = 0
                         dMatrizN2(1, iPuntosAgregados_2) = CDbl(Format(Math.Round(oMecanica_Calculo_Auxiliar.Po * 1000, 4), ""))
-                        sLabelNominal2(iPuntosAgregados_2) = IIf(oMecanica_Calculo_Auxiliar.Seccion_Area_Barras(0) > 0, "εcu=" & CStr(Format(Math.Round(dEdeformacionHormigonExtremoComprimido, 5), "0.#####")) & "  εt=" & CStr(Format(Math.Round(dEdeformacionArmadura_Acero, 6), "0.######")), "")
+                        sLabelNominal2(iPuntosAgregados_2) = IIf(oMecanica_Calculo_Auxiliar.Seccion_Area_Barras(0) > 0, "εcu=" & Format(Math.Round(dEdeformacionHormigonExtremoComprimido, 5), "0.#####") & "  εt=" & Format(Math.Round(dEdeformacionArmadura_Acero, 6), "0.######"), "")
                         sToolTipNominal2(iPuntosAgregados_2) = sLabelNominal2(iPuntosAgregados_2)
                         bFlag3 = False
 
@@ -1416,7 +1416,7 @@ Partial Public Class frmPrincipal
                             bCortesGrafico_apoyo_2 = True
                         Else
                             sLabelDiseño3(iPuntosAgregados_2) = ""
-                            sToolTipDiseño3(iPuntosAgregados_2) = "εcu=" & CStr(Format(Math.Round(dEdeformacionHormigonExtremoComprimido, 5), "0.#####")) & "  εt=" & CStr(Format(Math.Round(dDeltaYG, 6), "0.######"))
+                            sToolTipDiseño3(iPuntosAgregados_2) = "εcu=" & Format(Math.Round(dEdeformacionHormigonExtremoComprimido, 5), "0.#####") & "  εt=" & Format(Math.Round(dDeltaYG, 6), "0.######")
                         End If
 
                         dMatrizN2(0, iPuntosAgregados_2) = CDbl(Format(Math.Round(oMecanica_Calculo_Auxiliar.Mn * 1000, 4), ""))
@@ -1498,7 +1498,7 @@ Partial Public Class frmPrincipal
                         dMatrizD3(0, iPuntosAgregados_2) = CDbl(Format(Math.Round(oMecanica_Calculo_Auxiliar.CoeficienteFi * oMecanica_Calculo_Auxiliar.Mn * 1000, 4), ""))
                         dMatrizD3(1, iPuntosAgregados_2) = CDbl(Format(Math.Round(oMecanica_Calculo_Auxiliar.CoeficienteFi * oMecanica_Calculo_Auxiliar.Pn * 1000, 4), ""))
                         sLabelDiseño3(iPuntosAgregados_2) = "ΦMn mínimo"
-                        sToolTipDiseño3(iPuntosAgregados_2) = "εcu=" & CStr(Format(Math.Round(dEdeformacionHormigonExtremoComprimido, 5), "0.#####")) & "  εt=" & CStr(Format(Math.Round(dDeltaYG, 6), "0.######")) & "  ΦMn mínimo"
+                        sToolTipDiseño3(iPuntosAgregados_2) = "εcu=" & Format(Math.Round(dEdeformacionHormigonExtremoComprimido, 5), "0.#####") & "  εt=" & Format(Math.Round(dDeltaYG, 6), "0.######") & "  ΦMn mínimo"
                         dMatrizN2(0, iPuntosAgregados_2) = CDbl(Format(Math.Round(oMecanica_Calculo_Auxiliar.Mn * 1000, 4), ""))
                         dMatrizN2(1, iPuntosAgregados_2) = CDbl(Format(Math.Round(oMecanica_Calculo_Auxiliar.Pn * 1000, 4), ""))
                         sLabelNominal2(iPuntosAgregados_2) = ""
@@ -1542,7 +1542,7 @@ Partial Public Class frmPrincipal
                     iPuntos_GraficarMn_1 += 1
                     dMatrizAuxiliar(0, iPuntos_GraficarMn_1) = CDbl(Format(Math.Round(Coeficiente_Fi_Anterior * oMecanica_Calculo_Auxiliar.Mn * 1000, 4), ""))
                     dMatrizAuxiliar(1, iPuntos_GraficarMn_1) = CDbl(Format(Math.Round(Coeficiente_Fi_Anterior * oMecanica_Calculo_Auxiliar.Po * 1000, 4), ""))
-                    sLabelAuxiliar(iPuntos_GraficarMn_1) = IIf(oMecanica_Calculo_Auxiliar.Seccion_Area_Barras(0) > 0, "εcu=-0.003  εt=" & CStr(Format(Math.Round(dEdeformacionArmadura_Acero, 6), "0.######")), "")
+                    sLabelAuxiliar(iPuntos_GraficarMn_1) = IIf(oMecanica_Calculo_Auxiliar.Seccion_Area_Barras(0) > 0, "εcu=-0.003  εt=" & Format(Math.Round(dEdeformacionArmadura_Acero, 6), "0.######"), "")
                 End If
 
                 dMnMaximo_BalanceadoX_Anterior = dMnMaximo_BalanceadoX
@@ -1663,7 +1663,7 @@ Partial Public Class frmPrincipal
                 End If
 
                 ' The strain label uses mfEpsilon_c and mfEpsilon_s from the section calculation.
-                sLabelsVerificacion(1) = "εcu=" & CStr(Format(Math.Round(mfEpsilon_c, 4), "0.####")) & "  εt=" & CStr(Format(Math.Round(mfEpsilon_s, 5), "0.#####"))
+                sLabelsVerificacion(1) = "εcu=" & Format(Math.Round(mfEpsilon_c, 4), "0.####") & "  εt=" & Format(Math.Round(mfEpsilon_s, 5), "0.#####")
                 ' The governing load row miEstadoMasDesfavorable_V is added only for a coefficient
                 ' below 1 and not zero.
                 If (Val(txtCoef_V.Text) < 1 AndAlso Val(txtCoef_V.Text) <> 0) Then
