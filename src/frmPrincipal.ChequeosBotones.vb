@@ -198,7 +198,7 @@ Partial Public Class frmPrincipal
 
 #Region "Handles With Events"
     ' ---- Octogonal
-    Private Sub btnDiseno_O_Click(sender As Object, e As EventArgs) Handles btnBiblioteca_O.Click
+    Private Sub btnBiblioteca_O_Click(sender As Object, e As EventArgs) Handles btnBiblioteca_O.Click
         ' This handler is attached to btnBiblioteca_O. It copies the column library settings into
         ' the dialog and reads them back after a change.
         Dim dlgBibliotecaColumnas As New frmBibliotecaColumnas
@@ -327,7 +327,7 @@ Partial Public Class frmPrincipal
     End Sub
 
     ' ---- Rectangular
-    Private Sub btnDiseno_P_Click(sender As Object, e As EventArgs) Handles btnBiblioteca_P.Click
+    Private Sub btnBiblioteca_P_Click(sender As Object, e As EventArgs) Handles btnBiblioteca_P.Click
         ' This is the same exchange as the octagonal library button, but it uses the rectangular
         ' tab's stirrup option, section type and dimensions.
         Dim dlgBibliotecaColumnas As New frmBibliotecaColumnas
