@@ -387,7 +387,7 @@ Partial Public Class frmPrincipal
     ''' The guard is cleared while the side lists are rebuilt, so the side combo handlers do not
     ''' react to the changes this makes.
     ''' </summary>
-    Private Sub cboEsquinaDiametro_P_TextChanged(sender As Object, e As EventArgs) Handles cboEsquinaDiametro_P.SelectedIndexChanged
+    Private Sub cboEsquinaDiametro_P_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboEsquinaDiametro_P.SelectedIndexChanged
         If mbActualizar_P Then
             mbActualizar_P = False
             If miTipoSeccion_P = CON_P_RECTANGULAR Then
@@ -401,7 +401,7 @@ Partial Public Class frmPrincipal
         End If
     End Sub
 
-    Private Sub cboLadoXCantidad_P_TextChanged(sender As Object, e As EventArgs) Handles cboLadoXCantidad_P.SelectedIndexChanged
+    Private Sub cboLadoXCantidad_P_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboLadoXCantidad_P.SelectedIndexChanged
         If mbActualizar_P Then
             ' When Dx equals Dy and the symmetric square option is set, both faces must carry the
             ' same bar count. Equality is tested on the numbers parsed from the text boxes.
@@ -425,7 +425,7 @@ Partial Public Class frmPrincipal
         End If
     End Sub
 
-    Private Sub cboLadoXDiametro_P_TextChanged(sender As Object, e As EventArgs) Handles cboLadoXDiametro_P.SelectedIndexChanged
+    Private Sub cboLadoXDiametro_P_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboLadoXDiametro_P.SelectedIndexChanged
         If mbActualizar_P Then
             If Val(txtDx_P.Text) = Val(txtDy_P.Text) AndAlso mb_Columnas_Cuadradas_Simetricas Then
                 If cboLadoXDiametro_P.Text <> cboLadoYDiametro_P.Text Then
@@ -446,7 +446,7 @@ Partial Public Class frmPrincipal
         End If
     End Sub
 
-    Private Sub cboLadoYCantidad_P_TextChanged(sender As Object, e As EventArgs) Handles cboLadoYCantidad_P.SelectedIndexChanged
+    Private Sub cboLadoYCantidad_P_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboLadoYCantidad_P.SelectedIndexChanged
         If mbActualizar_P Then
             If Val(txtDx_P.Text) = Val(txtDy_P.Text) AndAlso mb_Columnas_Cuadradas_Simetricas Then
                 If cboLadoXCantidad_P.Text <> cboLadoYCantidad_P.Text Then
@@ -468,7 +468,7 @@ Partial Public Class frmPrincipal
         End If
     End Sub
 
-    Private Sub cboLadoYDiametro_P_TextChanged(sender As Object, e As EventArgs) Handles cboLadoYDiametro_P.SelectedIndexChanged
+    Private Sub cboLadoYDiametro_P_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboLadoYDiametro_P.SelectedIndexChanged
         If mbActualizar_P Then
             If Val(txtDx_P.Text) = Val(txtDy_P.Text) AndAlso mb_Columnas_Cuadradas_Simetricas Then
                 If cboLadoXDiametro_P.Text <> cboLadoYDiametro_P.Text Then
@@ -526,7 +526,7 @@ Partial Public Class frmPrincipal
     ''' A change in the corner bar count does not change which side options are allowed, so only the
     ''' check is run again.
     ''' </summary>
-    Private Sub cboEsquinaCantidad_P_TextChanged(sender As Object, e As EventArgs) Handles cboEsquinaCantidad_P.SelectedIndexChanged
+    Private Sub cboEsquinaCantidad_P_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboEsquinaCantidad_P.SelectedIndexChanged
         If mbActualizar_P Then
             Pandeo_Verificacion_P()
         End If

@@ -300,7 +300,7 @@ Partial Public Class frmPrincipal
     ' The bar combos here and on the Pandeo tab (frmPrincipal.ChequeosBotones.vb) are DropDownList combos, on
     ' which Mono raises no TextChanged when the selection changes (Windows does), so their handlers
     ' listen for SelectedIndexChanged.
-    Private Sub cboEsquinaDiametro_O_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboEsquinaDiametro_O.SelectedIndexChanged
+    Private Sub cboEsquinaDiametro_O_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboEsquinaDiametro_O.SelectedIndexChanged
         ' mbActualizar_O is cleared while this code fills other combos, so their
         ' SelectedIndexChanged handlers do not run the check again part-way through.
         If mbActualizar_O Then
@@ -315,12 +315,12 @@ Partial Public Class frmPrincipal
         End If
     End Sub
 
-    Private Sub cboEsquinaCantidad_O_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboEsquinaCantidad_O.SelectedIndexChanged
+    Private Sub cboEsquinaCantidad_O_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboEsquinaCantidad_O.SelectedIndexChanged
         If mbActualizar_O Then Oblicua_Verificacion_O()
     End Sub
 
 
-    Private Sub cboLadoXCantidad_O_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboLadoXCantidad_O.SelectedIndexChanged
+    Private Sub cboLadoXCantidad_O_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboLadoXCantidad_O.SelectedIndexChanged
         If mbActualizar_O Then
             ' For square columns under the symmetric design rule, the two sides must have the same
             ' bar count, so the other side is copied from this one. The flag is cleared so the
@@ -342,7 +342,7 @@ Partial Public Class frmPrincipal
         End If
     End Sub
 
-    Private Sub cboLadoYCantidad_O_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboLadoYCantidad_O.SelectedIndexChanged
+    Private Sub cboLadoYCantidad_O_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboLadoYCantidad_O.SelectedIndexChanged
         If mbActualizar_O Then
             ' This mirrors the X handler. The X count is copied from Y, with the flag cleared
             ' during the copy.
@@ -363,7 +363,7 @@ Partial Public Class frmPrincipal
         End If
     End Sub
 
-    Private Sub cboLadoXDiametro_O_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboLadoXDiametro_O.SelectedIndexChanged
+    Private Sub cboLadoXDiametro_O_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboLadoXDiametro_O.SelectedIndexChanged
         If mbActualizar_O Then
             ' Square symmetric columns also need equal side diameters, so the Y diameter follows X
             ' before the change is applied.
@@ -381,7 +381,7 @@ Partial Public Class frmPrincipal
         End If
     End Sub
 
-    Private Sub cboLadoYDiametro_O_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboLadoYDiametro_O.SelectedIndexChanged
+    Private Sub cboLadoYDiametro_O_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboLadoYDiametro_O.SelectedIndexChanged
         If mbActualizar_O Then
             ' The X diameter follows Y for square symmetric columns, with the flag cleared during
             ' the copy.
