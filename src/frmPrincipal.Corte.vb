@@ -144,7 +144,7 @@ Partial Public Class frmPrincipal
             mcCalcula_C.Bw = Val(txtB_C.Text)
             mcCalcula_C.H = Val(txtH_C.Text)
             ' The text value is divided by 10000; an entry of 5 gives 0.0005.
-            mcCalcula_C.AsCorte = Val(txtAs_C.Text) / 10000
+            mcCalcula_C.AsCorte = Val(txtAs_C.Text) / CON_M2_A_CM2
 
 
             ' Must run after all section inputs are set and before D_Corte is read for the leg
@@ -454,7 +454,7 @@ SaltoSinCosasHastaProbarVersiones:
         Dim iCent As Double
         Dim fSepar As Double
 
-        iCent = Math.Floor(iCantidadRamas * mf_Estribos_Area(iDiametro) / fAreaEstribos * 100) 'separación en centímetros
+        iCent = Math.Floor(iCantidadRamas * mf_Estribos_Area(iDiametro) / fAreaEstribos * CON_M_A_CM) 'separación en centímetros
 
         If iCent = 12.0# Then
             'separación m
@@ -464,7 +464,7 @@ SaltoSinCosasHastaProbarVersiones:
                 fSepar = 0.12
             End If
         Else
-            fSepar = iCent / 100.0#
+            fSepar = iCent / CON_M_A_CM
         End If
 
         Estribos_Corte_Separacion = fSepar

@@ -410,17 +410,17 @@ Partial Public Class frmPrincipal
 
         ' Unit conversions for display: area m²×10⁴ to cm², lengths ×100 to cm, inertia m⁴×10⁸ to
         ' cm⁴.
-        sToolTip = "" & "Área de la sección = " & Format(Math.Round(mcCalcula_F.AreaSeccion * 10000, 2), "#.##") & " cm" & Chr(178) & vbCrLf
+        sToolTip = "" & "Área de la sección = " & Format(Math.Round(mcCalcula_F.AreaSeccion * CON_M2_A_CM2, 2), "#.##") & " cm" & Chr(178) & vbCrLf
         ' Only T sections report Yg. Symmetric sections have their centroid at mid-height.
         If miTipoSeccion_F = CON_F_T_ASIMETRICA Then
-            sToolTip = sToolTip & "Yg (distancia al baricentro de la sección medida desde el borde inferior) = " & Format(Math.Round(mcCalcula_F.Yg * 100, 4), "#.####") & " cm" & vbCrLf
+            sToolTip = sToolTip & "Yg (distancia al baricentro de la sección medida desde el borde inferior) = " & Format(Math.Round(mcCalcula_F.Yg * CON_M_A_CM, 4), "#.####") & " cm" & vbCrLf
         End If
         sToolTip = sToolTip & "Ix (momento de inercia respecto al eje X baricéntrico) = " & Format(Math.Round(mcCalcula_F.Ix * 10 ^ 8, 2), "#.##") & " cm4" & vbCrLf
-        sToolTip = sToolTip & "rx (radio de giro en X) = " & Format(Math.Round(mcCalcula_F.RadioGiroX * 100, 2), "#.##") & " cm" & vbCrLf
+        sToolTip = sToolTip & "rx (radio de giro en X) = " & Format(Math.Round(mcCalcula_F.RadioGiroX * CON_M_A_CM, 2), "#.##") & " cm" & vbCrLf
 
         If miTipoSeccion_F = CON_F_RECTANGULAR_ASIMETRICA AndAlso chkLosaEstructural_F.Checked Then
             ' The slab spacing is stored in metres and shown in cm.
-            sToolTip = sToolTip & "Armadura inferior: " & sPhi & cboDiamInferiorF.Text & " cada " & Format(mfSeparacionArmaduraInferior * 100, "") & " cm"
+            sToolTip = sToolTip & "Armadura inferior: " & sPhi & cboDiamInferiorF.Text & " cada " & Format(mfSeparacionArmaduraInferior * CON_M_A_CM, "") & " cm"
         Else
             Select Case miTipoSeccion_F
                 Case CON_F_T_ASIMETRICA, CON_F_RECTANGULAR_ASIMETRICA
@@ -440,7 +440,7 @@ Partial Public Class frmPrincipal
                         ' mf_Bw and mf_H. The result is in metres and is shown rounded to whole
                         ' cm.
                         mfSeparacionEstribosF = mcCalcula_F.Columnas_EstribosCerrados_Separacion(CDbl(mf_Barras_Comerciales_Diametros(miDiametroBarrasInferiores)), Val(cboEstriboDiametro_F.Text) / 1000, CDbl(IIf(mf_Bw < mf_H, mf_Bw, mf_H)))
-                        sToolTip = sToolTip & vbCrLf & "Estribos: " & sPhi & Format(Val(cboEstriboDiametro_F.Text), "") & " c/" & Format(Math.Round(mfSeparacionEstribosF * 100, 0), "") & " cm"
+                        sToolTip = sToolTip & vbCrLf & "Estribos: " & sPhi & Format(Val(cboEstriboDiametro_F.Text), "") & " c/" & Format(Math.Round(mfSeparacionEstribosF * CON_M_A_CM, 0), "") & " cm"
                         sToolTip = sToolTip & vbCrLf & vbCrLf & "La armadura en las otras dos caras queda a cargo del usuario."
                     Else
                         If mf_H > 0.9 Then sToolTip = sToolTip & vbCrLf & vbCrLf & "Las armaduras laterales según el Art. 10.6.7. serán dispuestas por el usuario."

@@ -295,11 +295,11 @@ Partial Public Class frmPrincipal
 
       ' The values are stored in SI units and shown as cm² (×10⁴), cm⁴ (×100⁴), cm (×100) and mm
       ' (×1000). For example, 0.09 m² is shown as 900 cm².
-      strInfoSaved = "Área de la sección = " & Format(Math.Round(o_p.AreaSeccion * 10000, 2), "#.##") & " cm" & CType(Chr(178), String) & vbCrLf
-      strInfoSaved &= "Ix (momento de inercia respecto al eje X baricéntrico) = " & Format(Math.Round(o_p.Ix * 100 ^ 4, 2), "#.##") & " cm4" & vbCrLf
-      strInfoSaved &= "Iy (momento de inercia respecto al eje Y baricéntrico) = " & Format(Math.Round(o_p.Iy * 100 ^ 4, 2), "#.##") & " cm4" & vbCrLf
-      strInfoSaved &= "rx (radio de giro en X) = " & Format(Math.Round(o_p.RadioGiroX * 100, 2), "#.##") & " cm" & vbCrLf
-      strInfoSaved &= "ry (radio de giro en Y) = " & Format(Math.Round(o_p.RadioGiroY * 100, 2), "#.##") & " cm" & vbCrLf
+      strInfoSaved = "Área de la sección = " & Format(Math.Round(o_p.AreaSeccion * CON_M2_A_CM2, 2), "#.##") & " cm" & CType(Chr(178), String) & vbCrLf
+      strInfoSaved &= "Ix (momento de inercia respecto al eje X baricéntrico) = " & Format(Math.Round(o_p.Ix * CON_M_A_CM ^ 4, 2), "#.##") & " cm4" & vbCrLf
+      strInfoSaved &= "Iy (momento de inercia respecto al eje Y baricéntrico) = " & Format(Math.Round(o_p.Iy * CON_M_A_CM ^ 4, 2), "#.##") & " cm4" & vbCrLf
+      strInfoSaved &= "rx (radio de giro en X) = " & Format(Math.Round(o_p.RadioGiroX * CON_M_A_CM, 2), "#.##") & " cm" & vbCrLf
+      strInfoSaved &= "ry (radio de giro en Y) = " & Format(Math.Round(o_p.RadioGiroY * CON_M_A_CM, 2), "#.##") & " cm" & vbCrLf
       Select Case iTipoSeccion
 
             Case 8, CON_P_RECTANGULAR

@@ -558,23 +558,23 @@ Partial Public Class frmPrincipal
         End If
 
         If miTipoSeccion_F = CON_F_RECTANGULAR_ASIMETRICA OrElse miTipoSeccion_F = CON_F_T_ASIMETRICA Then
-            mensaje = mensaje & vbCrLf & "As = " & Format(mf_As * 10000, "0.####") & " cm2 (armadura traccionada)"
+            mensaje = mensaje & vbCrLf & "As = " & Format(mf_As * CON_M2_A_CM2, "0.####") & " cm2 (armadura traccionada)"
             If mf_A1s > 0 Then
-                mensaje = mensaje & vbCrLf & "A's = " & Format(mf_A1s * 10000, "0.####") & " cm2 (armadura comprimida)"
-                mensaje = mensaje & vbCrLf & "Ast = " & Format((mf_As + mf_A1s) * 10000, "0.####") & " cm2 (armadura total)"
+                mensaje = mensaje & vbCrLf & "A's = " & Format(mf_A1s * CON_M2_A_CM2, "0.####") & " cm2 (armadura comprimida)"
+                mensaje = mensaje & vbCrLf & "Ast = " & Format((mf_As + mf_A1s) * CON_M2_A_CM2, "0.####") & " cm2 (armadura total)"
             End If
         ElseIf miTipoSeccion_F = CON_F_RECTANGULAR_DOBLE_ARMADURA Then
             If mbBordeInferiorMasComprimido Then
-                mensaje = mensaje & vbCrLf & "A's = " & Format(mf_As * 10000, "0.####") & " cm2 (armadura superior)"
-                mensaje = mensaje & vbCrLf & "As = " & Format(mf_A1s * 10000, "0.####") & " cm2 (armadura inferior)"
+                mensaje = mensaje & vbCrLf & "A's = " & Format(mf_As * CON_M2_A_CM2, "0.####") & " cm2 (armadura superior)"
+                mensaje = mensaje & vbCrLf & "As = " & Format(mf_A1s * CON_M2_A_CM2, "0.####") & " cm2 (armadura inferior)"
             Else
-                mensaje = mensaje & vbCrLf & "As = " & Format(mf_As * 10000, "0.####") & " cm2 (armadura inferior)"
-                mensaje = mensaje & vbCrLf & "A's = " & Format(mf_A1s * 10000, "0.####") & " cm2 (armadura superior)"
+                mensaje = mensaje & vbCrLf & "As = " & Format(mf_As * CON_M2_A_CM2, "0.####") & " cm2 (armadura inferior)"
+                mensaje = mensaje & vbCrLf & "A's = " & Format(mf_A1s * CON_M2_A_CM2, "0.####") & " cm2 (armadura superior)"
             End If
-            mensaje = mensaje & vbCrLf & "Ast = " & Format((mf_As + mf_A1s) * 10000, "0.####") & " cm2 (armadura total)"
+            mensaje = mensaje & vbCrLf & "Ast = " & Format((mf_As + mf_A1s) * CON_M2_A_CM2, "0.####") & " cm2 (armadura total)"
         ElseIf miTipoSeccion_F = CON_F_CIRCULAR Then
-            mensaje = mensaje & vbCrLf & "Ast = " & Format(mf_As * 10000, "0.####") & " cm2 (armadura total)"
-            mensaje = mensaje & vbCrLf & "As = " & Format(mf_As * 10000 / miBarrasCantidad, "0.####") & " cm2 (armadura individual de cada barra)"
+            mensaje = mensaje & vbCrLf & "Ast = " & Format(mf_As * CON_M2_A_CM2, "0.####") & " cm2 (armadura total)"
+            mensaje = mensaje & vbCrLf & "As = " & Format(mf_As * CON_M2_A_CM2 / miBarrasCantidad, "0.####") & " cm2 (armadura individual de cada barra)"
         End If
 
         mensaje = mensaje & vbCrLf & DescripciónImagen2 & " = " & Format(mfFi, "0.########") & " (factor de reducción de la resistencia, ver Art. 9.3.)"

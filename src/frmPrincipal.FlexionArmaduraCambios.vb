@@ -36,7 +36,7 @@ Partial Public Class frmPrincipal
                     ' The area of one bar divided by the required area gives the spacing. It is
                     ' truncated to two decimals so that it never rounds up. For example, 0.0000785
                     ' / 0.0005 = 0.157, which becomes 0.15.
-                    mfSeparacionArmaduraInferior = Math.Floor(mf_Barras_Comerciales_Areas(miDiametroBarrasInferiores) / (Val(txtAs.Text) / 10000) * 100) / 100 ' Separación entre barras para armadura inferior
+                    mfSeparacionArmaduraInferior = Math.Floor(mf_Barras_Comerciales_Areas(miDiametroBarrasInferiores) / (Val(txtAs.Text) / CON_M2_A_CM2) * 100) / 100 ' Separación entre barras para armadura inferior
 
                     mfSeparacionMinimaArmaduraInferior = mcCalcula_F.SeparacionLibreMinimaFlexionMismaCapa(mf_Barras_Comerciales_Diametros(miDiametroBarrasInferiores))
 
@@ -66,7 +66,7 @@ Partial Public Class frmPrincipal
                     ' Val gives 0 for empty or non-numeric text, so the count would be 0. The
                     ' floor below forces at least two bars. For example, 0.0005 / 0.000201 = 2.49,
                     ' which rounds up to 3.
-                    miCantidadBarrasInferiores = Ceiling(((Val(txtAs.Text) / 10000) / mf_Barras_Comerciales_Areas(miDiametroBarrasInferiores))) 'Calcula la cantidad de barras necesarias para armadura inferior
+                    miCantidadBarrasInferiores = Ceiling(((Val(txtAs.Text) / CON_M2_A_CM2) / mf_Barras_Comerciales_Areas(miDiametroBarrasInferiores))) 'Calcula la cantidad de barras necesarias para armadura inferior
                     If miCantidadBarrasInferiores < 2 Then
                         miCantidadBarrasInferiores = 2
                     End If
@@ -97,7 +97,7 @@ Partial Public Class frmPrincipal
                 ' When A's is zero or blank, the top bar fields keep their values from the
                 ' previous run.
                 If Val(txtAPrimaS.Text) > 0 Then
-                    miCantidadBarrasSuperiores = Ceiling(((Val(txtAPrimaS.Text) / 10000) / mf_Barras_Comerciales_Areas(miDiametroBarrasSuperiores))) 'Calcula la cantidad de barras necesarias para armadura superior
+                    miCantidadBarrasSuperiores = Ceiling(((Val(txtAPrimaS.Text) / CON_M2_A_CM2) / mf_Barras_Comerciales_Areas(miDiametroBarrasSuperiores))) 'Calcula la cantidad de barras necesarias para armadura superior
                     If miCantidadBarrasSuperiores < 2 Then
                         miCantidadBarrasSuperiores = 2
                     End If
@@ -119,7 +119,7 @@ Partial Public Class frmPrincipal
                 'Separación maxima por momento
                 mfSeparacionMaxima = mcCalcula_F.SeparacionMaximaFlexionFisuracion(mfDiametroEstriboF, mfRecubrimientoF)
                 msArticuloF = "(Art. 10.6.4.)."
-                miCantidadBarrasInferiores = Ceiling(((Val(txtAs.Text) / 10000) / mf_Barras_Comerciales_Areas(miDiametroBarrasInferiores))) 'Calcula la cantidad de barras necesarias para armadura inferior
+                miCantidadBarrasInferiores = Ceiling(((Val(txtAs.Text) / CON_M2_A_CM2) / mf_Barras_Comerciales_Areas(miDiametroBarrasInferiores))) 'Calcula la cantidad de barras necesarias para armadura inferior
                 If miCantidadBarrasInferiores < 2 Then
                     miCantidadBarrasInferiores = 2
                 End If
@@ -139,7 +139,7 @@ Partial Public Class frmPrincipal
                 End If
 
                 If Val(txtAPrimaS.Text) > 0 Then
-                    miCantidadBarrasSuperiores = Ceiling(((Val(txtAPrimaS.Text) / 10000) / mf_Barras_Comerciales_Areas(miDiametroBarrasSuperiores))) 'Calcula la cantidad de barras necesarias para armadura superior
+                    miCantidadBarrasSuperiores = Ceiling(((Val(txtAPrimaS.Text) / CON_M2_A_CM2) / mf_Barras_Comerciales_Areas(miDiametroBarrasSuperiores))) 'Calcula la cantidad de barras necesarias para armadura superior
                     If miCantidadBarrasSuperiores < 2 Then
                         miCantidadBarrasSuperiores = 2
                     End If
@@ -168,7 +168,7 @@ Partial Public Class frmPrincipal
                     If mbTratarComoColumna = False Then
                         mfDiametroMandrilDoblado = DiametroMandrilDobladoEstribos(mfDiametroEstriboF, mbComputarMandrilDoblado)
                     End If
-                    miCantidadBarrasInferiores = Ceiling(((Val(txtAs.Text) / 10000) / mf_Barras_Comerciales_Areas(miDiametroBarrasInferiores))) 'Calcula la cantidad de barras necesarias para armadura inferior
+                    miCantidadBarrasInferiores = Ceiling(((Val(txtAs.Text) / CON_M2_A_CM2) / mf_Barras_Comerciales_Areas(miDiametroBarrasInferiores))) 'Calcula la cantidad de barras necesarias para armadura inferior
                     If miCantidadBarrasInferiores < 2 Then
                         miCantidadBarrasInferiores = 2
                     End If
@@ -228,7 +228,7 @@ Partial Public Class frmPrincipal
                     Return False
                 Else
 
-                    miCantidadBarrasInferiores = Ceiling(((Val(txtAs.Text) / 10000) / mf_Barras_Comerciales_Areas(miDiametroBarrasInferiores))) 'Calcula la cantidad de barras necesarias para armadura inferior
+                    miCantidadBarrasInferiores = Ceiling(((Val(txtAs.Text) / CON_M2_A_CM2) / mf_Barras_Comerciales_Areas(miDiametroBarrasInferiores))) 'Calcula la cantidad de barras necesarias para armadura inferior
                     ' The count is rounded up to an even number, so 7 becomes 8. The minimum is
                     ' applied after this, so it takes precedence.
                     If (miCantidadBarrasInferiores \ 2) * 2 <> miCantidadBarrasInferiores Then

@@ -42,7 +42,7 @@ Partial Public Class frmPrincipal
                         ' Slab bar spacing is one bar's area over the required area, floored to
                         ' two decimals. Example: bar area 1.13e-4 and txtAs 5, scaled by /10000 to
                         ' 5e-4, gives 0.226, stored as 0.22.
-                        mfSeparacionArmaduraInferior = Math.Floor(mf_Barras_Comerciales_Areas(miDiametroBarrasInferiores) / (Val(txtAs.Text) / 10000) * 100) / 100
+                        mfSeparacionArmaduraInferior = Math.Floor(mf_Barras_Comerciales_Areas(miDiametroBarrasInferiores) / (Val(txtAs.Text) / CON_M2_A_CM2) * 100) / 100
                         ' The smallest diameter whose spacing reaches half the maximum is taken.
                         ' If none does, the loop ends at 10.
                         If mfSeparacionArmaduraInferior >= mfSeparacionMaxima / 2 Then
@@ -88,7 +88,7 @@ Partial Public Class frmPrincipal
                     miDiametroBarrasInferiores = 2
                     While miDiametroBarrasInferiores <= 9
                         ' R o U/Z
-                        miCantidadBarrasInferiores = Math.Ceiling(Val(txtAs.Text) / 10000 / mf_Barras_Comerciales_Areas(miDiametroBarrasInferiores))
+                        miCantidadBarrasInferiores = Math.Ceiling(Val(txtAs.Text) / CON_M2_A_CM2 / mf_Barras_Comerciales_Areas(miDiametroBarrasInferiores))
                         ' A layer never carries fewer than two bars, even when one bar would cover
                         ' the area.
                         If miCantidadBarrasInferiores < 2 Then miCantidadBarrasInferiores = 2
@@ -143,7 +143,7 @@ Partial Public Class frmPrincipal
                         miDiametroBarrasInferiores = liDiametroElegido
 
                         mfSeparacionMinimaArmaduraInferior = mcCalcula_F.SeparacionLibreMinimaFlexionMismaCapa(mf_Barras_Comerciales_Diametros(miDiametroBarrasInferiores))
-                        miCantidadBarrasInferiores = Math.Ceiling(Val(txtAs.Text) / 10000 / mf_Barras_Comerciales_Areas(miDiametroBarrasInferiores))
+                        miCantidadBarrasInferiores = Math.Ceiling(Val(txtAs.Text) / CON_M2_A_CM2 / mf_Barras_Comerciales_Areas(miDiametroBarrasInferiores))
                         If miCantidadBarrasInferiores < 2 Then miCantidadBarrasInferiores = 2
                         miCantidadMaximaCapaInferior = Math.Floor((mf_Bw - 2 * mfRecubrimientoF - 2 * mfDiametroEstriboF - mfDiametroMandrilDoblado + mfSeparacionMinimaArmaduraInferior) / (mfDeltaAletas * mf_Barras_Comerciales_Diametros(miDiametroBarrasInferiores) + mfSeparacionMinimaArmaduraInferior))
                         miCantidadCapasInferior = Math.Ceiling(miCantidadBarrasInferiores / miCantidadMaximaCapaInferior)
@@ -165,7 +165,7 @@ Partial Public Class frmPrincipal
                     Dim liDiametroElegido As Integer = -1
                     miDiametroBarrasSuperiores = 2
                     While miDiametroBarrasSuperiores <= 9
-                        miCantidadBarrasSuperiores = Math.Ceiling(Val(txtAPrimaS.Text) / 10000 / mf_Barras_Comerciales_Areas(miDiametroBarrasSuperiores))
+                        miCantidadBarrasSuperiores = Math.Ceiling(Val(txtAPrimaS.Text) / CON_M2_A_CM2 / mf_Barras_Comerciales_Areas(miDiametroBarrasSuperiores))
                         If miCantidadBarrasSuperiores < 2 Then miCantidadBarrasSuperiores = 2
                         mfSeparacionMinimaArmaduraSuperior = mcCalcula_F.SeparacionLibreMinimaFlexionMismaCapa(mf_Barras_Comerciales_Diametros(miDiametroBarrasSuperiores))
                         miCantidadMaximaCapaSuperior = Math.Floor((mf_Bw - 2 * mfRecubrimientoF - 2 * mfDiametroEstriboF - mfDiametroMandrilDoblado + mfSeparacionMinimaArmaduraSuperior) / (mfDeltaAletas * mf_Barras_Comerciales_Diametros(miDiametroBarrasSuperiores) + mfSeparacionMinimaArmaduraSuperior))
@@ -187,7 +187,7 @@ Partial Public Class frmPrincipal
                         miDiametroBarrasSuperiores = liDiametroElegido
 
                         mfSeparacionMinimaArmaduraSuperior = mcCalcula_F.SeparacionLibreMinimaFlexionMismaCapa(mf_Barras_Comerciales_Diametros(miDiametroBarrasSuperiores))
-                        miCantidadBarrasSuperiores = Math.Ceiling(Val(txtAPrimaS.Text) / 10000 / mf_Barras_Comerciales_Areas(miDiametroBarrasSuperiores))
+                        miCantidadBarrasSuperiores = Math.Ceiling(Val(txtAPrimaS.Text) / CON_M2_A_CM2 / mf_Barras_Comerciales_Areas(miDiametroBarrasSuperiores))
                         If miCantidadBarrasSuperiores < 2 Then miCantidadBarrasSuperiores = 2
                         miCantidadMaximaCapaSuperior = Math.Floor((mf_Bw - 2 * mfRecubrimientoF - 2 * mfDiametroEstriboF - mfDiametroMandrilDoblado + mfSeparacionMinimaArmaduraSuperior) / (mfDeltaAletas * mf_Barras_Comerciales_Diametros(miDiametroBarrasSuperiores) + mfSeparacionMinimaArmaduraSuperior))
                         miCantidadCapasSuperior = Math.Ceiling(miCantidadBarrasSuperiores / miCantidadMaximaCapaSuperior)
@@ -226,7 +226,7 @@ Partial Public Class frmPrincipal
 
                     miDiametroBarrasInferiores = 4
                     While miDiametroBarrasInferiores <= 9
-                        miCantidadBarrasInferiores = Math.Ceiling(Val(txtAs.Text) / 10000 / mf_Barras_Comerciales_Areas(miDiametroBarrasInferiores))
+                        miCantidadBarrasInferiores = Math.Ceiling(Val(txtAs.Text) / CON_M2_A_CM2 / mf_Barras_Comerciales_Areas(miDiametroBarrasInferiores))
                         If miCantidadBarrasInferiores < 2 Then miCantidadBarrasInferiores = 2
                         mfSeparacionMinimaArmaduraInferior = mcCalcula_F.SeparacionLibreMinimaCompresion(mf_Barras_Comerciales_Diametros(miDiametroBarrasInferiores))
                         mfDiametroEstriboF = mcCalcula_F.Columnas_EstribosCerrados_Diametro(mf_Barras_Comerciales_Diametros(miDiametroBarrasInferiores))
@@ -249,7 +249,7 @@ Partial Public Class frmPrincipal
                     Else
                         miDiametroBarrasInferiores = liDiametroElegido
                         mfSeparacionMinimaArmaduraInferior = mcCalcula_F.SeparacionLibreMinimaCompresion(mf_Barras_Comerciales_Diametros(miDiametroBarrasInferiores))
-                        miCantidadBarrasInferiores = Math.Ceiling(Val(txtAs.Text) / 10000 / mf_Barras_Comerciales_Areas(miDiametroBarrasInferiores))
+                        miCantidadBarrasInferiores = Math.Ceiling(Val(txtAs.Text) / CON_M2_A_CM2 / mf_Barras_Comerciales_Areas(miDiametroBarrasInferiores))
                         If miCantidadBarrasInferiores < 2 Then miCantidadBarrasInferiores = 2
                         mfDiametroEstriboF = mcCalcula_F.Columnas_EstribosCerrados_Diametro(mf_Barras_Comerciales_Diametros(miDiametroBarrasInferiores))
                         mfDiametroMandrilDoblado = DiametroMandrilDobladoEstribos(mfDiametroEstriboF, mbComputarMandrilDoblado)
@@ -277,7 +277,7 @@ Partial Public Class frmPrincipal
                     miDiametroBarrasInferiores = 2
                     While miDiametroBarrasInferiores <= 9
                         ' R o U/Z
-                        miCantidadBarrasInferiores = Math.Ceiling(Val(txtAs.Text) / 10000 / mf_Barras_Comerciales_Areas(miDiametroBarrasInferiores))
+                        miCantidadBarrasInferiores = Math.Ceiling(Val(txtAs.Text) / CON_M2_A_CM2 / mf_Barras_Comerciales_Areas(miDiametroBarrasInferiores))
                         If miCantidadBarrasInferiores < 2 Then miCantidadBarrasInferiores = 2
                         mfSeparacionMinimaArmaduraInferior = mcCalcula_F.SeparacionLibreMinimaFlexionMismaCapa(mf_Barras_Comerciales_Diametros(miDiametroBarrasInferiores))
                         miCantidadMaximaCapaInferior = Math.Floor((mf_Bw - 2 * mfRecubrimientoF - 2 * mfDiametroEstriboF - mfDiametroMandrilDoblado + mfSeparacionMinimaArmaduraInferior) / (mfDeltaAletas * mf_Barras_Comerciales_Diametros(miDiametroBarrasInferiores) + mfSeparacionMinimaArmaduraInferior))
@@ -310,7 +310,7 @@ Partial Public Class frmPrincipal
                         miDiametroBarrasInferiores = liDiametroElegido
 
                         mfSeparacionMinimaArmaduraInferior = mcCalcula_F.SeparacionLibreMinimaFlexionMismaCapa(mf_Barras_Comerciales_Diametros(miDiametroBarrasInferiores))
-                        miCantidadBarrasInferiores = Math.Ceiling(Val(txtAs.Text) / 10000 / mf_Barras_Comerciales_Areas(miDiametroBarrasInferiores))
+                        miCantidadBarrasInferiores = Math.Ceiling(Val(txtAs.Text) / CON_M2_A_CM2 / mf_Barras_Comerciales_Areas(miDiametroBarrasInferiores))
                         If miCantidadBarrasInferiores < 2 Then miCantidadBarrasInferiores = 2
                         miCantidadMaximaCapaInferior = Math.Floor((mf_Bw - 2 * mfRecubrimientoF - 2 * mfDiametroEstriboF - mfDiametroMandrilDoblado + mfSeparacionMinimaArmaduraInferior) / (mfDeltaAletas * mf_Barras_Comerciales_Diametros(miDiametroBarrasInferiores) + mfSeparacionMinimaArmaduraInferior))
                         miCantidadCapasInferior = Math.Ceiling(miCantidadBarrasInferiores / miCantidadMaximaCapaInferior)

@@ -48,7 +48,7 @@ Partial Public Class frmPrincipal
         End If
 
         mfRecubrimientoInferiorEfectivo = RecubrimientoEfectivo_F(miCantidadBarrasInferiores, miCantidadMaximaCapaInferior, miCantidadCapasInferior, lfDiametro, lfEstribo)
-        lfAreaInferior = miCantidadBarrasInferiores * mf_Barras_Comerciales_Areas(miDiametroBarrasInferiores) * 10000
+        lfAreaInferior = miCantidadBarrasInferiores * mf_Barras_Comerciales_Areas(miDiametroBarrasInferiores) * CON_M2_A_CM2
 
         txtSeccionEfectivaInferior.Text = Format(Math.Round(lfAreaInferior, 2), "0.#0")
         txtTotalBarrasInferior.Text = Format(miCantidadBarrasInferiores, "")
@@ -72,7 +72,7 @@ Partial Public Class frmPrincipal
             mfSeparacionArmaduraSuperior = (mf_Bw - 2 * mfRecubrimientoF - 2 * mfDiametroEstriboF - mfDiametroMandrilDoblado - mfDeltaAletas * lfDiametro) / (liBarras - 1)
 
             mfRecubrimientoSuperiorEfectivo = RecubrimientoEfectivo_F(miCantidadBarrasSuperiores, miCantidadMaximaCapaSuperior, miCantidadCapasSuperior, lfDiametro, mfDiametroEstriboF)
-            lfAreaSuperior = miCantidadBarrasSuperiores * mf_Barras_Comerciales_Areas(miDiametroBarrasSuperiores) * 10000
+            lfAreaSuperior = miCantidadBarrasSuperiores * mf_Barras_Comerciales_Areas(miDiametroBarrasSuperiores) * CON_M2_A_CM2
 
             txtSeccionEfectivaSuperior.Text = Format(Math.Round(lfAreaSuperior, 2), "0.#0")
             txtTotalBarrasSuperior.Text = Format(miCantidadBarrasSuperiores, "")

@@ -183,7 +183,7 @@ Partial Public Class frmPrincipal
                         ' Column 3 shows each row's required total in cm² with two decimals. A row
                         ' needing no steel is left blank rather than showing 0.
                         If mcCalcula_F.ArmaduraTraccionada + mcCalcula_F.ArmaduraComprimida > 0 Then
-                            dgvEsfuerzos_F.Rows(miVeces).Cells(3).Value = Format((mcCalcula_F.ArmaduraTraccionada + mcCalcula_F.ArmaduraComprimida) * 10000, "0.#0")
+                            dgvEsfuerzos_F.Rows(miVeces).Cells(3).Value = Format((mcCalcula_F.ArmaduraTraccionada + mcCalcula_F.ArmaduraComprimida) * CON_M2_A_CM2, "0.#0")
                         Else
                             dgvEsfuerzos_F.Rows(miVeces).Cells(3).Value = ""
                         End If
@@ -195,8 +195,8 @@ Partial Public Class frmPrincipal
                             mf_As = mcCalcula_F.ArmaduraTraccionada
                             mf_A1s = mcCalcula_F.ArmaduraComprimida
                             mr = (mcCalcula_F.ArmaduraTraccionada + mcCalcula_F.ArmaduraComprimida)
-                            msr_armadura = (mcCalcula_F.ArmaduraTraccionada) * 10000
-                            msr_armaduraA1 = (mcCalcula_F.ArmaduraComprimida) * 10000
+                            msr_armadura = (mcCalcula_F.ArmaduraTraccionada) * CON_M2_A_CM2
+                            msr_armaduraA1 = (mcCalcula_F.ArmaduraComprimida) * CON_M2_A_CM2
 
                             mf_c = mcCalcula_F.C
                             mf_a = mcCalcula_F.a
@@ -232,7 +232,7 @@ Partial Public Class frmPrincipal
 
                     ' This is read after the loop, so it reflects the calculator state left by the
                     ' last row computed.
-                    msr_armaduraMinima = mcCalcula_F.ArmaduraMinimaFlexion * 10000
+                    msr_armaduraMinima = mcCalcula_F.ArmaduraMinimaFlexion * CON_M2_A_CM2
                     lblAMin.Text = "As min (cm" & Chr(178) & ") ="
 
                     If chkLosaEstructural_F.Checked Then
@@ -351,7 +351,7 @@ Partial Public Class frmPrincipal
                         End If
                         ' hay que redondear en dos decimales
                         If mcCalcula_F.ArmaduraTraccionada + mcCalcula_F.ArmaduraComprimida > 0 Then
-                            dgvEsfuerzos_F.Rows(miVeces).Cells(3).Value = Format((mcCalcula_F.ArmaduraTraccionada + mcCalcula_F.ArmaduraComprimida) * 10000, "0.#0")
+                            dgvEsfuerzos_F.Rows(miVeces).Cells(3).Value = Format((mcCalcula_F.ArmaduraTraccionada + mcCalcula_F.ArmaduraComprimida) * CON_M2_A_CM2, "0.#0")
                         Else
                             dgvEsfuerzos_F.Rows(miVeces).Cells(3).Value = ""
                         End If
@@ -360,9 +360,9 @@ Partial Public Class frmPrincipal
                             mf_As = mcCalcula_F.ArmaduraTraccionada
                             mf_A1s = mcCalcula_F.ArmaduraComprimida
                             mr = mcCalcula_F.ArmaduraTraccionada + mcCalcula_F.ArmaduraComprimida
-                            msr_armadura = mcCalcula_F.ArmaduraTraccionada * 10000
-                            msr_armaduraA1 = mcCalcula_F.ArmaduraComprimida * 10000
-                            msr_armaduraMinima = mcCalcula_F.ArmaduraMinimaFlexion * 10000
+                            msr_armadura = mcCalcula_F.ArmaduraTraccionada * CON_M2_A_CM2
+                            msr_armaduraA1 = mcCalcula_F.ArmaduraComprimida * CON_M2_A_CM2
+                            msr_armaduraMinima = mcCalcula_F.ArmaduraMinimaFlexion * CON_M2_A_CM2
 
                             mf_c = mcCalcula_F.C
                             mf_a = mcCalcula_F.a
@@ -386,7 +386,7 @@ Partial Public Class frmPrincipal
 
                     ' This read after the loop overrides the value taken inside it for the
                     ' governing row.
-                    msr_armaduraMinima = mcCalcula_F.ArmaduraMinimaFlexion * 10000
+                    msr_armaduraMinima = mcCalcula_F.ArmaduraMinimaFlexion * CON_M2_A_CM2
                     lblAMin.Text = "As min (cm" & Chr(178) & ") ="
 
                     msTooltipString = "Area mínima de la armadura longitudinal traccionada según Art. 10.5.1."
@@ -482,7 +482,7 @@ Partial Public Class frmPrincipal
 
                         ' hay que redondear en dos decimales
                         If mcCalcula_F.ArmaduraTraccionada + mcCalcula_F.ArmaduraComprimida > 0 Then
-                            dgvEsfuerzos_F.Rows(miVeces).Cells(3).Value = Format((mcCalcula_F.ArmaduraTraccionada + mcCalcula_F.ArmaduraComprimida) * 10000, "0.#0")
+                            dgvEsfuerzos_F.Rows(miVeces).Cells(3).Value = Format((mcCalcula_F.ArmaduraTraccionada + mcCalcula_F.ArmaduraComprimida) * CON_M2_A_CM2, "0.#0")
                         Else
                             dgvEsfuerzos_F.Rows(miVeces).Cells(3).Value = ""
                         End If
@@ -498,8 +498,8 @@ Partial Public Class frmPrincipal
 
                             miBalanceo = Math.Pow((mcCalcula_F.Mu), 2) + Math.Pow((mcCalcula_F.Pu), 2)
                             mr = mcCalcula_F.ArmaduraTraccionada + mcCalcula_F.ArmaduraComprimida
-                            msr_armadura = mcCalcula_F.ArmaduraTraccionada * 10000
-                            msr_armaduraA1 = mcCalcula_F.ArmaduraComprimida * 10000
+                            msr_armadura = mcCalcula_F.ArmaduraTraccionada * CON_M2_A_CM2
+                            msr_armaduraA1 = mcCalcula_F.ArmaduraComprimida * CON_M2_A_CM2
 
 
                             mf_c = mcCalcula_F.C
@@ -527,9 +527,9 @@ Partial Public Class frmPrincipal
                         mbBordeInferiorMasComprimido = True
                     End If
 
-                    msr_armaduraMinima = mcCalcula_F.ArmaduraMinimaFlexion * 10000
-                    msr_armaduraMinimaCompresion = mcCalcula_F.ArmaduraMinimaCompresion * 10000
-                    msr_armaduraMaximaCompresion = mcCalcula_F.ArmaduraMaximaCompresion * 10000
+                    msr_armaduraMinima = mcCalcula_F.ArmaduraMinimaFlexion * CON_M2_A_CM2
+                    msr_armaduraMinimaCompresion = mcCalcula_F.ArmaduraMinimaCompresion * CON_M2_A_CM2
+                    msr_armaduraMaximaCompresion = mcCalcula_F.ArmaduraMaximaCompresion * CON_M2_A_CM2
 
                     'Soluciono el problema de tener el momento de cálculo muy pequeño
                     '----------------------------------------------------------------
@@ -734,7 +734,7 @@ salirColumna:
                         ' For circular sections ArmaduraTraccionada holds the whole bar group; A1s
                         ' is set to zero further down.
                         If mcCalcula_F.ArmaduraTraccionada > 0 Then
-                            dgvEsfuerzos_F.Rows(miVeces).Cells(3).Value = Format(mcCalcula_F.ArmaduraTraccionada * 10000, "0.#0")
+                            dgvEsfuerzos_F.Rows(miVeces).Cells(3).Value = Format(mcCalcula_F.ArmaduraTraccionada * CON_M2_A_CM2, "0.#0")
                         Else
                             dgvEsfuerzos_F.Rows(miVeces).Cells(3).Value = ""
                         End If
@@ -745,7 +745,7 @@ salirColumna:
                             mf_As = mcCalcula_F.ArmaduraTraccionada
                             miBalanceo = Math.Pow((mcCalcula_F.Mu), 2) + Math.Pow((mcCalcula_F.Pu), 2)
                             mr = mcCalcula_F.ArmaduraTraccionada
-                            msr_armadura = mcCalcula_F.ArmaduraTraccionada * 10000
+                            msr_armadura = mcCalcula_F.ArmaduraTraccionada * CON_M2_A_CM2
                             mf_c = mcCalcula_F.C
                             mf_a = mcCalcula_F.a
                             mf_Alfa1 = mcCalcula_F.Alfa1
@@ -769,9 +769,9 @@ salirColumna:
                         mbBordeInferiorMasComprimido = True
                     End If
 
-                    msr_armaduraMinima = mcCalcula_F.ArmaduraMinimaFlexion * 10000
-                    msr_armaduraMinimaCompresion = mcCalcula_F.ArmaduraMinimaCompresion * 10000
-                    msr_armaduraMaximaCompresion = mcCalcula_F.ArmaduraMaximaCompresion * 10000
+                    msr_armaduraMinima = mcCalcula_F.ArmaduraMinimaFlexion * CON_M2_A_CM2
+                    msr_armaduraMinimaCompresion = mcCalcula_F.ArmaduraMinimaCompresion * CON_M2_A_CM2
+                    msr_armaduraMaximaCompresion = mcCalcula_F.ArmaduraMaximaCompresion * CON_M2_A_CM2
 
                     'Soluciono el problema de tener el momento de cálculo muy pequeño
                     '----------------------------------------------------------------
@@ -1109,8 +1109,8 @@ salirColumnaCirc:
 
             ' The adopted areas, not the required ones, go back to the calculator in m², so
             ' anything that reads it afterwards sees what was adopted.
-            mcCalcula_F.ArmaduraTraccionada = (mf_AsAdoptada / 10000)
-            mcCalcula_F.ArmaduraComprimida = (mf_A1sAdoptada / 10000)
+            mcCalcula_F.ArmaduraTraccionada = (mf_AsAdoptada / CON_M2_A_CM2)
+            mcCalcula_F.ArmaduraComprimida = (mf_A1sAdoptada / CON_M2_A_CM2)
             mcCalcula_F.ArmaduraTotal = mcCalcula_F.ArmaduraTraccionada + mcCalcula_F.ArmaduraComprimida
 
             txtAs.Text = Format(Math.Round(mf_AsAdoptada, 2), "0.#0")

@@ -58,12 +58,12 @@ Partial Public Class frmPrincipal
                   If A = miCantidadCapasInferior AndAlso miCantidadBarrasInferiores <> miCantidadMaximaCapaInferior Then
                      If miCantidadBarrasInferiores Mod miCantidadMaximaCapaInferior = 0 Then
                         ' The area is scaled by 10000 before display.
-                        .Rows(.RowCount - 1).Cells(2).Value = Format(Math.Round(miCantidadMaximaCapaInferior * mf_Barras_Comerciales_Areas(miDiametroBarrasInferiores) * 10000, 3), "0.#0#")
+                        .Rows(.RowCount - 1).Cells(2).Value = Format(Math.Round(miCantidadMaximaCapaInferior * mf_Barras_Comerciales_Areas(miDiametroBarrasInferiores) * CON_M2_A_CM2, 3), "0.#0#")
                      Else
-                        .Rows(.RowCount - 1).Cells(2).Value = Format(Math.Round((miCantidadBarrasInferiores Mod miCantidadMaximaCapaInferior) * mf_Barras_Comerciales_Areas(miDiametroBarrasInferiores) * 10000, 3), "0.#0#")
+                        .Rows(.RowCount - 1).Cells(2).Value = Format(Math.Round((miCantidadBarrasInferiores Mod miCantidadMaximaCapaInferior) * mf_Barras_Comerciales_Areas(miDiametroBarrasInferiores) * CON_M2_A_CM2, 3), "0.#0#")
                      End If
                   Else
-                     .Rows(.RowCount - 1).Cells(2).Value = Format(Math.Round(miCantidadMaximaCapaInferior * mf_Barras_Comerciales_Areas(miDiametroBarrasInferiores) * 10000, 3), "0.#0#")
+                     .Rows(.RowCount - 1).Cells(2).Value = Format(Math.Round(miCantidadMaximaCapaInferior * mf_Barras_Comerciales_Areas(miDiametroBarrasInferiores) * CON_M2_A_CM2, 3), "0.#0#")
                   End If
                End With
             Next A
@@ -80,12 +80,12 @@ Partial Public Class frmPrincipal
                   .Rows(.RowCount - 1).Cells(1).Value = Format(Math.Round(mf_H - mfRecubrimientoF - mfDiametroEstriboF - 0.5 * mf_Barras_Comerciales_Diametros(miDiametroBarrasSuperiores) - (A - 1) * (mfSeparacionMinimaBarrasDistintaCapa + mf_Barras_Comerciales_Diametros(miDiametroBarrasSuperiores)) + 0.0001, 3), "0.#0#")
                   If A = miCantidadCapasSuperior AndAlso miCantidadBarrasSuperiores <> miCantidadMaximaCapaSuperior Then
                      If miCantidadBarrasSuperiores Mod miCantidadMaximaCapaSuperior = 0 Then
-                        .Rows(.RowCount - 1).Cells(2).Value = Format(Math.Round(miCantidadMaximaCapaSuperior * mf_Barras_Comerciales_Areas(miDiametroBarrasSuperiores) * 10000, 3), "0.#0#")
+                        .Rows(.RowCount - 1).Cells(2).Value = Format(Math.Round(miCantidadMaximaCapaSuperior * mf_Barras_Comerciales_Areas(miDiametroBarrasSuperiores) * CON_M2_A_CM2, 3), "0.#0#")
                      Else
-                        .Rows(.RowCount - 1).Cells(2).Value = Format(Math.Round((miCantidadBarrasSuperiores Mod miCantidadMaximaCapaSuperior) * mf_Barras_Comerciales_Areas(miDiametroBarrasSuperiores) * 10000, 3), "0.#0#")
+                        .Rows(.RowCount - 1).Cells(2).Value = Format(Math.Round((miCantidadBarrasSuperiores Mod miCantidadMaximaCapaSuperior) * mf_Barras_Comerciales_Areas(miDiametroBarrasSuperiores) * CON_M2_A_CM2, 3), "0.#0#")
                      End If
                   Else
-                     .Rows(.RowCount - 1).Cells(2).Value = Format(Math.Round(miCantidadMaximaCapaSuperior * mf_Barras_Comerciales_Areas(miDiametroBarrasSuperiores) * 10000, 3), "0.#0#")
+                     .Rows(.RowCount - 1).Cells(2).Value = Format(Math.Round(miCantidadMaximaCapaSuperior * mf_Barras_Comerciales_Areas(miDiametroBarrasSuperiores) * CON_M2_A_CM2, 3), "0.#0#")
                   End If
                End With
             Next A
@@ -127,12 +127,12 @@ Partial Public Class frmPrincipal
                   .Rows(.RowCount - 1).Cells(1).Value = Format(Math.Round(mfRecubrimientoF + mfDiametroEstriboF + 0.5 * mf_Barras_Comerciales_Diametros(miDiametroBarrasInferiores) + (A - 1) * (mfSeparacionMinimaBarrasDistintaCapa + mf_Barras_Comerciales_Diametros(miDiametroBarrasInferiores)), 3), "0.#0#")
                   If A = miCantidadCapasInferior AndAlso miCantidadBarrasInferiores <> miCantidadMaximaCapaInferior Then
                      If miCantidadBarrasInferiores Mod miCantidadMaximaCapaInferior = 0 Then
-                        .Rows(.RowCount - 1).Cells(2).Value = Format(Math.Round(miCantidadMaximaCapaInferior * mf_Barras_Comerciales_Areas(miDiametroBarrasInferiores) * 10000, 3), "0.#0#")
+                        .Rows(.RowCount - 1).Cells(2).Value = Format(Math.Round(miCantidadMaximaCapaInferior * mf_Barras_Comerciales_Areas(miDiametroBarrasInferiores) * CON_M2_A_CM2, 3), "0.#0#")
                      Else
-                        .Rows(.RowCount - 1).Cells(2).Value = Format(Math.Round((miCantidadBarrasInferiores Mod miCantidadMaximaCapaInferior) * mf_Barras_Comerciales_Areas(miDiametroBarrasInferiores) * 10000, 3), "0.#0#")
+                        .Rows(.RowCount - 1).Cells(2).Value = Format(Math.Round((miCantidadBarrasInferiores Mod miCantidadMaximaCapaInferior) * mf_Barras_Comerciales_Areas(miDiametroBarrasInferiores) * CON_M2_A_CM2, 3), "0.#0#")
                      End If
                   Else
-                     .Rows(.RowCount - 1).Cells(2).Value = Format(Math.Round(miCantidadMaximaCapaInferior * mf_Barras_Comerciales_Areas(miDiametroBarrasInferiores) * 10000, 3), "0.#0#")
+                     .Rows(.RowCount - 1).Cells(2).Value = Format(Math.Round(miCantidadMaximaCapaInferior * mf_Barras_Comerciales_Areas(miDiametroBarrasInferiores) * CON_M2_A_CM2, 3), "0.#0#")
                   End If
                End With
             Next A
@@ -146,12 +146,12 @@ Partial Public Class frmPrincipal
                   .Rows(.RowCount - 1).Cells(1).Value = Format(Math.Round(mf_H - mfRecubrimientoF - mfDiametroEstriboF - 0.5 * mf_Barras_Comerciales_Diametros(miDiametroBarrasSuperiores) - (A - 1) * (mfSeparacionMinimaBarrasDistintaCapa + mf_Barras_Comerciales_Diametros(miDiametroBarrasSuperiores)) + 0.0001, 3), "0.#0#")
                   If A = miCantidadCapasSuperior AndAlso miCantidadBarrasSuperiores <> miCantidadMaximaCapaSuperior Then
                      If miCantidadBarrasSuperiores Mod miCantidadMaximaCapaSuperior = 0 Then
-                        .Rows(.RowCount - 1).Cells(2).Value = Format(Math.Round(miCantidadMaximaCapaSuperior * mf_Barras_Comerciales_Areas(miDiametroBarrasSuperiores) * 10000, 3), "0.#0#")
+                        .Rows(.RowCount - 1).Cells(2).Value = Format(Math.Round(miCantidadMaximaCapaSuperior * mf_Barras_Comerciales_Areas(miDiametroBarrasSuperiores) * CON_M2_A_CM2, 3), "0.#0#")
                      Else
-                        .Rows(.RowCount - 1).Cells(2).Value = Format(Math.Round((miCantidadBarrasSuperiores Mod miCantidadMaximaCapaSuperior) * mf_Barras_Comerciales_Areas(miDiametroBarrasSuperiores) * 10000, 3), "0.#0#")
+                        .Rows(.RowCount - 1).Cells(2).Value = Format(Math.Round((miCantidadBarrasSuperiores Mod miCantidadMaximaCapaSuperior) * mf_Barras_Comerciales_Areas(miDiametroBarrasSuperiores) * CON_M2_A_CM2, 3), "0.#0#")
                      End If
                   Else
-                     .Rows(.RowCount - 1).Cells(2).Value = Format(Math.Round(miCantidadMaximaCapaSuperior * mf_Barras_Comerciales_Areas(miDiametroBarrasSuperiores) * 10000, 3), "0.#0#")
+                     .Rows(.RowCount - 1).Cells(2).Value = Format(Math.Round(miCantidadMaximaCapaSuperior * mf_Barras_Comerciales_Areas(miDiametroBarrasSuperiores) * CON_M2_A_CM2, 3), "0.#0#")
                   End If
                End With
             Next A

@@ -419,7 +419,7 @@ Partial Public Class frmPrincipal
         End If
 
         ' Área Total de acero
-        txtAsTot_O.Text = Format(mf_Area_Total_Barras(miArmaduraElegida_O) * 10000, "0.##")
+        txtAsTot_O.Text = Format(mf_Area_Total_Barras(miArmaduraElegida_O) * CON_M2_A_CM2, "0.##")
         ' área total de refuerzo/área seccion gruesa
         txtCuantia_O.Text = Format(System.Math.Round(mcCalcula_O.Seccion_Area_Barras(miArmaduraElegida_O) / mcCalcula_O.AreaSeccion * 100, 2), "0.#0")
 

@@ -161,7 +161,7 @@ NO_HAY_BARRAS:
                     If Val(dgvArmaduras_V.Rows(I).Cells(2).Value) > 0 Then
                         lfaBarra_X(I, 0) = 0
                         lfaBarra_Y(I, 0) = -mcCalcula_V.Yg + Val(dgvArmaduras_V.Rows(I).Cells(1).Value)
-                        lfaBarra_Area(I, 0) = Val(dgvArmaduras_V.Rows(I).Cells(2).Value) / 10000
+                        lfaBarra_Area(I, 0) = Val(dgvArmaduras_V.Rows(I).Cells(2).Value) / CON_M2_A_CM2
                         lfAsPai(0) += lfaBarra_Area(I, 0)
                     End If
                 Next
@@ -271,7 +271,7 @@ NO_HAY_BARRAS:
             End If
         End If
 
-        txtAsTot_V.Text = Format(lfAsPai(0) * 10000, "0.#0")
+        txtAsTot_V.Text = Format(lfAsPai(0) * CON_M2_A_CM2, "0.#0")
         If mbTratarComoColumna Then
             lblCuantia_V.Visible = True
             txtCuantia_V.Visible = True
