@@ -23,11 +23,7 @@ Partial Public Class frmPrincipal
     Private mf_Barras_Comerciales_Diametros = New Double() {0.0042, 0.006, 0.008, 0.01, 0.012, 0.016, 0.02, 0.025, 0.032, 0.04}
     'modificacion del 1/4/2015
     Private mf_Barras_Comerciales_Areas = New Double() {0.000014, 0.000028, 0.00005, 0.00007850, 0.000113, 0.000201, 0.000314, 0.000491, 0.000804, 0.001257}
-    ''' <summary>
-    ''' The first entry is the 12 of CON_P_RECTANGULAR, read here as a 12 mm diameter, so changing
-    ''' that constant also changes this bar list.
-    ''' </summary>
-    Private mi_Barras_Diametros_Usados = New Integer() {CON_P_RECTANGULAR, 16, 20, 25, 32, 40}
+    Private mi_Barras_Diametros_Usados = New Integer() {12, 16, 20, 25, 32, 40}
     'ESTRIBOS
     Private mf_Estribos_Diametros = New Double() {0.0042 * 1000, 0.006 * 1000, 0.008 * 1000, 0.01 * 1000, 0.012 * 1000, 0.016 * 1000, 0.02 * 1000, 0.025 * 1000}
     'directriz 1/4/2015.
