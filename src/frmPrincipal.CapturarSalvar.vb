@@ -24,7 +24,7 @@ Partial Public Class frmPrincipal
 
         ' The capture rectangle starts from the form's own Left and Top, so it follows the window
         ' wherever it sits. Only the offsets from the form's edges are fixed.
-        iLeft = Me.Left + CON_C_RECTANGULAR
+        iLeft = Me.Left + 10
         iTop = Me.Top + 57
         ' Right edge is the far side of the loads panel plus 5. For example, form Left 100 gives
         ' iLeft 110; a panel at Left 400 with Width 300 then gives iRight 110 + 400 + 300 + 5 =
@@ -126,7 +126,7 @@ Partial Public Class frmPrincipal
         Dim bDiagramaVisible As Boolean
         Dim backGroundColor As Color
 
-        iLeft = Me.Left + CON_C_RECTANGULAR
+        iLeft = Me.Left + 10
         iTop = Me.Top + 57
         iRight = iLeft + pnlEsfuerzos_V.Left + pnlEsfuerzos_V.Width + 5
         ' On this tab the bottom edge is the strain picture, not a reinforcement panel.
@@ -210,7 +210,7 @@ Partial Public Class frmPrincipal
         Dim bDiagramaVisible As Boolean
         Dim backGroundColor As Color
 
-        iLeft = Me.Left + CON_C_RECTANGULAR
+        iLeft = Me.Left + 10
         iTop = Me.Top + 57
         iRight = iLeft + pnlEsfuerzos_O.Left + pnlEsfuerzos_O.Width + 5
         iBottom = iTop + picDeformaciones_O.Top + picDeformaciones_O.Height + 7
@@ -288,7 +288,7 @@ Partial Public Class frmPrincipal
         Dim sArchivo As String
         Dim backGroundColor As Color
 
-        iLeft = Me.Left + CON_C_RECTANGULAR
+        iLeft = Me.Left + 10
         iTop = Me.Top + 57
         iRight = iLeft + pnlEsfuerzos_P.Left + pnlEsfuerzos_P.Width + 5
         iBottom = iTop + picDeformaciones_P.Top + picDeformaciones_P.Height + 7
@@ -347,7 +347,7 @@ Partial Public Class frmPrincipal
         Dim bArmadurasVisible As Boolean
         Dim backGroundColor As Color
 
-        iLeft = Me.Left + CON_C_RECTANGULAR
+        iLeft = Me.Left + 10
         iTop = Me.Top + 57
         iRight = iLeft + pnlEsfuerzos_C.Left + pnlEsfuerzos_C.Width + 5
         ' On the shear tab the bottom edge is the stirrups panel.

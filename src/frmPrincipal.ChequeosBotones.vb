@@ -505,9 +505,9 @@ Partial Public Class frmPrincipal
             astrEstados(i) = Convert.ToString(dgvEsfuerzos_O.Rows(i).Cells(0).Value) & " - Mx=" & Format(Round(Val(dgvEsfuerzos_O.Rows(i).Cells(2).Value), 2), "0.##") & " - My=" & Format(Round(Val(dgvEsfuerzos_O.Rows(i).Cells(3).Value), 2), "0.##")
             ' IIf evaluates both of its arguments, so the Atan division runs even when Mx is 0.
             ' With Doubles this gives Infinity, or NaN when My is also 0, rather than an error,
-            ' and CON_TOP1 is what gets stored. Otherwise the angle is atan(|My|/|Mx|) in degrees,
+            ' and 90 is what gets stored. Otherwise the angle is atan(|My|/|Mx|) in degrees,
             ' from 0 to 90. For example, Mx=20 and My=10 give atan(0.5) = 26.57.
-            afEstadosAngulos(i) = IIf(Val(dgvEsfuerzos_O.Rows(i).Cells(2).Value) = 0, CON_TOP1, Round(Atan(Abs(Val(dgvEsfuerzos_O.Rows(i).Cells(3).Value)) / (Abs(Val(dgvEsfuerzos_O.Rows(i).Cells(2).Value)))) * 180 / 3.141592653589793, 2))
+            afEstadosAngulos(i) = IIf(Val(dgvEsfuerzos_O.Rows(i).Cells(2).Value) = 0, 90, Round(Atan(Abs(Val(dgvEsfuerzos_O.Rows(i).Cells(3).Value)) / (Abs(Val(dgvEsfuerzos_O.Rows(i).Cells(2).Value)))) * 180 / 3.141592653589793, 2))
         Next
         ' The last angle accepted is passed back in, so the dialog reopens with it.
         dlgDiagramaPM.AnguloLambda = mfAnguloLambda 'ultimo valor introducido en el diagrama de interacción

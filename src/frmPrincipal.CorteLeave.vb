@@ -54,11 +54,11 @@ Partial Public Class frmPrincipal
 		Dim J_esfuerzos As Integer
 		J_esfuerzos = 0
 		For i = 0 To dgvEsfuerzos_O.RowCount - 1
-			' Only load rows whose Pu (column 1) is within CON_COLUMNAS_CUANTIA_MINIMA of
+			' Only load rows whose Pu (column 1) is within 0.01 of
 			' mfPuDiagramaMxMy are plotted, with Mx from column 2 and My from column 3. A blank Pu
 			' reads as 0. If no row matches, sPuntos_Valor and sPuntos_Label reach the form as
 			' Nothing.
-			If Math.Abs(Val(dgvEsfuerzos_O.Rows(i).Cells(1).Value) - mfPuDiagramaMxMy) < CON_COLUMNAS_CUANTIA_MINIMA Then
+			If Math.Abs(Val(dgvEsfuerzos_O.Rows(i).Cells(1).Value) - mfPuDiagramaMxMy) < 0.01 Then
 				J_esfuerzos += 1
 				ReDim Preserve sPuntos_Valor(1, J_esfuerzos - 1)
 				ReDim Preserve sPuntos_Label(J_esfuerzos - 1)

@@ -261,13 +261,13 @@ Partial Public Class frmPrincipal
 
                 For iCont = 0 To dgvEsfuerzos_O.RowCount - 1
                     ' Direction is atan(|My| / |Mx|) in degrees, rounded to two decimals; for
-                    ' example, Mx = 3 and My = 4 give 53.13. For Mx = 0, CON_TOP1 is used
+                    ' example, Mx = 3 and My = 4 give 53.13. For Mx = 0, 90 is used
                     ' instead. IIf still evaluates the division, which for doubles yields
                     ' Infinity or NaN and is then discarded. A case is kept when it lies
-                    ' within CON_COLUMNAS_CUANTIA_MINIMA of mfAnguloLambda.
+                    ' within 0.01 of mfAnguloLambda.
                     If Abs(CDbl(IIf(Val(dgvEsfuerzos_O.Rows(iCont).Cells(2).Value) = 0,
-                               CON_TOP1,
-                               Round(Atan(Abs(Val(dgvEsfuerzos_O.Rows(iCont).Cells(3).Value)) / Abs(Val(dgvEsfuerzos_O.Rows(iCont).Cells(2).Value))) * 180 / PI, 2))) - mfAnguloLambda) < CON_COLUMNAS_CUANTIA_MINIMA Then
+                               90,
+                               Round(Atan(Abs(Val(dgvEsfuerzos_O.Rows(iCont).Cells(3).Value)) / Abs(Val(dgvEsfuerzos_O.Rows(iCont).Cells(2).Value))) * 180 / PI, 2))) - mfAnguloLambda) < 0.01 Then
                         iCantidadEst += 1
                         ' ReDim Preserve may change only the last dimension, which is why
                         ' cases run along the second index. With no matching row,
@@ -1016,8 +1016,8 @@ Partial Public Class frmPrincipal
                 If fDeformMax > dAuxiliar.Epsilon_s_Max OrElse fDeformMax > 0.1 Then
                     fDeformMax = dAuxiliar.Epsilon_s_Max
                     bFlexion = False
-                ElseIf fDeformMax >= CON_COLUMNAS_CUANTIA_MINIMA Then
-                    fEpsilonM = CON_COLUMNAS_CUANTIA_MINIMA
+                ElseIf fDeformMax >= 0.01 Then
+                    fEpsilonM = 0.01
                 End If
 
             ElseIf fDeformMax = 99999999 Then
@@ -1573,8 +1573,8 @@ ultimopuntodecompresion:
                     ' An unbounded Epsilon_s_Max (99999999) ends this sweep at once, without
                     ' evaluating a state at that strain.
                     If (fDeformMax = 99999999) Then GoTo segundociclo
-                ElseIf fDeformMax >= CON_COLUMNAS_CUANTIA_MINIMA Then
-                    fEpsilonM = CON_COLUMNAS_CUANTIA_MINIMA
+                ElseIf fDeformMax >= 0.01 Then
+                    fEpsilonM = 0.01
                 End If
 
             ElseIf fDeformMax = 99999999 Then

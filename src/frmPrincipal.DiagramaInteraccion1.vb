@@ -257,12 +257,12 @@ Partial Public Class frmPrincipal
                 ' If no row passes the angle filter, dMatrizD4 and sLabelDiseño4 stay Nothing.
                 For i = 0 To dgvEsfuerzos_O.RowCount - 1
 
-                    ' Keeps only loads whose direction lies within CON_COLUMNAS_CUANTIA_MINIMA of
+                    ' Keeps only loads whose direction lies within 0.01 of
                     ' mfAnguloLambda. The angle is atan(|column 3| / |column 2|) in degrees,
-                    ' rounded to two decimals; a zero in column 2 takes CON_TOP1 instead of
+                    ' rounded to two decimals; a zero in column 2 takes 90 instead of
                     ' dividing by zero. The filter uses the field mfAnguloLambda, while the
                     ' resistance calls use the fAnguloLambda argument.
-                    If Math.Abs(CDbl(IIf(Val(dgvEsfuerzos_O.Rows(i).Cells(2).Value) = 0, CON_TOP1, Math.Round(Math.Atan(Math.Abs(Val(dgvEsfuerzos_O.Rows(i).Cells(3).Value)) / Math.Abs(Val(dgvEsfuerzos_O.Rows(i).Cells(2).Value))) * 180 / Math.PI, 2))) - mfAnguloLambda) < CON_COLUMNAS_CUANTIA_MINIMA Then
+                    If Math.Abs(CDbl(IIf(Val(dgvEsfuerzos_O.Rows(i).Cells(2).Value) = 0, 90, Math.Round(Math.Atan(Math.Abs(Val(dgvEsfuerzos_O.Rows(i).Cells(3).Value)) / Math.Abs(Val(dgvEsfuerzos_O.Rows(i).Cells(2).Value))) * 180 / Math.PI, 2))) - mfAnguloLambda) < 0.01 Then
                         iCantidad_PuntosEntre_TList_y_Cuantia_Minima += 1
                         ReDim Preserve dMatrizD4(1, iCantidad_PuntosEntre_TList_y_Cuantia_Minima - 1)
                         ReDim Preserve sLabelDiseño4(iCantidad_PuntosEntre_TList_y_Cuantia_Minima - 1)
@@ -989,9 +989,9 @@ Partial Public Class frmPrincipal
                 If dEdeformacionArmadura_Acero > oMecanica_Calculo_Auxiliar.Epsilon_s_Max OrElse dEdeformacionArmadura_Acero > 0.1 Then
                     dEdeformacionArmadura_Acero = oMecanica_Calculo_Auxiliar.Epsilon_s_Max
                     bFlag1 = False
-                ElseIf dEdeformacionArmadura_Acero >= CON_COLUMNAS_CUANTIA_MINIMA Then
-                    ' From CON_COLUMNAS_CUANTIA_MINIMA onward, that value is the step for εt.
-                    dDeltaEpsilonS = CON_COLUMNAS_CUANTIA_MINIMA
+                ElseIf dEdeformacionArmadura_Acero >= 0.01 Then
+                    ' From 0.01 onward, that value is the step for εt.
+                    dDeltaEpsilonS = 0.01
                 End If
 
             Else
@@ -1566,8 +1566,8 @@ Partial Public Class frmPrincipal
                     bFlag1 = False 'Para que no ingrese más
                     ' An unbounded Epsilon_s_Max ends this pass as soon as εt is parked on it.
                     If dEdeformacionArmadura_Acero = 99999999 Then Exit Do
-                ElseIf dEdeformacionArmadura_Acero >= CON_COLUMNAS_CUANTIA_MINIMA Then
-                    dDeltaEpsilonS = CON_COLUMNAS_CUANTIA_MINIMA
+                ElseIf dEdeformacionArmadura_Acero >= 0.01 Then
+                    dDeltaEpsilonS = 0.01
                 End If
 
             Else

@@ -599,7 +599,7 @@ Partial Public Class frmPrincipal
             ' Areas are compared for exact equality. An area matching none of these keeps the
             ' size from the previous bar, or 0 for the first bar.
             If fArea = 0.000113 Then
-                iTamanioBarra = CON_P_RECTANGULAR
+                iTamanioBarra = 12
             ElseIf fArea = 0.000201 Then
                 iTamanioBarra = 16
             ElseIf fArea = 0.000314 Then
@@ -703,16 +703,16 @@ Partial Public Class frmPrincipal
                 mgr.DrawLine(penEjeNeutro, point1, point2)
             ElseIf iTipoForma = 1 Then
                 ' mfXMin and mfDeltaX are already in drawing units, but OrdenadaEN is in
-                ' metres, hence its *1000. CON_COLUMNAS_CUANTIA_MINIMA is used here as a
+                ' metres, hence its *1000. The 0.01 here is a
                 ' fraction of the window width.
-                point1.X = mfXMin + CON_COLUMNAS_CUANTIA_MINIMA * mfDeltaX
-                point1.Y = (mfXMin + CON_COLUMNAS_CUANTIA_MINIMA * mfDeltaX) * Math.Tan(miAngulo) + OrdenadaEN * 1000
+                point1.X = mfXMin + 0.01 * mfDeltaX
+                point1.Y = (mfXMin + 0.01 * mfDeltaX) * Math.Tan(miAngulo) + OrdenadaEN * 1000
                 point2.X = mfXMax - 0.05 * mfDeltaX
                 point2.Y = (mfXMax - 0.05 * mfDeltaX) * Math.Tan(miAngulo) + OrdenadaEN * 1000
                 mgr.DrawLine(penEjeNeutro, point1, point2)
             Else
-                point1.X = mfXMin + CON_COLUMNAS_CUANTIA_MINIMA * mfDeltaX
-                point1.Y = (mfXMin + CON_COLUMNAS_CUANTIA_MINIMA * mfDeltaX) * Math.Tan(miAngulo) + OrdenadaEN * 1000
+                point1.X = mfXMin + 0.01 * mfDeltaX
+                point1.Y = (mfXMin + 0.01 * mfDeltaX) * Math.Tan(miAngulo) + OrdenadaEN * 1000
                 point2.X = mfXMax - 0.05 * mfDeltaX
                 point2.Y = (mfXMax - 0.05 * mfDeltaX) * Math.Tan(miAngulo) + OrdenadaEN * 1000
                 mgr.DrawLine(penEjeNeutro, point1, point2)
@@ -732,11 +732,11 @@ Partial Public Class frmPrincipal
                 mgr.DrawLine(thin_red_pen, point1, point2)
 
                 'dibujo las flechas en los extremos de la cota
-                LongitudPerpendicularCompresion = sDiagonal * CON_COLUMNAS_CUANTIA_MINIMA
+                LongitudPerpendicularCompresion = sDiagonal * 0.01
                 Dim RadioFlechaCompresion As Double = mf_c * 0.1
 
                 ' Each arrowhead side has length D at half-opening Phi1. Its leg along the
-                ' dimension is the diagonal scaled by CON_COLUMNAS_CUANTIA_MINIMA, and its
+                ' dimension is the diagonal scaled by 0.01, and its
                 ' half-width is a tenth of c.
                 D = Math.Sqrt(Math.Pow(RadioFlechaCompresion, 2) + Math.Pow(LongitudPerpendicularCompresion, 2))
                 Phi1 = Math.Atan(RadioFlechaCompresion / LongitudPerpendicularCompresion)
@@ -907,7 +907,7 @@ Partial Public Class frmPrincipal
             YInicio = YP
             XFin = X0
             YFin = Y0
-            If Math.Abs(miAngulo + Math.PI / 2) < CON_COLUMNAS_CUANTIA_MINIMA Then
+            If Math.Abs(miAngulo + Math.PI / 2) < 0.01 Then
                 XLimite = XInicio
                 YLimite = 0.98 * mfYMin / 1000
             Else
@@ -925,7 +925,7 @@ Partial Public Class frmPrincipal
             ' Only 95% of the distance to the limit counts as room for the label.
             LongitudDisponible = 0.95 * Math.Sqrt(Math.Pow(XInicio - XLimite, 2) + Math.Pow(YInicio - YLimite, 2))
 
-            If Math.Abs(miAngulo + Math.PI / 2) < CON_COLUMNAS_CUANTIA_MINIMA Then
+            If Math.Abs(miAngulo + Math.PI / 2) < 0.01 Then
                 If tempDisance <= LongitudEstado Then
                     pointEtiqueta.Y = fAjusteVertical - (YFin - tempDisance / LongitudEstado * (YFin - YInicio)) * 1000
                 ElseIf tempDisance < LongitudDisponible Then
@@ -1024,7 +1024,7 @@ Partial Public Class frmPrincipal
             YInicio = YB1 + Altura_Font_Dibuj_Medico_mts * Math.Cos(miAngulo)
             XFin = XB2 - Altura_Font_Dibuj_Medico_mts * Math.Sin(miAngulo)
             YFin = YB2 + Altura_Font_Dibuj_Medico_mts * Math.Cos(miAngulo)
-            If Math.Abs(miAngulo + Math.PI / 2) < CON_COLUMNAS_CUANTIA_MINIMA Then
+            If Math.Abs(miAngulo + Math.PI / 2) < 0.01 Then
                 XLimite = XInicio
                 YLimite = 0.98 * mfYMin / 1000
             Else
@@ -1040,7 +1040,7 @@ Partial Public Class frmPrincipal
             LongitudEstado = Math.Sqrt(Math.Pow(XB1 - XB2, 2) + Math.Pow(YB1 - YB2, 2))
             LongitudDisponible = 0.95 * Math.Sqrt(Math.Pow(XInicio - XLimite, 2) + Math.Pow(YInicio - YLimite, 2))
 
-            If Math.Abs(miAngulo + Math.PI / 2) < CON_COLUMNAS_CUANTIA_MINIMA Then
+            If Math.Abs(miAngulo + Math.PI / 2) < 0.01 Then
                 If tempDisance <= LongitudEstado Then
                     pointEtiqueta.Y = fAjusteVertical - (YFin - tempDisance / LongitudEstado * (YFin - YInicio)) * 1000
                 ElseIf tempDisance < LongitudDisponible Then

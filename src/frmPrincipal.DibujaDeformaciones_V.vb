@@ -882,7 +882,7 @@ Partial Public Class frmPrincipal
 
                     If mbBordeInferiorMasComprimido = True Then
 
-                        Puntoa.X = mfXMin + CON_COLUMNAS_CUANTIA_MINIMA * mfDeltaX
+                        Puntoa.X = mfXMin + 0.01 * mfDeltaX
                         Puntoa.Y = Punto_Yo_m * 1000
                         Puntob.X = mfXMax - 0.05 * mfDeltaX
                         Puntob.Y = Puntoa.Y
@@ -891,7 +891,7 @@ Partial Public Class frmPrincipal
 
                     Else
 
-                        Puntoa.X = mfXMin + CON_COLUMNAS_CUANTIA_MINIMA * mfDeltaX
+                        Puntoa.X = mfXMin + 0.01 * mfDeltaX
                         Puntoa.Y = mcCalcula_V.EjeNeutroOrdenada * 1000
                         Puntob.X = mfXMax - 0.05 * mfDeltaX
                         Puntob.Y = mcCalcula_V.EjeNeutroOrdenada * 1000
@@ -918,7 +918,7 @@ Partial Public Class frmPrincipal
                         ' across it, and pt and g give the length and slope of each head stroke,
                         ' turned by the neutral-axis angle. Example: p 0.05 and pr 0.02 give pt ≈
                         ' 0.0539 and g ≈ 0.381 rad (21.8°).
-                        p = DiagMax * CON_COLUMNAS_CUANTIA_MINIMA
+                        p = DiagMax * 0.01
                         pr = mf_c * 0.1
 
                         pt = Sqrt(pr ^ 2 + p ^ 2)

@@ -563,7 +563,7 @@ Partial Public Class frmPrincipal
                         ' mbSolucionEncontrada stays False.
                         While miTanteo < 6
                             Dim mirVeces_Columna As Integer
-                            For mirVeces_Columna = 1 To CON_C_CIRCULAR
+                            For mirVeces_Columna = 1 To 11
                                 ' These assignments overwrite the calculator's Bw and H, and this
                                 ' method never puts back mf_Bw and mf_H. Altura_Util, AreaSeccion,
                                 ' Cc, Cs, Ts and Pn_max read later therefore belong to the last
@@ -792,7 +792,7 @@ salirColumna:
                         mcCalcula_F.Pu = Val(dgvEsfuerzos_F.Rows(miEstadoMasDesfavorable_F).Cells(1).Value) / 1000
                         While miTanteo < 6
                             Dim mirVeces_Columna As Integer
-                            For mirVeces_Columna = 1 To CON_C_CIRCULAR
+                            For mirVeces_Columna = 1 To 11
                                 ' This is the same six-pass refinement as the rectangular case,
                                 ' varying only the diameter. The calculator's H is left at the
                                 ' last trial value.

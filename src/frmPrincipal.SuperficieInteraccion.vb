@@ -491,7 +491,7 @@ Partial Public Class frmPrincipal
             bCurvHorizontal = True
 
             ' Sweep order: the steel strain rises by 0.0003 with concrete at -0.003 until it
-            ' reaches CON_COLUMNAS_CUANTIA_MINIMA (0.01). It then jumps once to Epsilon_s_Max_Ant.
+            ' reaches 0.01. It then jumps once to Epsilon_s_Max_Ant.
             ' Next the concrete strain is set to Epsilon_s_Max_Ant, and finally it is raised by
             ' 0.1, which ends the loop. Past 0.01 only three more points are taken.
             Do While Epsilon_c_Min <= Epsilon_s_Max
