@@ -75,7 +75,7 @@ Partial Public Class frmPrincipal
 		' used right after the Select. Type 8 fills the sides and type 9 the diameter; the other
 		' input stays a single 0 entry.
 		Select Case iTipoSeccion
-			Case 8
+			Case CON_O_RECTANGULAR
 				dLadosX(0) = mf_Lado_X(miArmaduraElegida_O)
 				dLadosY(0) = mf_Lado_Y(miArmaduraElegida_O)
 				iBarras_Cantidad_Total(0) = mcCalcula_O.Barras_Cantidad_Total(miArmaduraElegida_O)
@@ -96,7 +96,7 @@ Partial Public Class frmPrincipal
 
 				cCalcula_PuConstante_C = mcCalcula_O.ShallowCopy
 
-			Case 9
+			Case CON_O_CIRCULAR
 				Diametro(0) = mf_Diametro(miArmaduraElegida_O)	'Creo un vector con el diámetro
 				iBarras_Cantidad_Total(0) = mcCalcula_O.Barras_Cantidad_Total(miArmaduraElegida_O)
 				ReDim barra_X(iBarras_Cantidad_Total(0) - 1, 0)

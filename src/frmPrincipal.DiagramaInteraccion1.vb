@@ -1644,7 +1644,7 @@ Partial Public Class frmPrincipal
         ' Types 5 and 6 build their verification points here; types 8 and 9 built theirs while
         ' filtering loads.
         Select Case iTipoSeccion
-            Case 5, 6
+            Case CON_V_RECTANGULAR, CON_V_SECCION_T
                 'Punto de verificación de la sección
                 ReDim dMatrizVerificacion(1, 1)
                 ReDim sLabelsVerificacion(1)

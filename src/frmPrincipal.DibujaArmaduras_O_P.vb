@@ -53,7 +53,7 @@ Partial Public Class frmPrincipal
 
       Select Case iTipoSeccion
 
-            Case 8
+            Case CON_O_RECTANGULAR
 
                fX_P = Val(txtDx_O.Text)
                fY_P = Val(txtDy_O.Text)
@@ -67,7 +67,7 @@ Partial Public Class frmPrincipal
                fYMAX_P = fY_P * 1000
                fRecubrimientoMecanico_P = o_p.Recubrimiento_Mecanico(iArmaduraElegida_P)
 
-            Case 9
+            Case CON_O_CIRCULAR
 
                fD_P = Val(txtD_O.Text)
                iArmaduraElegida_P = miArmaduraElegida_O
@@ -90,7 +90,7 @@ Partial Public Class frmPrincipal
                fYMAX_P = fY_P * 1000
                fRecubrimientoMecanico_P = o_p.Recubrimiento_Mecanico(iArmaduraElegida_P)
 
-            Case 13
+            Case CON_P_CIRCULAR
 
                fD_P = Val(txtD_P.Text)
                iArmaduraElegida_P = miArmaduraElegida_P
@@ -115,10 +115,10 @@ Partial Public Class frmPrincipal
 
       Select Case iTipoSeccion
 
-            Case 8, 9
+            Case CON_O_RECTANGULAR, CON_O_CIRCULAR
                mfRelacionPicture = CType(picArmaduras_O.Width, Double) / CType(picArmaduras_O.Height, Double)
 
-            Case CON_P_RECTANGULAR, 13
+            Case CON_P_RECTANGULAR, CON_P_CIRCULAR
                mfRelacionPicture = CType(picArmaduras_P.Width, Double) / CType(picArmaduras_P.Height, Double)
       End Select
 
@@ -141,13 +141,13 @@ Partial Public Class frmPrincipal
 
       Select Case iTipoSeccion
 
-            Case 8, 9
+            Case CON_O_RECTANGULAR, CON_O_CIRCULAR
                bmp = New Bitmap(CType(picArmaduras_O.Width, Int32), CType(picArmaduras_O.Height, Int32))
                imgAnterior = picArmaduras_O.Image
                picArmaduras_O.Image = bmp
                If imgAnterior IsNot Nothing Then imgAnterior.Dispose()
 
-            Case CON_P_RECTANGULAR, 13
+            Case CON_P_RECTANGULAR, CON_P_CIRCULAR
                bmp = New Bitmap(CType(picArmaduras_P.Width, Int32), CType(picArmaduras_P.Height, Int32))
                imgAnterior = picArmaduras_P.Image
                picArmaduras_P.Image = bmp
@@ -166,12 +166,12 @@ Partial Public Class frmPrincipal
 
       Select Case iTipoSeccion
 
-            Case 8, 9
+            Case CON_O_RECTANGULAR, CON_O_CIRCULAR
                SetScale(big_G, CType(picArmaduras_O.Width, Single), _
                               CType(picArmaduras_O.Height, Single), _
                               mfXMin, mfXMax, mfYMax, mfYMin)
 
-            Case CON_P_RECTANGULAR, 13
+            Case CON_P_RECTANGULAR, CON_P_CIRCULAR
                SetScale(big_G, CType(picArmaduras_P.Width, Single), _
                               CType(picArmaduras_P.Height, Single), _
                               mfXMin, mfXMax, mfYMax, mfYMin)
@@ -182,7 +182,7 @@ Partial Public Class frmPrincipal
 
       Select Case iTipoSeccion
 
-            Case 8, CON_P_RECTANGULAR
+            Case CON_O_RECTANGULAR, CON_P_RECTANGULAR
 
                ptStartVertex_p.X = 0
                ptStartVertex_p.Y = 0
@@ -201,7 +201,7 @@ Partial Public Class frmPrincipal
 
                big_G.DrawLine(pen_G, ptStartVertex_p, ptEndVertex_p)
 
-            Case 9, 13
+            Case CON_O_CIRCULAR, CON_P_CIRCULAR
 
                ptStartVertex_p.X = CType(-fD_P / 2 * 1000, Int32)
                ptStartVertex_p.Y = CType(-fD_P / 2 * 1000, Int32)
@@ -281,12 +281,12 @@ Partial Public Class frmPrincipal
 
       Select Case iTipoSeccion
 
-            Case 8, 9
+            Case CON_O_RECTANGULAR, CON_O_CIRCULAR
                ' The text top sits 2 × font size (20) pixels above the bottom edge, inside the
                ' larger lower margin.
                big_G.DrawString(strText, defaultfont, Brushes.Blue, 0, CType(picArmaduras_O.Height - 2 * defaultfont.Size, Single))
 
-            Case CON_P_RECTANGULAR, 13
+            Case CON_P_RECTANGULAR, CON_P_CIRCULAR
                big_G.DrawString(strText, defaultfont, Brushes.Blue, 0, CType(picArmaduras_P.Height - 2 * defaultfont.Size, Single))
 
       End Select
@@ -302,14 +302,14 @@ Partial Public Class frmPrincipal
       strInfoSaved &= "ry (radio de giro en Y) = " & Format(Math.Round(o_p.RadioGiroY * CON_M_A_CM, 2), "#.##") & " cm" & vbCrLf
       Select Case iTipoSeccion
 
-            Case 8, CON_P_RECTANGULAR
+            Case CON_O_RECTANGULAR, CON_P_RECTANGULAR
 
                strInfoSaved &= "Área total de armaduras = " & Format(Math.Round(10000 * o_p.Seccion_Area_Barras(iArmaduraElegida_P), 2), "#.##") & " cm" & CType(Chr(178), String) & vbCrLf
                strInfoSaved &= "Diámetro de estribo  = " & Format(1000 * o_p.Estribos_Diametro(iArmaduraElegida_P), "##") & " mm" & vbCrLf
                strInfoSaved &= "Separación entre estribos  = " & Format(Math.Round(100 * o_p.Estribos_Separacion(iArmaduraElegida_P), 0), "##") & " cm" & vbCrLf
                strInfoSaved &= "Recubrimiento mecánico = " & Format(fRecubrimientoMecanico_P, "0.####") & " m"
 
-            Case 9, 13
+            Case CON_O_CIRCULAR, CON_P_CIRCULAR
 
                strInfoSaved &= "Área total de armaduras = " & Format(Math.Round(10000 * o_p.Seccion_Area_Barras(iArmaduraElegida_P), 2), "#.##") & " cm" & CType(Chr(178), String) & vbCrLf
                ' A circular section shows the same stored diameter and spacing either as closed
@@ -327,14 +327,14 @@ Partial Public Class frmPrincipal
 
       Select Case iTipoSeccion
 
-            Case 8, 9
+            Case CON_O_RECTANGULAR, CON_O_CIRCULAR
 
                ToolTip1.SetToolTip(picArmaduras_O, strInfoSaved)
 
                picArmaduras_O.Visible = True
                picArmaduras_O.Refresh()
 
-            Case CON_P_RECTANGULAR, 13
+            Case CON_P_RECTANGULAR, CON_P_CIRCULAR
 
                ToolTip1.SetToolTip(picArmaduras_P, strInfoSaved)
 

@@ -100,7 +100,7 @@ Partial Public Class frmPrincipal
         Dim BlueBrush As SolidBrush
 
         Select Case iTipoSeccion
-            Case 8, 12
+            Case CON_O_RECTANGULAR, CON_P_RECTANGULAR
                 ' sección rectangular
                 iTipoForma = 1
                 If iTipoSeccion = 8 Then
@@ -129,7 +129,7 @@ Partial Public Class frmPrincipal
                 tempPointX = mf_Barra_X(miCalculo.Barra_Mas_Traccionada, iIndiceArmaduraCalculada)
                 tempPointY = mf_Barra_Y(miCalculo.Barra_Mas_Traccionada, iIndiceArmaduraCalculada)
 
-            Case 9, 13
+            Case CON_O_CIRCULAR, CON_P_CIRCULAR
                 ' sección circular
                 iTipoForma = 2
                 If iTipoSeccion = 9 Then
