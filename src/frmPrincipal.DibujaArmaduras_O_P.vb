@@ -304,22 +304,22 @@ Partial Public Class frmPrincipal
 
             Case CON_O_RECTANGULAR, CON_P_RECTANGULAR
 
-               strInfoSaved &= "Área total de armaduras = " & Format(Math.Round(10000 * o_p.Seccion_Area_Barras(iArmaduraElegida_P), 2), "#.##") & " cm" & CType(Chr(178), String) & vbCrLf
+               strInfoSaved &= "Área total de armaduras = " & Format(Math.Round(o_p.Seccion_Area_Barras(iArmaduraElegida_P) * CON_M2_A_CM2, 2), "#.##") & " cm" & CType(Chr(178), String) & vbCrLf
                strInfoSaved &= "Diámetro de estribo  = " & Format(1000 * o_p.Estribos_Diametro(iArmaduraElegida_P), "##") & " mm" & vbCrLf
-               strInfoSaved &= "Separación entre estribos  = " & Format(Math.Round(100 * o_p.Estribos_Separacion(iArmaduraElegida_P), 0), "##") & " cm" & vbCrLf
+               strInfoSaved &= "Separación entre estribos  = " & Format(Math.Round(o_p.Estribos_Separacion(iArmaduraElegida_P) * CON_M_A_CM, 0), "##") & " cm" & vbCrLf
                strInfoSaved &= "Recubrimiento mecánico = " & Format(fRecubrimientoMecanico_P, "0.####") & " m"
 
             Case CON_O_CIRCULAR, CON_P_CIRCULAR
 
-               strInfoSaved &= "Área total de armaduras = " & Format(Math.Round(10000 * o_p.Seccion_Area_Barras(iArmaduraElegida_P), 2), "#.##") & " cm" & CType(Chr(178), String) & vbCrLf
+               strInfoSaved &= "Área total de armaduras = " & Format(Math.Round(o_p.Seccion_Area_Barras(iArmaduraElegida_P) * CON_M2_A_CM2, 2), "#.##") & " cm" & CType(Chr(178), String) & vbCrLf
                ' A circular section shows the same stored diameter and spacing either as closed
                ' stirrups or as a spiral with its clear pitch, depending on EstribosCerrados.
                If o_p.EstribosCerrados Then
                      strInfoSaved &= "Diámetro de estribo  = " & Format(1000 * o_p.Estribos_Diametro(iArmaduraElegida_P), "##") & " mm" & vbCrLf
-                     strInfoSaved &= "Separación entre estribos  = " & Format(Math.Round(100 * o_p.Estribos_Separacion(iArmaduraElegida_P), 0), "##") & " cm" & vbCrLf
+                     strInfoSaved &= "Separación entre estribos  = " & Format(Math.Round(o_p.Estribos_Separacion(iArmaduraElegida_P) * CON_M_A_CM, 0), "##") & " cm" & vbCrLf
                   Else
                      strInfoSaved &= "Diámetro de zuncho  = " & Format(1000 * o_p.Estribos_Diametro(iArmaduraElegida_P), "##") & " mm" & vbCrLf
-                     strInfoSaved &= "Paso libre del zuncho  = " & Format(Math.Round(100 * o_p.Estribos_Separacion(iArmaduraElegida_P), 0), "##") & " cm" & vbCrLf
+                     strInfoSaved &= "Paso libre del zuncho  = " & Format(Math.Round(o_p.Estribos_Separacion(iArmaduraElegida_P) * CON_M_A_CM, 0), "##") & " cm" & vbCrLf
                End If
                strInfoSaved &= "Recubrimiento mecánico = " & Format(fRecubrimientoMecanico_P, "0.####") & " m"
       End Select

@@ -408,14 +408,14 @@ Partial Public Class frmPrincipal
             lblEstribos_O.Text = "Estribos"
             ' Diameter ×1000 gives mm, and separation ×100 gives cm.
             txtEstribos_O.Text = "Φ" & Format(mcCalcula_O.Estribos_Diametro(miArmaduraElegida_O) * 1000, "##") & " c/" & _
-                Format(System.Math.Round(100 * mcCalcula_O.Estribos_Separacion(miArmaduraElegida_O), 0), "##") & " cm"
+                Format(System.Math.Round(mcCalcula_O.Estribos_Separacion(miArmaduraElegida_O) * CON_M_A_CM, 0), "##") & " cm"
         Else
             sMsg = "Zuncho: diámetro y paso libre"
             ToolTip1.SetToolTip(lblEstribos_O, sMsg)
             ToolTip1.SetToolTip(txtEstribos_O, sMsg)
             lblEstribos_O.Text = "Zuncho"
             txtEstribos_O.Text = "Φ" & Format(mcCalcula_O.Estribos_Diametro(miArmaduraElegida_O) * 1000, "##") & "  s= " & _
-                Format(System.Math.Round(100 * mcCalcula_O.Estribos_Separacion(miArmaduraElegida_O), 0), "##") & " cm"
+                Format(System.Math.Round(mcCalcula_O.Estribos_Separacion(miArmaduraElegida_O) * CON_M_A_CM, 0), "##") & " cm"
         End If
 
         ' Área Total de acero

@@ -166,14 +166,14 @@ Partial Public Class frmPrincipal
             ToolTip1.SetToolTip(txtEstribos_P, sTemp)
             lblEstribos_P.Text = "Estribos"
             'Diámetro del estribo (en milímetros) y separación
-            txtEstribos_P.Text = "Φ" & Format(mcCalcula_P.Estribos_Diametro(miArmaduraElegida_P) * 1000, "##") & " c/" & Format(Math.Round(100 * mcCalcula_P.Estribos_Separacion(miArmaduraElegida_P), 0), "##") & " cm"
+            txtEstribos_P.Text = "Φ" & Format(mcCalcula_P.Estribos_Diametro(miArmaduraElegida_P) * 1000, "##") & " c/" & Format(Math.Round(mcCalcula_P.Estribos_Separacion(miArmaduraElegida_P) * CON_M_A_CM, 0), "##") & " cm"
         Else
             sTemp = "Zuncho: diámetro y paso libre"
             ToolTip1.SetToolTip(lblEstribos_P, sTemp)
             ToolTip1.SetToolTip(txtEstribos_P, sTemp)
             lblEstribos_P.Text = "Zuncho"
             'Diámetro del estribo (en milímetros) y Paso libre
-            txtEstribos_P.Text = "Φ" & Format(mcCalcula_P.Estribos_Diametro(miArmaduraElegida_P) * 1000, "##") & "  s= " & Format(Math.Round(100 * mcCalcula_P.Estribos_Separacion(miArmaduraElegida_P), 0), "##") & " cm"
+            txtEstribos_P.Text = "Φ" & Format(mcCalcula_P.Estribos_Diametro(miArmaduraElegida_P) * 1000, "##") & "  s= " & Format(Math.Round(mcCalcula_P.Estribos_Separacion(miArmaduraElegida_P) * CON_M_A_CM, 0), "##") & " cm"
         End If
 
         'Cuantía
