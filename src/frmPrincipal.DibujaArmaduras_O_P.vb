@@ -295,7 +295,7 @@ Partial Public Class frmPrincipal
 
       ' The values are stored in SI units and shown as cm² (×10⁴), cm⁴ (×100⁴), cm (×100) and mm
       ' (×1000). For example, 0.09 m² is shown as 900 cm².
-      strInfoSaved = "Área de la sección = " & Format(Math.Round(o_p.AreaSeccion * CON_M2_A_CM2, 2), "#.##") & " cm" & CType(Chr(178), String) & vbCrLf
+      strInfoSaved = "Área de la sección = " & Format(Math.Round(o_p.AreaSeccion * CON_M2_A_CM2, 2), "#.##") & " cm" & Chr(178) & vbCrLf
       strInfoSaved &= "Ix (momento de inercia respecto al eje X baricéntrico) = " & Format(Math.Round(o_p.Ix * CON_M_A_CM ^ 4, 2), "#.##") & " cm4" & vbCrLf
       strInfoSaved &= "Iy (momento de inercia respecto al eje Y baricéntrico) = " & Format(Math.Round(o_p.Iy * CON_M_A_CM ^ 4, 2), "#.##") & " cm4" & vbCrLf
       strInfoSaved &= "rx (radio de giro en X) = " & Format(Math.Round(o_p.RadioGiroX * CON_M_A_CM, 2), "#.##") & " cm" & vbCrLf
@@ -304,14 +304,14 @@ Partial Public Class frmPrincipal
 
             Case CON_O_RECTANGULAR, CON_P_RECTANGULAR
 
-               strInfoSaved &= "Área total de armaduras = " & Format(Math.Round(o_p.Seccion_Area_Barras(iArmaduraElegida_P) * CON_M2_A_CM2, 2), "#.##") & " cm" & CType(Chr(178), String) & vbCrLf
+               strInfoSaved &= "Área total de armaduras = " & Format(Math.Round(o_p.Seccion_Area_Barras(iArmaduraElegida_P) * CON_M2_A_CM2, 2), "#.##") & " cm" & Chr(178) & vbCrLf
                strInfoSaved &= "Diámetro de estribo  = " & Format(1000 * o_p.Estribos_Diametro(iArmaduraElegida_P), "##") & " mm" & vbCrLf
                strInfoSaved &= "Separación entre estribos  = " & Format(Math.Round(o_p.Estribos_Separacion(iArmaduraElegida_P) * CON_M_A_CM, 0), "##") & " cm" & vbCrLf
                strInfoSaved &= "Recubrimiento mecánico = " & Format(fRecubrimientoMecanico_P, "0.####") & " m"
 
             Case CON_O_CIRCULAR, CON_P_CIRCULAR
 
-               strInfoSaved &= "Área total de armaduras = " & Format(Math.Round(o_p.Seccion_Area_Barras(iArmaduraElegida_P) * CON_M2_A_CM2, 2), "#.##") & " cm" & CType(Chr(178), String) & vbCrLf
+               strInfoSaved &= "Área total de armaduras = " & Format(Math.Round(o_p.Seccion_Area_Barras(iArmaduraElegida_P) * CON_M2_A_CM2, 2), "#.##") & " cm" & Chr(178) & vbCrLf
                ' A circular section shows the same stored diameter and spacing either as closed
                ' stirrups or as a spiral with its clear pitch, depending on EstribosCerrados.
                If o_p.EstribosCerrados Then
