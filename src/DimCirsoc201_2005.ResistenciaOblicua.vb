@@ -213,12 +213,12 @@ Partial Public Class DimCirsoc201_2005
                 ' -0.001 give yEN2 - 0.5·(yEN1 - yEN2).
                 mf_Eje_Neutro_Ordenada = yEN2 - Abs(f_Epsilon_s / (f_Epsilon_c - f_Epsilon_s)) * (yEN1 - yEN2)
             End If
-            ' Same distance as Vdist of the bar the axis was set through (the loops below pick the
-            ' next reference bar, and this one may lie beyond the bars of the current layout).
-            If Math.Abs(fGama + PI_Medios) > 1 * 10 ^ -6 Then vdRef = (yEN2 - mf_Eje_Neutro_Ordenada) * COSgama Else vdRef = yEN2 - mf_Eje_Neutro_Ordenada
 
             ' Calculo para el caso donde la fibra más comprimida no sea paralela al eje Y  
             If Math.Abs(fGama + PI_Medios) > 1 * 10 ^ -6 Then
+                ' Same distance as Vdist of the bar the axis was set through (the loops below pick the
+                ' next reference bar, and this one may lie beyond the bars of the current layout).
+                vdRef = (yEN2 - mf_Eje_Neutro_Ordenada) * COSgama
                 ' Se almacenan los valores de los bordes más comprimidos y menos comprimidos
                 ' Cuando no es el caso, los valores se mantienen por defecto al cargar la propiedad mi_Armadura_Actual
                 mf_Borde_Mas_Comprimido_X = X1
@@ -343,6 +343,7 @@ Partial Public Class DimCirsoc201_2005
                     End If
                 Next i
             Else
+                vdRef = yEN2 - mf_Eje_Neutro_Ordenada
                 ' Se almacenan los valores de los bordes más comprimidos y menos comprimidos
                 ' Cuando no es el caso, los valores se mantienen por defecto al cargar la propiedad mi_Armadura_Actual
                 mf_Borde_Mas_Comprimido_X = X3
