@@ -623,43 +623,35 @@ Public Class frmBibliotecaColumnas
             fArea = mf_Barra_Area(iIndiceBarra, miSeccionActual - 1)
             ' Diameter and colour are chosen by exact equality with the table areas. An area that
             ' matches none keeps the diameter and colour of the previous bar.
+            Dim penAnterior As Pen = pen
+            Dim brushAnterior As SolidBrush = brush
             If fArea = 0.000113 Then
                 iDiametroBarra = 12
-                pen.Dispose()
-                If brush IsNot Nothing Then brush.Dispose()
                 pen = New Pen(Color.Brown, 0)
                 brush = New SolidBrush(Color.Brown)
             ElseIf fArea = 0.000201 Then
                 iDiametroBarra = 16
-                pen.Dispose()
-                If brush IsNot Nothing Then brush.Dispose()
                 pen = New Pen(Color.Green, 0)
                 brush = New SolidBrush(Color.Green)
             ElseIf fArea = 0.000314 Then
                 iDiametroBarra = 20
-                pen.Dispose()
-                If brush IsNot Nothing Then brush.Dispose()
                 pen = New Pen(Color.Blue, 0)
                 brush = New SolidBrush(Color.Blue)
             ElseIf fArea = 0.000491 Then
                 iDiametroBarra = 25
-                pen.Dispose()
-                If brush IsNot Nothing Then brush.Dispose()
                 pen = New Pen(Color.Red, 0)
                 brush = New SolidBrush(Color.Red)
             ElseIf fArea = 0.000804 Then
                 iDiametroBarra = 32
-                pen.Dispose()
-                If brush IsNot Nothing Then brush.Dispose()
                 pen = New Pen(Color.Purple, 0)
                 brush = New SolidBrush(Color.Purple)
             ElseIf fArea = 0.001257 Then
                 iDiametroBarra = 40
-                pen.Dispose()
-                If brush IsNot Nothing Then brush.Dispose()
                 pen = New Pen(Color.Yellow, 0)
                 brush = New SolidBrush(Color.Yellow)
             End If
+            If pen IsNot penAnterior Then penAnterior.Dispose()
+            If brushAnterior IsNot Nothing AndAlso brush IsNot brushAnterior Then brushAnterior.Dispose()
             ' Bar diameter is in mm like the coordinates, so the circle is drawn to scale. Centre
             ' minus radius gives the box corner, e.g. x = 0.07 m with Φ16 gives 70 − 8 = 62.
             P.X = CInt(mf_Barra_X_Real(iIndiceBarra, miSeccionActual - 1) * 1000 - iDiametroBarra / 2)
