@@ -239,12 +239,10 @@ Public Class frmLogin
                     MsgBox("Se ha interrumpido el proceso de recuperación de datos", MsgBoxStyle.Information, "Atención")
                     Exit Sub
                 End If
-                For Each sCaracter In sPassword.ToCharArray
-                    If Not ((Asc(sCaracter) >= 48 And Asc(sCaracter) <= 57) Or (Asc(sCaracter) >= 65 And Asc(sCaracter) <= 90) Or (Asc(sCaracter) >= 97 And Asc(sCaracter) <= 122)) Then
-                        MsgBox("Por favor revise los caracteres ingresados en la contraseña. Solo debe utilizar letras y números, sin espacios ni caracteres especiales.", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Error en el ingreso de datos")
-                        Exit Sub
-                    End If
-                Next
+                If Not SoloLetrasYNumeros(sPassword) Then
+                    MsgBox("Por favor revise los caracteres ingresados en la contraseña. Solo debe utilizar letras y números, sin espacios ni caracteres especiales.", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Error en el ingreso de datos")
+                    Exit Sub
+                End If
                 If Not ValidarPassword(sPassword) Then
                     MsgBox("La contraseña debe contener: " & vbCrLf &
                            "    - Entre 6 y 20 caracteres" & vbCrLf &
@@ -295,6 +293,18 @@ Public Class frmLogin
 #End Region
 
 #Region "Funciones"
+    ''' <summary>
+    ''' True when the text holds only letters and digits (ASCII).
+    ''' </summary>
+    Private Function SoloLetrasYNumeros(ByVal sTexto As String) As Boolean
+        For Each sCaracter In sTexto.ToCharArray
+            If Not ((Asc(sCaracter) >= 48 And Asc(sCaracter) <= 57) Or (Asc(sCaracter) >= 65 And Asc(sCaracter) <= 90) Or (Asc(sCaracter) >= 97 And Asc(sCaracter) <= 122)) Then
+                Return False
+            End If
+        Next
+        Return True
+    End Function
+
     'Función que me controla que el password sea válido
     'Se requiere:
     '       longitud mínima 6 caracteres
@@ -333,21 +343,17 @@ Public Class frmLogin
         End If
 
         'Solo debo saber si los caracteres son letras y números
-        For Each sCaracter In txtUsername.Text.ToCharArray
-            If Not ((Asc(sCaracter) >= 48 And Asc(sCaracter) <= 57) Or (Asc(sCaracter) >= 65 And Asc(sCaracter) <= 90) Or (Asc(sCaracter) >= 97 And Asc(sCaracter) <= 122)) Then
-                MsgBox("Por favor revise los caracteres ingresados en el usuario. Solo debe utilizar letras y números, sin espacios ni caracteres especiales.", MsgBoxStyle.Critical, "Error en el ingreso de datos")
-                txtUsername.Focus()
-                Return False
-            End If
-        Next
+        If Not SoloLetrasYNumeros(txtUsername.Text) Then
+            MsgBox("Por favor revise los caracteres ingresados en el usuario. Solo debe utilizar letras y números, sin espacios ni caracteres especiales.", MsgBoxStyle.Critical, "Error en el ingreso de datos")
+            txtUsername.Focus()
+            Return False
+        End If
 
-        For Each sCaracter In txtPassword.Text.ToCharArray
-            If Not ((Asc(sCaracter) >= 48 And Asc(sCaracter) <= 57) Or (Asc(sCaracter) >= 65 And Asc(sCaracter) <= 90) Or (Asc(sCaracter) >= 97 And Asc(sCaracter) <= 122)) Then
-                MsgBox("Por favor revise los caracteres ingresados en la contraseña. Solo debe utilizar letras y números, sin espacios ni caracteres especiales.", MsgBoxStyle.Critical, "Error en el ingreso de datos")
-                txtPassword.Focus()
-                Return False
-            End If
-        Next
+        If Not SoloLetrasYNumeros(txtPassword.Text) Then
+            MsgBox("Por favor revise los caracteres ingresados en la contraseña. Solo debe utilizar letras y números, sin espacios ni caracteres especiales.", MsgBoxStyle.Critical, "Error en el ingreso de datos")
+            txtPassword.Focus()
+            Return False
+        End If
 
         If Not ValidarPassword(Trim(txtPassword.Text)) Then
             MsgBox("La contraseña debe contener: " & vbCrLf &
