@@ -331,10 +331,7 @@ Partial Public Class frmPrincipal
                        "Si quiere modificar este valor haga click en el botón 'Armaduras' y genere una nueva biblioteca de armado de columnas.", MsgBoxStyle.Information, "Atención")
                 mbActualizar_O = False
                 cboLadoYCantidad_O.Text = cboLadoXCantidad_O.Text
-                If Oblicua_Verificacion_O() Then
-                    mbActualizar_O = True
-                    Exit Sub
-                End If
+                Oblicua_Verificacion_O()
                 mbActualizar_O = True
             Else
                 Oblicua_Verificacion_O()
@@ -352,10 +349,7 @@ Partial Public Class frmPrincipal
                        "Si quiere modificar este valor haga click en el botón 'Armaduras' y genere una nueva biblioteca de armado de columnas.", MsgBoxStyle.Information, "Atención")
                 mbActualizar_O = False
                 cboLadoXCantidad_O.Text = cboLadoYCantidad_O.Text
-                If Oblicua_Verificacion_O() Then
-                    mbActualizar_O = True
-                    Exit Sub
-                End If
+                Oblicua_Verificacion_O()
                 mbActualizar_O = True
             Else
                 Oblicua_Verificacion_O()
@@ -374,7 +368,6 @@ Partial Public Class frmPrincipal
                 mbActualizar_O = False
                 cboLadoYDiametro_O.Text = cboLadoXDiametro_O.Text
                 DiametroLadoXCambia_O(CType(Val(cboEsquinaDiametro_O.Text), Integer), CType(Val(cboLadoXDiametro_O.Text), Integer))
-                mbActualizar_O = True
             Else
                 DiametroLadoXCambia_O(CType(Val(cboEsquinaDiametro_O.Text), Integer), CType(Val(cboLadoXDiametro_O.Text), Integer))
             End If
@@ -392,7 +385,6 @@ Partial Public Class frmPrincipal
                 mbActualizar_O = False
                 cboLadoXDiametro_O.Text = cboLadoYDiametro_O.Text
                 DiametroLadoYCambia_O(CType(Val(cboEsquinaDiametro_O.Text), Integer), CType(Val(cboLadoYDiametro_O.Text), Integer))
-                mbActualizar_O = True
             Else
                 DiametroLadoYCambia_O(CType(Val(cboEsquinaDiametro_O.Text), Integer), CType(Val(cboLadoYDiametro_O.Text), Integer))
             End If
