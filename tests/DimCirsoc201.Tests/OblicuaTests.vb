@@ -66,12 +66,7 @@ Public Class OblicuaTests
             frm.Show()
             Invocar(frm, "picMenuO2_Click", frm.picMenu_O2, EventArgs.Empty)
             frm.txtD_O.Text = "0"
-            Invocar(frm, "picMenuO1_Click", frm.picMenu_O1, EventArgs.Empty)
-            frm.txtDx_O.Text = "0.30"
-            frm.txtDy_O.Text = "0.40"
-            frm.txtRec_O.Text = "0.02"
-            frm.dgvEsfuerzos_O.Rows(0).SetValues("1", "800", "60", "40")
-            Assert.Empty(Responder(Nothing, Sub() Invocar(frm, "btnCalcular_O_Click", frm.btnCalcular_O, EventArgs.Empty)))
+            Assert.Empty(CalcularRectangular_O(frm, "0.30", "0.40", "800", "60", "40"))
             Assert.NotEqual(0, CType(Campo(frm, "mcCalcula_O"), DimCirsoc201_2005).Cantidad_Armaduras)
         End Using
     End Sub
