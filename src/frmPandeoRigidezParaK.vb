@@ -322,9 +322,9 @@ Public Class frmPandeoRigidezParaK
 
     Private Sub btnAceptar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAceptar.Click
 
-        ' With no EI the dialog closes without storing anything, and the modal result becomes
-        ' Cancel.
-        If txtEI.Text <> "" Then
+        ' With no EI, or with boxes that no longer give one (Enter does not leave the box), the
+        ' dialog closes without storing anything, and the modal result becomes Cancel.
+        If txtEI.Text <> "" AndAlso CalcularEI() Then
             Select Case miElemento
                 Case 1, 4, 7
                     ' For a column the section is stored for both axes. A T section cannot be

@@ -102,6 +102,17 @@ Public Class PandeoTests
         End Using
         Assert.Equal(0, gfPandeoEI(2, 0))
         Assert.Equal(0.2, gfPandeoB(2, 0))
+        ' Enter (AcceptButton) right after typing: the box is not left, so only Aceptar sees the error.
+        Using dlg As New frmPandeoRigidezParaK
+            dlg.Elemento = 2
+            dlg.Eje = 0
+            dlg.Show()
+            dlg.txtB.Text = "abc"
+            Assert.Single(Responder(Nothing, Sub() dlg.btnAceptar.PerformClick()))
+            Assert.NotEqual(DialogResult.OK, dlg.DialogResult)
+        End Using
+        Assert.Equal(0, gfPandeoEI(2, 0))
+        Assert.Equal(0.2, gfPandeoB(2, 0))
     End Sub
 
     <Fact>
