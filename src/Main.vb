@@ -239,12 +239,16 @@ Module Main
                 Dim ss As System.Collections.ObjectModel.ReadOnlyCollection(Of String)
                 ss = My.Computer.FileSystem.GetFiles(gsPathArchivos & "\", FileIO.SearchOption.SearchTopLevelOnly, sTitle & "*.jpg")
                 If ss.Count <> 0 Then
-                    sIndex = ss.Count
-                    For nj As Integer = 1 To 3 - sIndex.Length
-                        sIndex = "0" & sIndex
-                    Next
+                    Dim nIndex As Integer = ss.Count
+                    Do ' the count also takes other titles that begin alike, and misses deleted numbers
+                        sIndex = nIndex
+                        For nj As Integer = 1 To 3 - sIndex.Length
+                            sIndex = "0" & sIndex
+                        Next
 
-                    sIndex = " - " & sIndex
+                        sIndex = " - " & sIndex
+                        nIndex += 1
+                    Loop While IO.File.Exists(IO.Path.Combine(gsPathArchivos, sTitle & sIndex & ".jpg"))
                 Else
                     sIndex = ""
                 End If

@@ -35,6 +35,9 @@ Public Class MonoTests
             For i = 1 To 2
                 lTextos.AddRange(Responder("Viga V1", Sub() Invocar(frm, "btnGuardar_F_Click", frm.btnGuardar_F, EventArgs.Empty)))
             Next
+            ' "Viga V2.jpg" deleted and "Viga V2 - 001.jpg" left: the count (1) names the file that is left.
+            IO.File.WriteAllText(IO.Path.Combine(sCarpeta, "Viga V2 - 001.jpg"), "")
+            lTextos.AddRange(Responder("Viga V2", Sub() Invocar(frm, "btnGuardar_F_Click", frm.btnGuardar_F, EventArgs.Empty)))
             ' Where the capture put the materials panel, relative to the image (the title band is 25 px high).
             rMateriales = frm.tabFCRectaDimensionamiento.RectangleToScreen(frm.pnlMateriales_F.Bounds)
             rMateriales.Offset(-(frm.Left + 10), -(frm.Top + 57 - 25))
@@ -42,6 +45,7 @@ Public Class MonoTests
         Assert.True(IO.File.Exists(IO.Path.Combine(sCarpeta, "Viga V1.jpg")))
         Assert.True(IO.File.Exists(IO.Path.Combine(sCarpeta, "Viga V1 - 001.jpg")))
         Assert.Contains("Acción realizada: Se ha guardado el archivo '" & IO.Path.Combine(sCarpeta, "Viga V1 - 001.jpg"), lTextos)
+        Assert.Contains("Acción realizada: Se ha guardado el archivo '" & IO.Path.Combine(sCarpeta, "Viga V2 - 002.jpg"), lTextos)
         ' The capture is taken on white; the panel (pale green, black text) must cover most of its place.
         Using bm As New Drawing.Bitmap(IO.Path.Combine(sCarpeta, "Viga V1.jpg"))
             rMateriales.Intersect(New Drawing.Rectangle(0, 0, bm.Width, bm.Height))
