@@ -369,12 +369,12 @@ Public Class frmLogin
         While bAbort = False
             bAbort = True
             For Each sPalabraInvalida In aPalabrasInvalidas
-                If InStr(txtUsername.Text.ToLower, sPalabraInvalida) Then
+                If Regex.IsMatch(txtUsername.Text.ToLower, "\b" & sPalabraInvalida & "\b") Then
                     MsgBox("Por favor revise los caracteres ingresados en el usuario, algunas combinaciones de letras no son válidas.", MsgBoxStyle.Critical, "Error en el ingreso de datos")
                     txtUsername.Focus()
                     Return False
                 End If
-                If InStr(txtPassword.Text.ToLower, sPalabraInvalida) Then
+                If Regex.IsMatch(txtPassword.Text.ToLower, "\b" & sPalabraInvalida & "\b") Then
                     MsgBox("Por favor revise los caracteres ingresados en la contraseña, algunas combinaciones de letras no son válidas.", MsgBoxStyle.Critical, "Error en el ingreso de datos")
                     txtPassword.Focus()
                     Return False
@@ -402,7 +402,7 @@ Public Class frmLogin
                     Return False
                 Else
                     For Each sPalabraInvalida In aPalabrasInvalidas
-                        If InStr(sValor.ToLower, sPalabraInvalida) Then
+                        If Regex.IsMatch(sValor.ToLower, "\b" & sPalabraInvalida & "\b") Then
                             MsgBox("Por favor revise los caracteres ingresados la casilla '" & sValor & "'. La palabra '" & sPalabraInvalida & "' no es válida.", MsgBoxStyle.Critical, "Error en el ingreso de datos")
                             Return False
                         End If

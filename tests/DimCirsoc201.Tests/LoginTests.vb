@@ -20,13 +20,13 @@ Public Class LoginTests
         Return ResponderLeyendo(Function() IO.File.ReadAllText(mServicio.ArchivoCodigo), Sub() frm.btnAceptar.PerformClick())
     End Function
 
-    Private Sub CrearUsuario(ByVal frm As frmLogin, ByVal sUsuario As String)
+    Private Sub CrearUsuario(ByVal frm As frmLogin, ByVal sUsuario As String, Optional ByVal sApellido As String = "Perez")
         Invocar(frm, "lblCrearUsuario_LinkClicked", frm.lblCrearUsuario, Nothing)
         frm.txtUsername.Text = sUsuario
         frm.txtPassword.Text = "Clave123"
         frm.txtRepetirPassword.Text = "Clave123"
         frm.txtNombre.Text = "Juan"
-        frm.txtApellido.Text = "Perez"
+        frm.txtApellido.Text = sApellido
         frm.txtEmail.Text = sUsuario & "@correo.com"
         frm.txtRepetirEmail.Text = frm.txtEmail.Text
         frm.txtEmpresaEstudio.Text = "Estudio"
@@ -49,6 +49,16 @@ Public Class LoginTests
             Loguearse(frm, "usuario1", "Clave123")
             Assert.True(gbLoginOK)
             Assert.Equal("00000000", frm.Habilitaciones)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub PalabraReservadaDentroDeOtraNoImpideCrearElUsuario()
+        Using frm As New frmLogin
+            frm.Show()
+            CrearUsuario(frm, "brenda", "Mendoza") ' "end" dentro de las dos
+            Loguearse(frm, "brenda", "Clave123")
+            Assert.True(gbLoginOK)
         End Using
     End Sub
 
