@@ -90,7 +90,7 @@ Public NotInheritable Class frmSplash
             '
             If msActualizacionChequeada = "0" Then
                 If msFechaChequeo <> Format(Today, "yyyyMMdd") Then
-                    RemotePath = "http://www.estructurasejemplo.example/"
+                    RemotePath = "https://www.estructurasejemplo.example/"
                     UpdateFileName = "MyUpdate2.txt"
                     ErrorMessage = "Hubo problemas al intentar actualizar el software."
                     '
